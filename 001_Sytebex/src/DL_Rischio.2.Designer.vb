@@ -1,0 +1,54 @@
+Partial Class DL_Rischio
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonLookupNCas_10 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_10 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_9 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_9 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_9 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_9 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_9 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_9 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_9 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_8 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_8 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_8 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_8 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_8 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_8 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_8 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_8 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_7 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_7 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_7 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_7 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_7 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_7 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_6 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_6 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_6 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_6 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_6 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_6 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_5 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_5 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_5 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_5 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_5 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_5 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_4 As System.Windows.Forms.TextBox
+End Class

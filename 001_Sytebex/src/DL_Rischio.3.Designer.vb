@@ -1,0 +1,52 @@
+Partial Class DL_Rischio
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBoxMetodo_4 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_4 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_4 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_3 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_3 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_3 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_3 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_3 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_3 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_2 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_2 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_2 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_2 As System.Windows.Forms.TextBox
+    Friend WithEvents mnuDocumento_Modifica As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MaskedTextBoxFine_12 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_12 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_12 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_12 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_12 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_12 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_12 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_12 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxFine_11 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxInizio_11 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TextBoxTempo_11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMetodo_11 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookUpUM_11 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxUM_11 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBoxQtaAnno_11 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ButtonLookupNCas_11 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNCas_11 As System.Windows.Forms.TextBox
+    Friend WithEvents SalvaNewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CheckBoxPosturale As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxMutageno As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxBiologico As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class DL_Rischio
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class Ditta
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabAllegati As System.Windows.Forms.TabPage
+    Friend WithEvents TabGruppi As System.Windows.Forms.TabPage
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDocumento_Rimuovi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDocumento_Ripristina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDocumento_Esci As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuControllo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents SplitToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalvaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AnnullaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ResetToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents TabNote As System.Windows.Forms.TabPage
+    Friend WithEvents TabSopralluoghi As System.Windows.Forms.TabPage
+    Friend WithEvents TabMansioni As System.Windows.Forms.TabPage
+    Friend WithEvents TabLavoratori As System.Windows.Forms.TabPage
+    Friend WithEvents AggiornaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RadioButtonTutti_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents ButtonCerca_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_0 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonApri_0 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_0 As System.Windows.Forms.Button
+    Friend WithEvents DataGridElenco_0 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridElenco_5 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_5 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_5 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_5 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_1 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_1 As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,52 @@
+Partial Class Ditta
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridElenco_2 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_2 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_2 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_3 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_3 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_4 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_4 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TextBoxCodice As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCodice As System.Windows.Forms.Label
+    Friend WithEvents TextBoxRagSoc As System.Windows.Forms.TextBox
+    Friend WithEvents LabelRagSoc As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookupRagSoc As System.Windows.Forms.Button
+    Friend WithEvents TextBoxPI As System.Windows.Forms.TextBox
+    Friend WithEvents LabelPI As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCF As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCF As System.Windows.Forms.Label
+    Friend WithEvents LabelLivello As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxLivello As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelPadre As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxPadre As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBoxSede As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxS_Comune As System.Windows.Forms.TextBox
+    Friend WithEvents LabelS_Comune As System.Windows.Forms.Label
+    Friend WithEvents TextBoxS_Indirizzo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelS_Indirizzo As System.Windows.Forms.Label
+    Friend WithEvents TextBoxS_Telefono As System.Windows.Forms.TextBox
+    Friend WithEvents LabelS_Telefono As System.Windows.Forms.Label
+    Friend WithEvents TextBoxS_CAP As System.Windows.Forms.TextBox
+    Friend WithEvents LabelS_CAP As System.Windows.Forms.Label
+    Friend WithEvents TextBoxS_Prov As System.Windows.Forms.TextBox
+End Class

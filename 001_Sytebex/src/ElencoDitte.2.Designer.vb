@@ -1,0 +1,50 @@
+Partial Class ElencoDitte
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonApri As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelLivello As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxLivello As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridElenco As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonCerca As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuStampe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBoxStatistiche As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripButtonSeleziona As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuStampe_Certificato As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_UltimaVisita As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_DOSP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_CartellaNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_CartellaOld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_ElencoGiudizi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButtonStampaElenco As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuProgrDitta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProgDitta_Sel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProgDitta_Elenco As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProgDitta_SetTrue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProgDitta_SetFalse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButtonExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuUtil As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtil_Progr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtil_Esporta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuUtil_Rimuovi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtil_Ripristina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtil_Allegati As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_Relazione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuStampe_RegEsposti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_RegEsposti_Modelli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_RegEsposti_StampaElenco As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_RegEsposti_StampaRegistro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampe_RegEsposti_StampaRichiestaAnnotazioni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtil_Prestazioni As System.Windows.Forms.ToolStripMenuItem
+End Class

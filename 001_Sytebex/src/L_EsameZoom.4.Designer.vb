@@ -1,0 +1,52 @@
+Partial Class L_EsameZoom
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label2_20 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_20 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_18 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_18 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_17 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_17 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox2_16 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2_15 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_15 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_14 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_14 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2_0 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox2_40 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_30 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_30 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_39 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_29 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_29 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_38 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_28 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_28 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_37 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_27 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_27 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_36 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_26 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_26 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_35 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_25 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_25 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_34 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_24 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_24 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_33 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_23 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_23 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_32 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_22 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_22 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2_31 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2_21 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2_21 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox1_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1_1 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1_5 As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class L_Visita
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label6_3 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup6_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox6_3 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup6_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox6_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup6_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox6_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6_1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox7_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_6 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_4 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_3 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup7_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox7_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7_0 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup8_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox8_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup8_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox8_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_0 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_5 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_4 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup8_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox8_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8_3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox9_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup9_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox9_5 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup9_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox9_4 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup9_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox9_3 As System.Windows.Forms.TextBox
+End Class

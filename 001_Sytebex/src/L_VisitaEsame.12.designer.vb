@@ -1,0 +1,54 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox11_2 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookup11_16 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_16 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_10 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_15 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_15 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_14 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_14 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_9 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_13 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_13 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_12 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_8 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_11 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_11 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_10 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_7 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_9 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_8 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_6 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_6 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookup11_25 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_25 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_15 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_24 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_24 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_23 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_23 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_14 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_22 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_22 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_21 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_21 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_13 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_20 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_20 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_19 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_19 As System.Windows.Forms.TextBox
+End Class

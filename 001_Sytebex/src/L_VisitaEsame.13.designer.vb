@@ -1,0 +1,55 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label11_12 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_18 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_18 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_11 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_17 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_17 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11_3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11_22 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_33 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_33 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_21 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_32 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_32 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_20 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_31 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_31 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_19 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_30 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_30 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_18 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_29 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_29 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_17 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_28 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_28 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup11_27 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_27 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11_16 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup11_26 As System.Windows.Forms.Button
+    Friend WithEvents TextBox11_26 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox13_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup13_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_9 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup13_8 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_8 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup13_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_7 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup13_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_6 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup13_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_5 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup13_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_4 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup13_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_3 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup13_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_2 As System.Windows.Forms.Label
+End Class

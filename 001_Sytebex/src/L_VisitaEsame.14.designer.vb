@@ -1,0 +1,55 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonLookup13_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup13_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox13_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13_0 As System.Windows.Forms.Label
+    Friend WithEvents TextBox14_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox14_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup14_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox14_1 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup14_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox14_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14_0 As System.Windows.Forms.Label
+    Friend WithEvents TextBox14_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14_2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox16_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup16_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox16_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_4 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup16_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox16_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_3 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup16_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox16_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup16_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox16_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup16_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox16_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16_0 As System.Windows.Forms.Label
+    Friend WithEvents TextBox17_0 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17_5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17_4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17_1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox12_0 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookup12_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_0 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_0 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox12_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup12_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_3 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_6 As System.Windows.Forms.TextBox
+End Class

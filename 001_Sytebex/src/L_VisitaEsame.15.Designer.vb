@@ -1,0 +1,55 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonLookup12_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_4 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup12_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox12_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBox12_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup12_12 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_6 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_11 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_11 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup12_10 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_4 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_8 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_8 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox12_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookup12_18 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_18 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_10 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_17 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_17 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonLookup12_16 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_16 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_9 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_15 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_15 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_8 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_14 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_14 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12_7 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup12_13 As System.Windows.Forms.Button
+    Friend WithEvents TextBox12_13 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox12_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox12_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox15_0 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBox15_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox15_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookup15_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox15_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label15_2 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup15_2 As System.Windows.Forms.Button
+End Class

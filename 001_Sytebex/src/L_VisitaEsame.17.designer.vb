@@ -1,0 +1,53 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label22_1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup22_0 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label22_0 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox22_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox22_10 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup22_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_5 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox22_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox22_8 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup22_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_4 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox22_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox22_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup22_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_3 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox22_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox22_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup22_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_2 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox22_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox22_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup22_1 As System.Windows.Forms.Button
+    Friend WithEvents TextBox22_1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox23_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_1 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox23_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_0 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox23_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox23_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_3 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox23_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_2 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label23_6 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_5 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_10 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_11 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_10 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_8 As System.Windows.Forms.Button
+End Class

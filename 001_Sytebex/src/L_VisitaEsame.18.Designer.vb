@@ -1,0 +1,54 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox23_8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_9 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_8 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ButtonLookup23_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_7 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_11 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_12 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox23_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_15 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_13 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox23_12 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label23_13 As System.Windows.Forms.Label
+    Friend WithEvents ButtonLookup23_12 As System.Windows.Forms.Button
+    Friend WithEvents TextBox23_12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23_14 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_2 As System.Windows.Forms.Label
+    Friend WithEvents Label21_1 As System.Windows.Forms.Label
+    Friend WithEvents Label21_0 As System.Windows.Forms.Label
+    Friend WithEvents Label21_14 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_32 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_31 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_30 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_13 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_29 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_28 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_27 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_12 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_26 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_25 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_24 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_11 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_23 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_22 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_21 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_10 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_20 As System.Windows.Forms.CheckBox
+End Class

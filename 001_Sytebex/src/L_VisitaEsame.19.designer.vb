@@ -1,0 +1,55 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox21_19 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_18 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_9 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_17 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_16 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_15 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_8 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_13 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_12 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_7 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_6 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_5 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_4 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox21_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label21_24 As System.Windows.Forms.Label
+    Friend WithEvents Label21_23 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_47 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_46 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_45 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_22 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_44 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_43 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_42 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_21 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_41 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_40 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_39 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_20 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_38 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_37 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_36 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_19 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_35 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_18 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox21_34 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox21_33 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21_17 As System.Windows.Forms.Label
+    Friend WithEvents Label21_16 As System.Windows.Forms.Label
+    Friend WithEvents Label21_15 As System.Windows.Forms.Label
+End Class

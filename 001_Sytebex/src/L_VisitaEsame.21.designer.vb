@@ -1,0 +1,55 @@
+Partial Class L_VisitaEsame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label20_16 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox20_24 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label20_15 As System.Windows.Forms.Label
+    Friend WithEvents TextBox20_5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20_4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label20_24 As System.Windows.Forms.Label
+    Friend WithEvents TextBox20_6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20_9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label20_23 As System.Windows.Forms.Label
+    Friend WithEvents Label18_3 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18_2 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18_1 As System.Windows.Forms.Label
+    Friend WithEvents Label18_0 As System.Windows.Forms.Label
+    Friend WithEvents Label18_4 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox18_11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18_10 As System.Windows.Forms.Label
+    Friend WithEvents TextBox18_8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18_9 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_17 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_15 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_13 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18_8 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_16 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_12 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18_7 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_9 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox18_5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18_6 As System.Windows.Forms.Label
+    Friend WithEvents TextBox18_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18_5 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox18_8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18_4 As System.Windows.Forms.CheckBox
+End Class

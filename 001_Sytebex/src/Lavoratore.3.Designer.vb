@@ -1,0 +1,50 @@
+Partial Class Lavoratore
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonCerca_2 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_2 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_3 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_3 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_3 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_4 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_4 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_4 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TextBoxNome As System.Windows.Forms.TextBox
+    Friend WithEvents LabelNome As System.Windows.Forms.Label
+    Friend WithEvents TabAnamPat As System.Windows.Forms.TabPage
+    Friend WithEvents TabEsami As System.Windows.Forms.TabPage
+    Friend WithEvents TabGiudizi As System.Windows.Forms.TabPage
+    Friend WithEvents TabInfortuni As System.Windows.Forms.TabPage
+    Friend WithEvents TabNote As System.Windows.Forms.TabPage
+    Friend WithEvents TabVaccinazioni As System.Windows.Forms.TabPage
+    Friend WithEvents TabVisite As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridElenco_6 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_6 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_6 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_6 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_6 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonAttivi_6 As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridElenco_7 As System.Windows.Forms.DataGridView
+    Friend WithEvents ButtonApri_7 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAdd_7 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCerca_7 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCerca_7 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButtonTutti_7 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonRimossi_7 As System.Windows.Forms.RadioButton
+End Class
