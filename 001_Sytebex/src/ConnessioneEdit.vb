@@ -137,10 +137,10 @@ Public Class ConnessioneEdit
             ' Maps the combo position to the database type code, counting from 2: index 0 gives
             ' code 2. This holds only while the rows in RiempiCombo are consecutive codes starting
             ' at 2.
-            tmpConnessione.tipo = CType(ComboBoxTipo.SelectedIndex + 2, db.DbType)
+            tmpConnessione.tipo = CType(ComboBoxTipo.SelectedIndex + 2, DataAccess.Database.DbType)
             ' Only SQL Server builds a string. Any other type saves an empty connection string.
             Select Case tmpConnessione.tipo
-                Case db.DbType.SQLServer
+                Case DataAccess.Database.DbType.SQLServer
                     tmpStringaDb = "User ID=" & TextBoxUserID.Text
                     tmpStringaDb &= ";Password = " & TextBoxPassword.Text
                     ' The catalog depends on the mode, so the system and file databases can share

@@ -11,7 +11,7 @@ Partial Public Class DbArchivio
     ''' procedura che esporta i dati relativi all'anagrafica per il programma di valutazione del rischio chimico LEONARDO
     ''' </summary>
     ''' <remarks></remarks>
-    Friend Function EsportaDatiLeo(ByVal fileLeo As LR.db) As Boolean
+    Friend Function EsportaDatiLeo(ByVal fileLeo As DataAccess.Database) As Boolean
         ' Returns True only after a row was written for every worker. The first failed insert or
         ' any exception returns False at once.
         Dim comando As String = ""

@@ -28,7 +28,7 @@ Partial Public Class DbArchivio
         Dim Ql As New System.Data.DataTable
         Dim dr As System.Data.DataRow
         Dim strSQL As String
-        Dim myCursor As LR.cursore
+        Dim myCursor As DataAccess.cursore
         Dim conta As Integer = 0
 
         Try

@@ -94,7 +94,7 @@ Partial Public Class DbArchivio
                         dt.Rows.Add(r)
                     Next
                 Case "ElencoTariffe"
-                    Dim rec As LR.cursore
+                    Dim rec As DataAccess.cursore
                     Dim r As DataRow, sql As String
                     Dim codDitta As Integer, descrDitta As String, anno As String, tipoLav As String
                     Dim descr As String
@@ -163,7 +163,7 @@ Partial Public Class DbArchivio
                     rec.Chiudi()
 
                 Case "ListatCriteriSelezioneSel"
-                    Dim rec As LR.cursore
+                    Dim rec As DataAccess.cursore
                     Dim r As DataRow, sql As String
                     Dim cod As Integer
 
@@ -194,7 +194,7 @@ Partial Public Class DbArchivio
                     rec.Chiudi()
 
                 Case "LogModifiche"
-                    Dim rec As LR.cursore
+                    Dim rec As DataAccess.cursore
                     Dim sql As String, r As DataRow
                     Dim logDitta As FunzioniLoc.Record_Log, listaLog As New List(Of FunzioniLoc.Record_Log)
                     Dim logDittaAll As FunzioniLoc.Record_Log, logDittaGruppi As FunzioniLoc.Record_Log
@@ -1617,7 +1617,7 @@ Partial Public Class DbArchivio
                     dt = _db.GetDataTable(sql)
 
                 Case "ProgrAnno"
-                    Dim rec As LR.cursore, sql As String, r As DataRow
+                    Dim rec As DataAccess.cursore, sql As String, r As DataRow
                     Dim annoFiltro As Integer, annoCorrente, meseCorrente, periodo, ditta As Integer
                     Dim nomeDitta As String
 
@@ -1677,7 +1677,7 @@ Partial Public Class DbArchivio
                 ' The returned rows carry company and group codes only. Names are resolved by the
                 ' caller.
                 Case "ProgrGruppi"
-                    Dim rec As LR.cursore, sql As String, r As DataRow
+                    Dim rec As DataAccess.cursore, sql As String, r As DataRow
                     Dim annoFiltro, meseFiltro As Integer, annoCorrente, meseCorrente, periodo As Integer
 
                     ' Expects filtro in the form year-then-month, such as "201205", which gives

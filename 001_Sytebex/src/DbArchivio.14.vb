@@ -7,7 +7,7 @@ Partial Public Class DbArchivio
    '*****************************************
    Public Function GetGerarchia(ByVal tipoPadre As String, ByVal codPadre As Integer, Optional ByVal flagLavoratori As Boolean = False) As List(Of String())
       Dim result As New List(Of String())
-      Dim rec As LR.cursore
+      Dim rec As DataAccess.cursore
       Dim campi() As String
       Dim fg As Boolean = False
 
@@ -109,7 +109,7 @@ Partial Public Class DbArchivio
    End Function
 
    Public Function CheckLivelli(ByVal codDitta As Integer, ByVal actLivello As Integer, ByVal codPadre As Integer) As String
-      Dim rec As LR.cursore
+      Dim rec As DataAccess.cursore
       Dim padreLivello As Integer
       Dim recLivello As Integer
       Dim sql As String
@@ -275,7 +275,7 @@ Partial Public Class DbArchivio
    End Function
 
    Public Function CheckTariffaDuplicata(ByVal codice As Integer, ByVal anno As Integer, ByVal codDitta As Integer, ByVal prestazione As String, ByVal tipo As String) As Boolean
-      Dim rec As LR.cursore
+      Dim rec As DataAccess.cursore
       Dim sql As String
 
       Try
@@ -309,7 +309,7 @@ Partial Public Class DbArchivio
    End Function
 
    Public Function CheckNomeDittaDuplicato(ByVal codDitta As Integer, ByVal actLivello As Integer, ByVal actNome As String) As Boolean
-      Dim rec As LR.cursore
+      Dim rec As DataAccess.cursore
       Dim sql As String
 
       Try
@@ -365,7 +365,7 @@ Partial Public Class DbArchivio
 
    Friend Function CheckAnamLav_SovrapposizionePeriodi(ByVal recordAnamLav As Record_Lav_AnamLav, Optional ByVal codiceEsclusione As Integer = 0, Optional flagMessaggio As Boolean = False) As Boolean
       Dim sql As String
-      Dim rec As LR.cursore
+      Dim rec As DataAccess.cursore
       Dim codiceAnamLav As Integer = 0
       Dim codiceLav As Integer = 0
       Dim dInizioNuovo As New Date(1900, 1, 1)

@@ -29,7 +29,7 @@ Partial Public Class DbArchivio
     Public Function ImportaArchivioSytebex_2x(ByVal nomeFile As String, ByRef recordNonImportati As Integer) As Boolean
 
         ' cicla principale di apertura dell'archivio
-        Dim conn As New DALDELIO.db
+        Dim conn As New DataAccess.Database
 
         ' numeri dei nuovi record, per modificare i riferimenti
         Dim elencoPazienti As New Dictionary(Of Integer, Integer)
@@ -39,7 +39,7 @@ Partial Public Class DbArchivio
         ' variabili di comodo per l'importazione delle tabelle
         Dim sqlStr As String
 
-        Dim ris As DALDELIO.cursore
+        Dim ris As DataAccess.cursore
 
         ' Despite its name, True means a transaction has been opened on _db, not that an error
         ' occurred. It is set together with the first TransBegin. It decides whether the end of
@@ -143,7 +143,7 @@ Partial Public Class DbArchivio
                 ' Only the first CliCiclo row with the same Codice supplies the production cycle
                 ' text. A null description leaves cicloProd at its Reset value.
                 sqlStr = "SELECT * FROM CliCiclo WHERE Codice = " & codDitta.ToString
-                Dim ris2 As DALDELIO.cursore = conn.Query(sqlStr)
+                Dim ris2 As DataAccess.cursore = conn.Query(sqlStr)
                 If ris2.Eof = False Then
                     If ris2.campi("Descrizio").IsNull = False Then
                         rec_ditta.cicloProd = ris2.campi("Descrizio").Valore.ToString
@@ -663,7 +663,7 @@ Partial Public Class DbArchivio
                         ' because the job role insert just above has already opened the
                         ' transaction.
                         sqlStr = sqlStr & " ORDER BY Progressivo"
-                        Dim ris2 As DALDELIO.cursore = conn.Query(sqlStr)
+                        Dim ris2 As DataAccess.cursore = conn.Query(sqlStr)
 
                         Do Until ris2.Eof
                             Dim recRischio As New Record_Rischi
@@ -966,7 +966,7 @@ Partial Public Class DbArchivio
                     sqlStr = "SELECT Cod_Fiscal, Nome, Sesso, Data_Nasc, Data_Mod"
                     sqlStr = sqlStr & " FROM CliAnagr WHERE Codice = " & codAnagr.ToString
 
-                    Dim ris2 As DALDELIO.cursore
+                    Dim ris2 As DataAccess.cursore
                     ris2 = conn.Query(sqlStr)
 
                     If ris2.Eof = True Then
@@ -1917,7 +1917,7 @@ Partial Public Class DbArchivio
                         ' old CliAnLav code. They are re-inserted under the new work-history code.
                         ' As with job roles, the parent insert has already opened the transaction.
                         sqlStr = sqlStr & " ORDER BY Progressivo"
-                        Dim ris2 As DALDELIO.cursore = conn.Query(sqlStr)
+                        Dim ris2 As DataAccess.cursore = conn.Query(sqlStr)
 
                         Do Until ris2.Eof
                             Dim recRischio As New Record_Rischi
@@ -2313,7 +2313,7 @@ Partial Public Class DbArchivio
 
                         ' riporto i dati dalla tabella degli esami contenente le sezioni zoomate
                         sqlStr = "SELECT * FROM ZoomEsami WHERE CodiceEsame = " & codEsame.ToString
-                        Dim ris2 As DALDELIO.cursore
+                        Dim ris2 As DataAccess.cursore
                         ris2 = conn.Query(sqlStr)
 
                         ' Only the first ZoomEsami row for an exam is copied. Its zoom data is
@@ -3021,7 +3021,7 @@ Partial Public Class DbArchivio
                         ' The visit's exam rows are copied in CodiceEsame order and attached to
                         ' the new visit code.
                         sqlStr = sqlStr & " ORDER BY CodiceEsame"
-                        Dim ris2 As DALDELIO.cursore
+                        Dim ris2 As DataAccess.cursore
                         ris2 = conn.Query(sqlStr)
 
                         Do While ris2.Eof = False
@@ -3212,7 +3212,7 @@ Partial Public Class DbArchivio
                         ' value.
                         sqlStr = "SELECT * FROM DocRighe WHERE Testata = " & rec_stampa.ID.ToString
                         sqlStr = sqlStr & " ORDER BY Riga"
-                        Dim risRighe As DALDELIO.cursore
+                        Dim risRighe As DataAccess.cursore
                         risRighe = conn.Query(sqlStr)
 
                         Do While risRighe.Eof = False

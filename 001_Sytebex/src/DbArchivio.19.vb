@@ -10,7 +10,7 @@ Partial Public Class DbArchivio
     ''' a failed insert or when any exception occurs. flag_omettiNome replaces names and fiscal
     ''' codes, and dataInizio and dataFine bound the history lists.
     ''' </summary>
-    Friend Function EsportaDatiStat(ByVal fileStat As LR.db, ByVal elencoLavoratori As System.Collections.Generic.List(Of Integer), ByVal flag_omettiNome As Boolean, ByVal flag_soloLavAtt As Boolean, ByVal flag_soloUltVisit As Boolean, ByVal dataInizio As Date, ByVal dataFine As Date) As Boolean
+    Friend Function EsportaDatiStat(ByVal fileStat As DataAccess.Database, ByVal elencoLavoratori As System.Collections.Generic.List(Of Integer), ByVal flag_omettiNome As Boolean, ByVal flag_soloLavAtt As Boolean, ByVal flag_soloUltVisit As Boolean, ByVal dataInizio As Date, ByVal dataFine As Date) As Boolean
         Dim descr As String = ""
         Dim numLav As Integer = 0
         Dim countLav, Flag_user, countInsQueryMax As Integer

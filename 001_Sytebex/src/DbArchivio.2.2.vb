@@ -5,7 +5,7 @@ Partial Public Class DbArchivio
     ''' column is Null, the fields keep the values set by Reset(flagDefault).
     ''' </summary>
     Public Function Table_LavInfortuni_Get(codice As Integer, flagDefault As Boolean) As Record_Lav_Infortuni
-        Dim cursore As LR.cursore
+        Dim cursore As DataAccess.cursore
         Dim result As Record_Lav_Infortuni = Nothing
 
         Try

@@ -62,7 +62,7 @@ Partial Public Class DbArchivio
     End Function
 
 
-    Friend Function EsportaDatiProgr(ByVal fileStat As db, ByVal elencoProg As List(Of FunzioniLoc.Record_ProgrammazioneExp)) As Boolean
+    Friend Function EsportaDatiProgr(ByVal fileStat As DataAccess.Database, ByVal elencoProg As List(Of FunzioniLoc.Record_ProgrammazioneExp)) As Boolean
         ' 
         Dim sql As String = ""
         Dim Codice As Integer = 0

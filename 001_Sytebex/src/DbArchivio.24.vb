@@ -261,7 +261,7 @@ Partial Public Class DbArchivio
     ''' </summary>
     Public Function Table_DitteMansioni_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Ditte_Mansioni
         Dim res As Record_Ditte_Mansioni
-        Dim rec As LR.cursore
+        Dim rec As DataAccess.cursore
         Dim commSQL As String
         Dim esame As String = ""
         Dim periodo As Short = 0
@@ -686,7 +686,7 @@ Partial Public Class DbArchivio
     ''' </summary>
     Public Function Table_DitteNote_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Ditte_Note
         Dim res As Record_Ditte_Note
-        Dim rec As LR.cursore
+        Dim rec As DataAccess.cursore
         Dim commSQL As String
 
         res = New Record_Ditte_Note

@@ -13,7 +13,7 @@ Partial Public Class DbArchivio
         Dim actRecordMem As Record_Ditte_Sopralluoghi = Nothing
 
         Dim cmdSQL As String
-        Dim dbLocRec As LR.cursore = Nothing
+        Dim dbLocRec As DataAccess.cursore = Nothing
         Dim item As Integer
 
         Try
@@ -229,7 +229,7 @@ Partial Public Class DbArchivio
         Dim actRecordMem As Record_Lav = Nothing
 
         Dim cmdSQL As String
-        Dim dbLocRec As LR.cursore = Nothing
+        Dim dbLocRec As DataAccess.cursore = Nothing
         Dim item As Integer
         Dim semafori As String = StrDup(100, "0")
         Dim semForigo As String = ""

@@ -5,7 +5,7 @@ Partial Public Class DbArchivio
     '
     Public Function Table_LavAccertRichiesti_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_AccertRichiesti
         Try
-            Dim cursore As LR.cursore
+            Dim cursore As DataAccess.cursore
             Dim actRecord As Record_Lav_AccertRichiesti = New Record_Lav_AccertRichiesti
 
             ' Columns that are Null in the row keep the value set by Reset, and so does the whole
@@ -138,7 +138,7 @@ Partial Public Class DbArchivio
     '
     Public Function Table_LavAllegati_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_Allegati
         Try
-            Dim cursore As LR.cursore
+            Dim cursore As DataAccess.cursore
             Dim actRecord As Record_Lav_Allegati = New Record_Lav_Allegati
 
             actRecord.Reset(flagDefault)
@@ -258,7 +258,7 @@ Partial Public Class DbArchivio
     '
     Public Function Table_LavAnagrafica_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_Anagrafica
         Try
-            Dim cursore As LR.cursore
+            Dim cursore As DataAccess.cursore
             Dim actRecord As Record_Lav_Anagrafica = New Record_Lav_Anagrafica
 
             actRecord.Reset(flagDefault)

@@ -7,7 +7,7 @@ Partial Public Class DbArchivio
   ''' errors are reported through ExceptionMessage.
   ''' </summary>
   Public Function Table_LavAnamFam_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_AnamFam
-    Dim dbc As LR.cursore
+    Dim dbc As DataAccess.cursore
     Dim myRecord As New Record_Lav_AnamFam
     Dim sqlstr As String
 
@@ -314,7 +314,7 @@ Partial Public Class DbArchivio
   ''' throws; errors are reported through ExceptionMessage.
   ''' </summary>
   Public Function Table_LavAnamFis_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_AnamFis
-    Dim dbc As LR.cursore
+    Dim dbc As DataAccess.cursore
     Dim myRecord As New Record_Lav_AnamFis
     Dim sqlstr As String
 

@@ -12,7 +12,7 @@ Partial Public Class DbArchivio
         Dim result As New Record_Lav_AnamLav
 
         Dim Pos1 As Integer = -1
-        Dim Cursore As LR.cursore
+        Dim Cursore As DataAccess.cursore
         Dim Str As String
         Dim PatoNomalgia As String = ""
         Dim PerioNomalgia As Short = 0
@@ -451,7 +451,7 @@ Partial Public Class DbArchivio
     Public Function Table_LavAnamPatRem_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_AnamPatRem
 
         Dim result As New Record_Lav_AnamPatRem
-        Dim Cursore As LR.cursore
+        Dim Cursore As DataAccess.cursore
         Dim Str As String
 
         Try
@@ -711,7 +711,7 @@ Partial Public Class DbArchivio
     Public Function Table_LavDiarioAssist_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_DiarioAssist
 
         Dim result As New Record_Lav_DiarioAssist
-        Dim Cursore As LR.cursore
+        Dim Cursore As DataAccess.cursore
         Dim Str As String
 
         Try

@@ -13,7 +13,7 @@ Partial Public Class DbArchivio
     ''' record comes back as Reset(flagDefault) left it.
     ''' </summary>
     Public Function Table_LavEsami_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_Esami
-        Dim actCursor As LR.Cursore
+        Dim actCursor As DataAccess.cursore
         Dim actRecord As New Record_Lav_Esami
 
         Try
@@ -226,7 +226,7 @@ Partial Public Class DbArchivio
     ''' is used.
     ''' </summary>
     Private Function Table_ZoomEsami_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_Esami_Zoom
-        Dim actCursor As LR.Cursore
+        Dim actCursor As DataAccess.cursore
         Dim actRecord As New Record_Lav_Esami_Zoom
 
         Try
@@ -331,7 +331,7 @@ Partial Public Class DbArchivio
     ''' always come back as 100 single-character entries.
     ''' </summary>
     Public Function Table_LavGiudizi_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Lav_Giudizi
-        Dim actCursor As LR.Cursore
+        Dim actCursor As DataAccess.cursore
         Dim actRecord As New Record_Lav_Giudizi
         Dim sqlQry As String
         Dim lunghCamp As String

@@ -5,7 +5,7 @@ Partial Public Class DbArchivio
     ''' Reset(flagDefault) values.
     ''' </summary>
     Public Function Table_LavNote_Get(codice As Integer, flagDefault As Boolean) As Record_Lav_Note
-        Dim cursore As LR.cursore
+        Dim cursore As DataAccess.cursore
         Dim result As Record_Lav_Note = Nothing
 
         Try

@@ -5,7 +5,7 @@ Partial Public Class DbArchivio
 #Region "Base"
 
 
-    Public Sub ApriDb(ByVal tipoDb As LR.db.DbType, ByVal indiceConn As Integer, ByVal indiceArchivio As Integer, ByVal nome As String, Optional ByVal flagCambiaParametri As Boolean = False)
+    Public Sub ApriDb(ByVal tipoDb As DataAccess.Database.DbType, ByVal indiceConn As Integer, ByVal indiceArchivio As Integer, ByVal nome As String, Optional ByVal flagCambiaParametri As Boolean = False)
         Dim msg As String = ""
         Dim record As Record_Archivi = Nothing
         Dim flagAggiornato As Boolean = False
@@ -22,7 +22,7 @@ Partial Public Class DbArchivio
         Try
 
             Select Case tipoDb
-                Case LR.db.DbType.Access
+                Case DataAccess.Database.DbType.MsAccess
                     fileList = FunzioniLoc.SysFilePwd
                     ' Tries each system password in turn and stops at the first that opens the
                     ' file. If none works, or the list is empty, _dbAperto stays False and nothing
@@ -87,7 +87,7 @@ Partial Public Class DbArchivio
                     Me.ChiudiDB(True)
                     Return
                 End If
-                If tipoDb = LR.db.DbType.Access Then
+                If tipoDb = DataAccess.Database.DbType.MsAccess Then
                     nomeDescr = nome
                 Else
                     nomeDescr = record.nome
@@ -194,8 +194,8 @@ Partial Public Class DbArchivio
                     Me._password = ""
                     Me._pwdOwner = ""
                     Me._db = Nothing
-                    ' A fresh LR.db is created so the next ApriDb has an object to open with.
-                    Me._db = New LR.db
+                    ' A fresh DataAccess.Database is created so the next ApriDb has an object to open with.
+                    Me._db = New DataAccess.Database
                 End If
             End If
         Catch ex As Exception
@@ -214,7 +214,7 @@ Partial Public Class DbArchivio
             Return Me._nomeArchivio
         End Get
     End Property
-    Public ReadOnly Property TipoArchivio As LR.db.DbType
+    Public ReadOnly Property TipoArchivio As DataAccess.Database.DbType
         Get
             Return Me._tipoArchivio
         End Get
@@ -234,7 +234,7 @@ Partial Public Class DbArchivio
             Dim res As String
             Dim pos As Integer
             Try
-                If Me._tipoArchivio = LR.db.DbType.Access Then
+                If Me._tipoArchivio = DataAccess.Database.DbType.MsAccess Then
                     pos = Me._nomeArchivio.LastIndexOf("\")
                     If pos > 0 Then
                         ' Drops the folder and the last four characters (a dot and three-letter

@@ -200,7 +200,7 @@ Partial Public Class DbArchivio
         Dim elenco As New List(Of Record_Rischi)
         Dim risc As Record_Rischi
         Dim i As Integer
-        Dim myC As LR.cursore
+        Dim myC As DataAccess.cursore
         Dim sSQL As String
 
         Try
@@ -312,7 +312,7 @@ Partial Public Class DbArchivio
     ''' </summary>
     Private Function Table_VisiteEsami_Get(visita As Integer, codEsame As Integer, flagDefault As Boolean) As Record_Lav_Visite_Esami
         Dim myRecord As New Record_Lav_Visite_Esami
-        Dim myC As LR.cursore
+        Dim myC As DataAccess.cursore
         Dim sSql As String
         Dim i As Integer
         Dim valoreString As String
@@ -440,7 +440,7 @@ Partial Public Class DbArchivio
     Friend Function Table_Stampa_Get(codice As Integer, flagDefault As Boolean) As FunzioniLoc.Record_Stampa_Tes
         Dim myRecord As New FunzioniLoc.Record_Stampa_Tes
         Dim rigaRecord As New FunzioniLoc.Record_Stampa_Det
-        Dim myC As LR.cursore
+        Dim myC As DataAccess.cursore
         Dim sSql As String
         Dim flagTrovatoTes As Boolean = False
 

@@ -156,7 +156,7 @@ Partial Public Class DbArchivio
     ''' unrecognised tipo shows nothing.
     ''' </summary>
     Public Sub ShowControlloInfo(ByVal tipo As String, ByVal codice As Integer)
-        Dim curs As LR.cursore
+        Dim curs As DataAccess.cursore
         Dim chiamante As String
         Dim dataModifica As Date = #1/1/1900#
         Dim flagLogin As String = ""

@@ -5,7 +5,7 @@ Partial Public Class DbArchivio
     ''' the Reset(flagDefault) values.
     ''' </summary>
     Public Function Table_LavVaccinazioni_Get(codice As Integer, flagDefault As Boolean) As Record_Lav_Vaccinazioni
-        Dim cursore As LR.cursore
+        Dim cursore As DataAccess.cursore
         Dim result As Record_Lav_Vaccinazioni = Nothing
 
         Try

@@ -11,7 +11,7 @@ Partial Public Class DbArchivio
     ''' True when every step succeeded or none was needed, otherwise False.
     ''' </summary>
     Private Function AggiornaArchivio() As Boolean
-        Dim cur As LR.cursore
+        Dim cur As DataAccess.cursore
         Dim strSql As String
         Dim codice As Integer, recFile As Integer
         Dim valore As Object
@@ -298,7 +298,7 @@ Partial Public Class DbArchivio
                 ' only below -1, so a -1 result from a DDL statement there counts as success. The
                 ' same split repeats in every schema step below.
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Lav"
                         strSql &= " ALTER COLUMN Nome Text(50)"
                         If _db.EseguiComando(strSql) < 0 Then
@@ -312,7 +312,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Lav"
                         strSql &= " ALTER COLUMN Nome nvarchar(50)"
                         If _db.EseguiComando(strSql) < -1 Then
@@ -346,7 +346,7 @@ Partial Public Class DbArchivio
                 ' 111 step instead, whose Access branch is empty. Removing either step leaves one
                 ' engine without the table.
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "CREATE TABLE a_Allegati_Link"
                         strSql &= " (Archivio Double NOT NULL,"
                         strSql &= " Codice Double NOT NULL,"
@@ -368,7 +368,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Lav_Infortuni"
                         strSql &= " ADD [Segnalato] [nvarchar](1) NULL,"
                         strSql &= " [CodiceMP] [nvarchar](20) NULL"
@@ -430,7 +430,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Lav"
                         strSql &= " ADD COLUMN Semafori Text(100),"
                         strSql &= " SemaforoDesc_1 Text(25),"
@@ -458,7 +458,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Lav"
                         strSql &= " ADD [Semafori] [nvarchar](100) NULL,"
                         strSql &= " [SemaforoDesc_1] [nvarchar](25) NULL,"
@@ -566,8 +566,8 @@ Partial Public Class DbArchivio
 
                 ' Nothing to do on Access, where a_Allegati_Link was created in the 108 step.
                 Select Case _tipoArchivio
-                    Case TipoDB.access
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.MsAccess
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "CREATE TABLE [a_Allegati_Link]("
                         strSql &= " [Archivio] [float] NOT NULL,"
                         strSql &= " [Codice] [float] NOT NULL,"
@@ -615,7 +615,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ADD CodClass Text(3)"
                         If _db.EseguiComando(strSql) < 0 Then
@@ -623,7 +623,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ADD [CodClass] [nvarchar](3) NULL"
                         If _db.EseguiComando(strSql) < -1 Then
@@ -649,7 +649,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ADD S_Email Text(30),"
                         strSql &= " UL_Email Text(30)"
@@ -658,7 +658,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ADD [S_Email] [nvarchar](30) NULL,"
                         strSql &= " [UL_Email] [nvarchar](30) NULL"
@@ -702,7 +702,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Rischi"
                         strSql &= " ADD Posturale Text(1),"
                         strSql &= " Mutageno Text(1),"
@@ -712,7 +712,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Rischi"
                         strSql &= " ADD [Posturale] [nvarchar](1) NULL,"
                         strSql &= " [Mutageno] [nvarchar](1) NULL,"
@@ -740,7 +740,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ALTER COLUMN UL_ASL Text(25)"
                         If _db.EseguiComando(strSql) < 0 Then
@@ -748,7 +748,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Ditte"
                         strSql &= " ALTER COLUMN UL_ASL nvarchar(25)"
                         If _db.EseguiComando(strSql) < -1 Then
@@ -775,7 +775,7 @@ Partial Public Class DbArchivio
 
                 ' altri sintomi VECCHIO va in anamnesi RACCORDO
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Lav_Visite"
                         strSql &= " ADD Ipertensione Text(1),"
                         strSql &= " TerapiaIpertensione Text(1),"
@@ -814,7 +814,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Lav_Visite"
                         strSql &= " ADD [Ipertensione] [nvarchar](1) NULL,"
                         strSql &= " [TerapiaIpertensione] [nvarchar](1) NULL,"
@@ -908,7 +908,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         ' tabella diario assistenza
                         strSql = "CREATE TABLE a_Lav_DiarioAssist"
                         strSql &= " (Archivio Double NOT NULL,"
@@ -926,7 +926,7 @@ Partial Public Class DbArchivio
                             Return False
                         End If
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "CREATE TABLE [a_Lav_DiarioAssist]("
                         strSql &= " [Archivio] [float] NOT NULL,"
                         strSql &= " [Codice] [float] NOT NULL,"
@@ -962,7 +962,7 @@ Partial Public Class DbArchivio
                 End If
 
                 Select Case _tipoArchivio
-                    Case TipoDB.access
+                    Case DataAccess.Database.DbType.MsAccess
                         strSql = "ALTER TABLE a_Lav_AnamLav"
                         strSql &= " ADD Postazione Text(200),"
                         strSql &= " Responsabile Text(200),"
@@ -973,7 +973,7 @@ Partial Public Class DbArchivio
                         End If
 
 
-                    Case TipoDB.sqlServer
+                    Case DataAccess.Database.DbType.SqlServer
                         strSql = "ALTER TABLE a_Lav_AnamLav"
                         strSql &= " ADD [Postazione] [nvarchar](200) NULL,"
                         strSql &= " [Responsabile] [nvarchar](200) NULL,"

@@ -21,7 +21,7 @@ Partial Public Class DbArchivio
 
     Dim query As String
     Dim valore As Object
-    Dim cursor As LR.cursore
+    Dim cursor As DataAccess.cursore
     Dim livello As Integer
     Dim codPadre As Integer
 

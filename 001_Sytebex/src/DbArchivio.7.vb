@@ -14,7 +14,7 @@ Partial Public Class DbArchivio
                 codMaxLav = GetAttributo("L_maxLav", codiceLav, data, #1/1/1900#, "", 0)
             End If
             If codMaxLav > 0 Then
-                Dim cursor As LR.cursore
+                Dim cursor As DataAccess.cursore
                 Dim sql As String
 
                 sql = "SELECT Ditta, DittaDescr, Mansione FROM a_Lav_AnamLav"

@@ -15,7 +15,7 @@ Partial Public Class DbArchivio
     ''' the user cancels the progress bar.
     ''' </summary>
     Public Function GetElencoCodici(ByVal tipo As String, ByVal elencoCodici As List(Of Integer), Optional ByVal dataMax As Date = #1/1/1900#, Optional ByVal dataMin As Date = #1/1/1900#, Optional ByVal param1 As String = "", Optional ByVal flagOrderByName As Boolean = False) As List(Of Integer)
-        Dim cursore As LR.cursore
+        Dim cursore As DataAccess.cursore
         Dim elenco As New List(Of Integer)
         Dim flagRestart As Boolean = False
         Try

@@ -25,7 +25,7 @@ Partial Public Class DbArchivio
                     ' Deactivated child companies are left out.
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -83,7 +83,7 @@ Partial Public Class DbArchivio
                     sql &= " AND Gruppo = " & codice.ToString
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Nome"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -108,7 +108,7 @@ Partial Public Class DbArchivio
                     ' The per-type filter below depends on this sort order to pick the latest
                     ' exam, so changing it changes which exam is kept for each type.
                     sql &= " ORDER BY Data DESC, Tipo, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim tipoEsCorrente As String = rec.Campi("Tipo").Valore.ToString
                         ' Only the first row seen for each Tipo is kept. The query sorts by Data
@@ -138,7 +138,7 @@ Partial Public Class DbArchivio
                     End If
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -164,7 +164,7 @@ Partial Public Class DbArchivio
                     Else
                         sql &= " ORDER BY Data DESC, Codice DESC"
                     End If
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -188,7 +188,7 @@ Partial Public Class DbArchivio
                     End If
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Inizio DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -220,7 +220,7 @@ Partial Public Class DbArchivio
                     sql &= " AND Tipo = 'L'"
                     sql &= " AND Cancerogeno = 'S')"
                     sql &= " ORDER BY Inizio DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -246,7 +246,7 @@ Partial Public Class DbArchivio
                     If param1 = "InAtto" Then sql &= " AND InAtto = 'S'"
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -260,7 +260,7 @@ Partial Public Class DbArchivio
                     sql &= " AND Lavoratore = " & codice.ToString
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -280,7 +280,7 @@ Partial Public Class DbArchivio
                     End If
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -302,7 +302,7 @@ Partial Public Class DbArchivio
                     End If
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Scadenza DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -341,7 +341,7 @@ Partial Public Class DbArchivio
                     sql &= " OR (Data_5 <= " & _db.ScriviData(dataFin) & " AND Data_5 >= " & _db.ScriviData(dataInz) & "))"
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -363,7 +363,7 @@ Partial Public Class DbArchivio
                     ' Visits come back oldest first, the reverse of the other dated lists in this
                     ' method.
                     sql &= " ORDER BY Data, Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -392,7 +392,7 @@ Partial Public Class DbArchivio
                         sql &= " AND Fine Is Null"
                         sql &= " AND Attivo = 'S'"
                         sql &= " ORDER BY Codice"
-                        Dim rec As LR.cursore = _db.Query(sql)
+                        Dim rec As DataAccess.cursore = _db.Query(sql)
                         Do Until rec.Eof
                             Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                             lista.Add(chiaveCorrente)
@@ -414,7 +414,7 @@ Partial Public Class DbArchivio
                     sql &= " AND Fine Is Null"
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -433,7 +433,7 @@ Partial Public Class DbArchivio
                     sql &= " AND Mansione = '" & TogliApici(param1) & "'"
                     sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -449,7 +449,7 @@ Partial Public Class DbArchivio
                     ' ones.
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -465,7 +465,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Ditta = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -479,7 +479,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Ditta = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -493,7 +493,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Ditta = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -507,7 +507,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Ditta = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -521,7 +521,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Ditta = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -534,7 +534,7 @@ Partial Public Class DbArchivio
                     sql &= " WHERE Archivio = " & _indiceArchivio.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -550,7 +550,7 @@ Partial Public Class DbArchivio
                     ' The ElencoRec_ cases ignore dataMax and dataMin, and only the "att" value of
                     ' param1 has any effect.
                     sql &= " ORDER BY Scadenza DESC, Tipo, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -564,7 +564,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Descrizione, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -580,7 +580,7 @@ Partial Public Class DbArchivio
                     ' The most recently modified record comes first, with the higher code first on
                     ' equal dates.
                     sql &= " ORDER BY LastMod_Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -594,7 +594,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY LastMod_Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -608,7 +608,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY LastMod_Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -622,7 +622,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Inizio DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -636,7 +636,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Patologia, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -650,7 +650,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -664,7 +664,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data, Codice"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -678,7 +678,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Tipo, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -692,7 +692,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -706,7 +706,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Tipo, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -720,7 +720,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY LastMod_Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -736,7 +736,7 @@ Partial Public Class DbArchivio
                     ' Only the first dose date drives this order; later doses do not affect the
                     ' position of a record.
                     sql &= " ORDER BY Data_1 DESC, Tipo, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -750,7 +750,7 @@ Partial Public Class DbArchivio
                     If codice > 0 Then sql &= " AND Lavoratore = " & codice.ToString
                     If param1 = "att" Then sql &= " AND Attivo = 'S'"
                     sql &= " ORDER BY Data DESC, Codice DESC"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("Codice").Valore)
                         lista.Add(chiaveCorrente)
@@ -764,7 +764,7 @@ Partial Public Class DbArchivio
                     sql = "SELECT ID FROM a_StampaTes"
                     sql &= " WHERE Archivio = " & _indiceArchivio.ToString
                     sql &= " ORDER BY ID"
-                    Dim rec As LR.cursore = _db.Query(sql)
+                    Dim rec As DataAccess.cursore = _db.Query(sql)
                     Do Until rec.Eof
                         Dim chiaveCorrente As Integer = CInt(rec.Campi("ID").Valore)
                         lista.Add(chiaveCorrente)

@@ -1,5 +1,5 @@
 Partial Public Class DbArchivio
-    Private _db As New LR.db
+    Private _db As New DataAccess.Database
     Private _dbAperto As Boolean = False
     Private _indiceConnessione As Integer = 0
     ''' <summary>
@@ -8,7 +8,7 @@ Partial Public Class DbArchivio
     ''' </summary>
     Private _indiceArchivio As Integer = 0
     Private _nomeArchivio As String = ""
-    Private _tipoArchivio As LR.db.DbType = 0
+    Private _tipoArchivio As DataAccess.Database.DbType = 0
     Private _versione As Int16
     Private _password As String = ""
     Private _pwdOwner As String = ""
@@ -24,7 +24,7 @@ Partial Public Class DbArchivio
     ''' <param name="stringaConn"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Friend Function GetElencoArchivi(ByVal tipoDb As LR.db.DbType, _
+    Friend Function GetElencoArchivi(ByVal tipoDb As DataAccess.Database.DbType, _
                                      ByVal stringaConn As String) As DataTable
         Dim table As New DataTable
         Dim errMsg As String = ""
@@ -82,7 +82,7 @@ fine:
     ''' <param name="nomeArchivio"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Friend Function NuovoArchivio(ByVal tipoDb As LR.db.DbType, _
+    Friend Function NuovoArchivio(ByVal tipoDb As DataAccess.Database.DbType, _
                                   ByVal stringaConn As String, _
                                   ByVal nomeArchivio As String) As Integer
         Dim flgTransaz As Boolean = False
@@ -93,7 +93,7 @@ fine:
         Dim listaFile As New List(Of Record_File)
         Dim indiceArchivio As Integer = 0
         Dim errMsg As String = ""
-        Dim rs As LR.cursore
+        Dim rs As DataAccess.cursore
         Dim sql As String
         Dim i As Integer
 
@@ -177,7 +177,7 @@ fine:
     ''' Viene controllato che non ci sia una password associata all'archivio e in tal caso 
     ''' la cancellazione non viene eseguita
     ''' </remarks>
-    Friend Function EliminaDb(ByVal tipoDb As LR.db.DbType, _
+    Friend Function EliminaDb(ByVal tipoDb As DataAccess.Database.DbType, _
                               ByVal indiceConn As Integer, _
                               ByVal indiceArchivio As Integer) As Integer
         Dim connessione As New FunzioniLoc.Connessione
@@ -190,11 +190,6 @@ fine:
         Dim rec As New Record_Archivi
 
         Try
-            ' Databases of type jetOLEDB or sqlNative are refused with -1 before any connection is
-            ' read or opened.
-            If tipoDb = LR.db.DbType.jetOLEDB Or tipoDb = LR.db.DbType.sqlNative Then
-                Return -1
-            End If
 
             connessione = FunzioniLoc.systemDB.Table_Connessione_Get(indiceConn)
             ' A connection is opened only when its codice is positive.

@@ -113,7 +113,7 @@ Module FunzioniLoc
         End Sub
         Public codice As Integer
         Public nome As String
-        Public tipo As LR.db.DbType
+        Public tipo As DataAccess.Database.DbType
         Public stringa As String
     End Structure
 
@@ -146,7 +146,7 @@ Module FunzioniLoc
     End Function
 
     '''<summary>Apre una finestra per la selezione del file/db da aprire</summary>
-    Friend Function ApriArchivio(actArchivio As DbArchivio, tipoDb As LR.db.DbType, indiceConn As Integer, indiceArchivio As Integer, nome As String, Optional flagCambiaParametri As Boolean = False) As Integer
+    Friend Function ApriArchivio(actArchivio As DbArchivio, tipoDb As DataAccess.Database.DbType, indiceConn As Integer, indiceArchivio As Integer, nome As String, Optional flagCambiaParametri As Boolean = False) As Integer
 
         ' Returns 1 when the archive opens and 0 when it does not. Returns -1 when actArchivio was
         ' already connected or an error occurs.
@@ -158,7 +158,7 @@ Module FunzioniLoc
             If actArchivio.IsConnesso Then Return -1
 
             ' Apri archivio fisico
-            If tipoDb = LR.db.DbType.Access Then
+            If tipoDb = DataAccess.Database.DbType.MsAccess Then
                 ' Access archives are identified by nome alone, so both indices are passed as 0.
                 actArchivio.ApriDb(tipoDb, 0, 0, nome, flagCambiaParametri)
             Else
@@ -215,7 +215,7 @@ Module FunzioniLoc
             elencoConnessioni.ShowDialog()
             ' A form shown with ShowDialog is not disposed when it closes, so every exit path
             ' disposes it explicitly.
-            If elencoConnessioni.connessioneScelta.tipo = LR.db.DbType.NonSpecificato Then elencoConnessioni.Dispose() : Return 0
+            If elencoConnessioni.connessioneScelta.tipo = DataAccess.Database.DbType.NoDb Then elencoConnessioni.Dispose() : Return 0
 
             ' Chiedo il nome del database
             nome = InputBox(systemDB.VociLingua(5649, "Nome del nuovo archivio"), systemDB.VociLingua(5650, "Nuovo archivio"))
@@ -244,7 +244,7 @@ Module FunzioniLoc
     End Function
 
     '''<summary>Elimina un database</summary>
-    Friend Function EliminaDB(tipoDb As LR.db.DbType, indiceConn As Integer, indiceArchivio As Integer) As Integer
+    Friend Function EliminaDB(tipoDb As DataAccess.Database.DbType, indiceConn As Integer, indiceArchivio As Integer) As Integer
 
         ' Works on a fresh DbArchivio, independent of archivioDB. Returns the EliminaDb result, or
         ' -1 on error.
@@ -392,7 +392,7 @@ Module FunzioniLoc
     'Apre le connessioni ai db di Access corretto.
     'Restituisce la versione del file se ok, 0 se versione non letta e -1 se err
     'Input: la connessione e il file
-    Friend Function ApriFileAccess(dbFile As LR.db, nomeFile As String, Optional tipo As String = "") As Short
+    Friend Function ApriFileAccess(dbFile As DataAccess.Database, nomeFile As String, Optional tipo As String = "") As Short
 
         ' Opens an Access file with the connection data chosen by tipo and returns its format
         ' version. It returns -1 if the tipo is unknown, the file does not open, or an error
@@ -425,7 +425,7 @@ Module FunzioniLoc
                 stringaConn = "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" + nomeFile
                 stringaConn += ";Jet OLEDB:System database=Workgroup.mdb"
                 stringaConn += ";Jet OLEDB:Database Locking Mode=1"
-                dbFile.Apri(LR.db.DbType.Access, stringaConn)
+                dbFile.Apri(DataAccess.Database.DbType.MsAccess, stringaConn)
             Else
                 ' Prova a aprire il db di access aprendo le connessioni
                 For indiceConn As Integer = 0 To elencoPwd.Count - 1
@@ -438,7 +438,7 @@ Module FunzioniLoc
                     stringaConn += ";Jet OLEDB:System database=Workgroup.mdb"
                     stringaConn += ";Jet OLEDB:Database Password=" + Encrypt(pwd, "+")
                     stringaConn += ";Jet OLEDB:Database Locking Mode=1"
-                    If dbFile.Apri(LR.db.DbType.Access, stringaConn) Then
+                    If dbFile.Apri(DataAccess.Database.DbType.MsAccess, stringaConn) Then
                         Exit For
                     End If
                 Next
@@ -545,7 +545,7 @@ Module FunzioniLoc
     ''' </summary>
     Friend Function VersioneArchivioWsx(nomeFile As String) As Short
 
-        Dim dbFile2 As New LR.db
+        Dim dbFile2 As New DataAccess.Database
         Dim testoQuery As String
         Dim queryResult As Object
         Dim versione As Short = 0
@@ -562,7 +562,7 @@ Module FunzioniLoc
                 stringaConn += ";Jet OLEDB:System database=Workgroup.mdb;Jet OLEDB:Database Password="
                 stringaConn += Encrypt(pwd, "+")
                 stringaConn += ";Jet OLEDB:Database Locking Mode=1"
-                If dbFile2.Apri(LR.db.DbType.Access, stringaConn) Then
+                If dbFile2.Apri(DataAccess.Database.DbType.MsAccess, stringaConn) Then
                     Exit For
                 End If
             Next pwd
@@ -595,10 +595,10 @@ Module FunzioniLoc
     ''' record. Returns -1 when no record with codice above 0 exists, the connection fails, or an
     ''' error occurs. Returns 0 when the row is missing or Null.
     ''' </summary>
-    Friend Function VersioneArchivioDB(tipoDb As LR.db.DbType, indiceConn As Integer) As Short
+    Friend Function VersioneArchivioDB(tipoDb As DataAccess.Database.DbType, indiceConn As Integer) As Short
 
         Dim dataDB As New Connessione
-        Dim dbFile As New LR.db
+        Dim dbFile As New DataAccess.Database
         Dim testoQuery As String
         Dim queryResult As Object
         Dim nomeDB As String = ""
@@ -2163,7 +2163,7 @@ Module FunzioniLoc
                         ' matters only if a file of that name appears after the dialog.
                         My.Computer.FileSystem.CopyFile(nomeTemplato, nomeArchivioNew, True)
                         'Apre l'archivio
-                        If ApriArchivio(esportaDB, LR.db.DbType.Access, 0, 0, nomeArchivioNew, False) <= 0 Then esci = False
+                        If ApriArchivio(esportaDB, DataAccess.Database.DbType.MsAccess, 0, 0, nomeArchivioNew, False) <= 0 Then esci = False
                     End If
 
 
@@ -2262,7 +2262,7 @@ Module FunzioniLoc
 
         ' Returns True only when EsportaDatiStat succeeds. The new file is kept on success and
         ' deleted on failure or when the options dialog is cancelled.
-        Dim nuovaConn As New LR.db
+        Dim nuovaConn As New DataAccess.Database
         Dim ok As Boolean = False
         Dim totRecord As Integer
         Dim tipoProt As Boolean = True
@@ -2365,7 +2365,7 @@ Module FunzioniLoc
         ' Follows the same flow as EsportazioneStat, with the Prt_PRG.wsx template and
         ' PRG_ExpVersion but without an options dialog. Returns True only when EsportaDatiProgr
         ' succeeds, and deletes the file only on failure.
-        Dim nuovaConn As New LR.db
+        Dim nuovaConn As New DataAccess.Database
         Dim ok As Boolean = False
         Dim totRecord As Integer
         Dim nuovoStat As Boolean = True
@@ -2675,8 +2675,8 @@ Module FunzioniLoc
         ' Returns 1 on success, 0 when the user cancels or the file is refused, and -1 on error.
         ' Both lists are cleared first and again on error, so a failed read never leaves partial
         ' data in them.
-        Dim dbTemp As New LR.db
-        Dim rst As LR.cursore
+        Dim dbTemp As New DataAccess.Database
+        Dim rst As DataAccess.cursore
         Dim dbOpen As Boolean = False
         Dim sqlStr As String
         Dim nomeArchivio As String = ""
@@ -2813,7 +2813,7 @@ Module FunzioniLoc
         ' Returns 1 on success, 0 when cancelled or when the file cannot be opened, and -1 when an
         ' insert fails or an error occurs. Once the file is open, any failure deletes it in the
         ' Finally, so a partial wpr is not left behind.
-        Dim dbTemp As New LR.db
+        Dim dbTemp As New DataAccess.Database
         Dim dbOpen As Boolean = False
         Dim sqlStr As String
         Dim nomeArchivioNew As String = ""

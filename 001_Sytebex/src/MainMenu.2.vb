@@ -15,7 +15,7 @@ Partial Public Class MainMenu
         Try
             ' Access archives run this deletion without transactions, so a failure cannot be
             ' rolled back; the user must confirm a backup first.
-            If archivioDB.TipoArchivio = LR.db.DbType.ACCESS Then
+            If archivioDB.TipoArchivio = DataAccess.Database.DbType.MsAccess Then
                 msg = systemDB.VociLingua(9999, "ATTENZIONE")
                 msg = msg & vbCrLf & systemDB.VociLingua(9999, "Per i DB Access sono disattivate le transazioni.")
                 msg = msg & vbCrLf & systemDB.VociLingua(9999, "Hai fatto una copia di backup dell'archivio?")
@@ -55,7 +55,7 @@ Partial Public Class MainMenu
 
                 ' Same backup check as for removed records, because orphan deletion on Access also
                 ' runs without transactions.
-                If archivioDB.TipoArchivio = LR.db.DbType.ACCESS Then
+                If archivioDB.TipoArchivio = DataAccess.Database.DbType.MsAccess Then
                     msg = systemDB.VociLingua(9999, "ATTENZIONE")
                     msg = msg & vbCrLf & systemDB.VociLingua(9999, "Per i DB Access sono disattivate le transazioni.")
                     msg = msg & vbCrLf & systemDB.VociLingua(9999, "Hai fatto una copia di backup dell'archivio?")
@@ -88,7 +88,7 @@ Partial Public Class MainMenu
 
     End Sub
     Private Sub mnuManut_ImportaExcel_Click(sender As System.Object, e As System.EventArgs)
-        Dim tipoDB As LR.db.DbType
+        Dim tipoDB As DataAccess.Database.DbType
         Dim indxConn As Integer
         Dim indxDB As Integer
         Dim tmp As Integer
@@ -130,7 +130,7 @@ Partial Public Class MainMenu
                             ' The template Prt.wsx is copied from the program folder with
                             ' overwrite on, so an existing file under the chosen name is replaced.
                             My.Computer.FileSystem.CopyFile(fDati, fileDB, True)
-                            If ApriArchivioDati(LR.db.DbType.ACCESS, 0, 0, fileDB) <= 0 Then
+                            If ApriArchivioDati(DataAccess.Database.DbType.MsAccess, 0, 0, fileDB) <= 0 Then
                                 actDBOk = False
                             End If
                         End If
@@ -187,7 +187,7 @@ Partial Public Class MainMenu
 
     End Sub
     Private Sub mnuManut_EsportaLeonardo_Click(sender As System.Object, e As System.EventArgs)
-        Dim actDb As New LR.db
+        Dim actDb As New DataAccess.Database
         Dim actDbOk As Boolean = True
         Dim fDati As String = ""
         Dim sql As String = ""

@@ -393,7 +393,7 @@ Partial Public Class MainMenu
 
     Private Sub UserLogin()
         Dim flagOpenOk As Integer
-        Dim progArchTipo As DALDELIO.db.DbType
+        Dim progArchTipo As DataAccess.Database.DbType
         Dim indElencoConn As Integer
         Dim indElencoDb As Integer
         Dim nomeArch As String

@@ -331,7 +331,7 @@ Partial Public Class MainMenu
     End Try
   End Sub
 
-  Private Function ApriArchivioDati(ByVal tipoDb As DbType, ByVal indiceConn As Integer, ByVal indiceArchivio As Integer, nome As String) As Integer
+  Private Function ApriArchivioDati(ByVal tipoDb As DataAccess.Database.DbType, ByVal indiceConn As Integer, ByVal indiceArchivio As Integer, nome As String) As Integer
     '-------------------------------------------------------------------------
     ' Apertura di un db del database remoto (archiviazione)
     '-------------------------------------------------------------------------
