@@ -76,7 +76,7 @@ Friend Class Cascata
             End If
 
             Select Case tipo
-                Case TipoCascata.COMUNE
+                Case TipoCascata.C
                     If stringaInit = "" Then
                         stringaInit = prefisso
                     Else
@@ -86,7 +86,7 @@ Friend Class Cascata
                     MainMenu.ProgressBar_Incrementa()
                     grid = systemDB.GetDataTable("Comuni", stringaInit)
 
-                Case TipoCascata.PROVINCIA_FRONTALIERA
+                Case TipoCascata.P
                     If stringaInit = "" Then
                         stringaInit = prefisso
                     Else
@@ -96,7 +96,7 @@ Friend Class Cascata
                     MainMenu.ProgressBar_Incrementa()
                     grid = systemDB.GetDataTable("Profess", stringaInit)
 
-                Case TipoCascata.CARICO_SPECIALI
+                Case TipoCascata.NC
                     If stringaInit = "" Then
                         stringaInit = prefisso
                     Else
@@ -106,8 +106,8 @@ Friend Class Cascata
                     MainMenu.ProgressBar_Incrementa()
                     grid = systemDB.GetDataTable("NCas", stringaInit)
 
-                ' LM25 ignores both stringaInit and codicePadre.
-                Case TipoCascata.LM25
+                ' XLII ignores both stringaInit and codicePadre.
+                Case TipoCascata.XLII
                     MainMenu.ProgressBar_Incrementa()
                     grid = systemDB.GetDataTable("XLII", "")
 
@@ -181,10 +181,10 @@ Friend Class Cascata
                     ' descends, and Enter chooses the entry itself even if it has sub-levels.
                     Case Keys.Right, Keys.Enter
                         Select Case tipo
-                            Case TipoCascata.COMUNE, _
-                                 TipoCascata.PROVINCIA_FRONTALIERA, _
-                                 TipoCascata.CARICO_SPECIALI, _
-                                 TipoCascata.LM25
+                            Case TipoCascata.C, _
+                                 TipoCascata.P, _
+                                 TipoCascata.NC, _
+                                 TipoCascata.XLII
                                 risposta.testo = CType(ListBox1.SelectedItem, DataRowView)("C1").ToString
                                 risposta.codice1 = CType(ListBox1.SelectedItem, DataRowView)("C2").ToString
                                 risposta.codice2 = CType(ListBox1.SelectedItem, DataRowView)("C3").ToString

@@ -186,7 +186,7 @@ Public Class ConnessioneEdit
     Private Sub TextBoxNome_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPassword.TextChanged
         CambiaStato("edit")
     End Sub
-    Private Sub TextBoxCF_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxCF_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxDescrizione.TextChanged
         CambiaStato("edit")
     End Sub
     Private Sub TextBoxTimbro1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

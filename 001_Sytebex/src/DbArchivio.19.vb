@@ -63,7 +63,7 @@ Partial Public Class DbArchivio
                 codice = ""
                 cod = 0
                 numLav += 1
-                temp = GetAttributo("L_maxAnagr", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_maxAnagr", countLav, defaultDate, defaultDate)
                 If IsNumeric(temp) Then
                     cod = CInt(temp)
                     recLavAn = Table_LavAnagrafica_Get(cod, True)
@@ -87,7 +87,7 @@ Partial Public Class DbArchivio
                     codice = codice.Substring(codice.Length - 25)
                 End If
 
-                temp = GetAttributo("L_maxAnamFam", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_maxAnamFam", countLav, defaultDate, defaultDate)
                 ' A stored code of "0" counts as no family history record, and the record is reset
                 ' rather than loaded.
                 If IsNumeric(temp) And temp <> "0" Then
@@ -96,7 +96,7 @@ Partial Public Class DbArchivio
                 Else
                     recLavFam.Reset(True)
                 End If
-                temp = GetAttributo("L_maxAnamFis", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_maxAnamFis", countLav, defaultDate, defaultDate)
                 ' A stored code of "0" counts as no physiological history record, as for family
                 ' history.
                 If IsNumeric(temp) And temp <> "0" Then
@@ -285,7 +285,7 @@ Partial Public Class DbArchivio
                 '----------------------------------------------------------------
                 ' Compilazione tabella Storia Lavorativa
                 elencoCod.Clear()
-                temp = GetAttributo("L_maxLav", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_maxLav", countLav, defaultDate, defaultDate)
                 If IsNumeric(temp) Then
                     i_maxLav = CInt(temp)
                 Else
@@ -331,7 +331,7 @@ Partial Public Class DbArchivio
                     ' codes met in vaccinations, exams, judgements or visits are never added to
                     ' the list.
                     If recLavAnam.codDitta <> 0 Then
-                        descrDitta = GetAttributo("D_nomeDittaReparto", recLavAnam.codDitta, DataNulla, DataNulla)
+                        descrDitta = GetAttributo("D_nomeDittaReparto", recLavAnam.codDitta, defaultDate, defaultDate)
                         If Not elencoDitte.Contains(recLavAnam.codDitta) Then
                             elencoDitte.Add(recLavAnam.codDitta)
                         End If
@@ -341,12 +341,12 @@ Partial Public Class DbArchivio
 
                     Query = "INSERT INTO AnamnesiLavorativa VALUES ("
                     Query &= "'" & Left(TogliApici(codice), 25) & "',"  ' codice
-                    If recLavAnam.inizio <> DataNulla Then
+                    If recLavAnam.inizio <> defaultDate Then
                         Query &= fileStat.ScriviData(recLavAnam.inizio.ToString) & ","  ' inizio
                     Else
                         Query &= "Null" & ","
                     End If
-                    If recLavAnam.fine <> DataNulla Then
+                    If recLavAnam.fine <> defaultDate Then
                         Query &= fileStat.ScriviData(recLavAnam.fine.ToString) & ","  ' fine
                     Else
                         Query &= "Null" & ","
@@ -477,22 +477,22 @@ Partial Public Class DbArchivio
                     Else
                         Query &= "'" & Left(recPat.durataAnni.ToString, 4) & "',"
                     End If
-                    If recPat.dataInizio <> DataNulla Then
+                    If recPat.dataInizio <> defaultDate Then
                         Query &= fileStat.ScriviData(recPat.dataInizio.ToString) & ","  ' data
                     Else
                         Query &= "Null" & ","
                     End If
-                    If recPat.dataFine <> DataNulla Then
+                    If recPat.dataFine <> defaultDate Then
                         Query &= fileStat.ScriviData(recPat.dataFine.ToString) & ","  ' data
                     Else
                         Query &= "Null" & ","
                     End If
-                    If recPat.dataDiagnosi <> DataNulla Then
+                    If recPat.dataDiagnosi <> defaultDate Then
                         Query &= fileStat.ScriviData(recPat.dataDiagnosi.ToString) & ","  ' data
                     Else
                         Query &= "Null" & ","
                     End If
-                    If recPat.dataComunicazione <> DataNulla Then
+                    If recPat.dataComunicazione <> defaultDate Then
                         Query &= fileStat.ScriviData(recPat.dataComunicazione.ToString) & ")"  ' data
                     Else
                         Query &= "Null" & ")"
@@ -516,15 +516,15 @@ Partial Public Class DbArchivio
                     Dim numVacc, contDate, codMans As Integer
                     Dim codDitta As Integer = 0
                     Dim tariffaPrest As Single = 0
-                    Dim dataMin As Date = DataNulla
+                    Dim dataMin As Date = defaultDate
                     recVacc = Table_LavVaccinazioni_Get(cod, True)
                     numVacc = 0
                     ' The earliest non-empty date among the five dose dates is used to look up the
-                    ' company and task held at that time. dataMin stays DataNulla if every dose
+                    ' company and task held at that time. dataMin stays defaultDate if every dose
                     ' date is empty.
                     For contDate = 0 To 4
-                        If dataMin = DataNulla Then
-                            If recVacc.data(contDate) <> DataNulla Then
+                        If dataMin = defaultDate Then
+                            If recVacc.data(contDate) <> defaultDate Then
                                 dataMin = recVacc.data(contDate)
                                 Exit For
                             End If
@@ -550,7 +550,7 @@ Partial Public Class DbArchivio
 
                     ' Five dose date columns are always written, with empty dates as Null.
                     For contDate = 0 To 4
-                        If recVacc.data(contDate) <> DataNulla Then
+                        If recVacc.data(contDate) <> defaultDate Then
                             numVacc += 1
                             Query &= fileStat.ScriviData(recVacc.data(contDate).ToString) & ","  ' data
                         Else
@@ -607,7 +607,7 @@ Partial Public Class DbArchivio
 
                     Query = "INSERT INTO Invalidita VALUES ("
                     Query &= "'" & Left(TogliApici(codice), 25) & "',"  ' codice
-                    If recInfortuni.data <> DataNulla Then
+                    If recInfortuni.data <> defaultDate Then
                         Query &= fileStat.ScriviData(recInfortuni.data.ToString) & ","  ' data
                     Else
                         Query &= "Null" & ","
@@ -662,7 +662,7 @@ Partial Public Class DbArchivio
 
                     Query = "INSERT INTO EsamiStrumentali VALUES ("
                     Query &= "'" & Left(TogliApici(codice), 25) & "',"  ' codice
-                    If recEsami.data <> DataNulla Then
+                    If recEsami.data <> defaultDate Then
                         Query &= fileStat.ScriviData(recEsami.data.ToString) & ","  ' data
                     Else
                         Query &= "Null" & ","
@@ -725,7 +725,7 @@ Partial Public Class DbArchivio
                 ' i_maxLav is reused here to hold the code of the last judgement, replacing the
                 ' job code used above. From here on, comparisons with cod mark the latest
                 ' judgement, and later the latest visit.
-                temp = GetAttributo("L_codUltimoGiudizio", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_codUltimoGiudizio", countLav, defaultDate, defaultDate)
                 If IsNumeric(temp) Then
                     i_maxLav = CInt(temp)
                 Else
@@ -849,7 +849,7 @@ Partial Public Class DbArchivio
                 '----------------------------------------------------------------
                 ' Compilazione tabella Visite
                 elencoCod.Clear()
-                temp = GetAttributo("L_codUltimaVisita", countLav, DataNulla, DataNulla)
+                temp = GetAttributo("L_codUltimaVisita", countLav, defaultDate, defaultDate)
                 If IsNumeric(temp) Then
                     i_maxLav = CInt(temp)
                 Else
@@ -1201,9 +1201,9 @@ Partial Public Class DbArchivio
                 recDitta = Table_Ditte_Get(codDitta, True)
                 ' Company, area and sector names are looked up by code. Empty names are written as
                 ' Null.
-                descrDitta = GetAttributo("D_nomeDittaReparto", codDitta, DataNulla, DataNulla)
-                descrArea = GetAttributo("D_nomeArea", codDitta, DataNulla, DataNulla)
-                descrComparto = GetAttributo("D_nomeComparto", codDitta, DataNulla, DataNulla)
+                descrDitta = GetAttributo("D_nomeDittaReparto", codDitta, defaultDate, defaultDate)
+                descrArea = GetAttributo("D_nomeArea", codDitta, defaultDate, defaultDate)
+                descrComparto = GetAttributo("D_nomeComparto", codDitta, defaultDate, defaultDate)
 
                 ' For each exported company, the inspections in the period are counted, their
                 ' durations are summed skipping -99, and their tariffs are summed. For example,

@@ -18,7 +18,7 @@ Partial Public Class ElencoDitte
         Try
             Me.LeggiLabel()
             Call RiempiCombo()
-            Call abilitaOggetti(Me.Panel1)
+            Call abilitaOggetti(Me.Panel1, True)
 
             ' This item is always hidden, whatever features are licensed.
             mnuStampe_RegEsposti_Modelli.Visible = False
@@ -38,9 +38,9 @@ Partial Public Class ElencoDitte
 
             ToolStripButtonExcel.Visible = VersioniCustom.CustPermesso("modulo_1")
 
-            ' This relies on the numeric order of COD_TIPO_UTENTE: every role above Segreteria
+            ' This relies on the numeric order of TipoUtente: every role above Amministratore_Light
             ' loses these prints. They are disabled but stay visible.
-            If actUser.Tipo > COD_TIPO_UTENTE.Segreteria Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 mnuStampe_DOSP.Enabled = False
                 mnuStampe_UltimaVisita.Enabled = False
                 mnuStampe_CartellaNew.Enabled = False

@@ -10,6 +10,15 @@ Module FunzioniGen
         YesNoCancel = 5
     End Enum
 
+    ''' <summary>
+    ''' Livello di abilitazione dell'utente (Utente.Tipo), codici 1..3 come l'elenco "TipoUtente"
+    ''' </summary>
+    Public Enum TipoUtente As Short
+        Amministratore = 1
+        Amministratore_Light = 2
+        StdUser = 3
+    End Enum
+
     Public Const defaultString As String = "@@@@@"
     Public Const defaultShort As Short = -99
     Public Const defaultInteger As Integer = -99

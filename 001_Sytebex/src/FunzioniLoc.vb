@@ -1447,6 +1447,44 @@ Module FunzioniLoc
         PR = 109
     End Enum
 
+    ''' <summary>
+    ''' Esito di un esame o questionario della visita (Record_Lav_Visite_Esami.stato), come l'elenco "EsitoEsame"
+    ''' </summary>
+    Enum StatoEsame As Short
+        NonFatto = 0
+        Compatibile = 1
+        Alterato = 2
+    End Enum
+
+    ''' <summary>
+    ''' Questionari della visita stampati da riempiTab_Questionario, per indice (codEsame - 1)
+    ''' </summary>
+    Enum EsameQuestionario As Integer
+        CANCEROPOLMONE = 0
+        CARDIOPATIEPARENTALI = 1
+        SINTOMIROSS = 3
+        VUED = 17
+        STANCHEZZACRONICA = 18
+        ANAMNESIFAMILIARE = 19
+        ANAMNESIREMOTA = 20
+        MILLERYOUNGER = 21
+        SINTOMIOCULARI = 22
+    End Enum
+
+    ''' <summary>
+    ''' Filtro (codFiltro) di GetAttributo per gli attributi del lavoratore: nessun filtro
+    ''' </summary>
+    Enum TipoTabellaAttributi As Integer
+        LAVORATORE = 0
+    End Enum
+
+    ''' <summary>
+    ''' Indici di Record_Stampa_Tes.docKey usati dal DOSP
+    ''' </summary>
+    Enum NumKeyDOSP As Integer
+        Intestazione = 6
+    End Enum
+
     Structure resCascata
         Public esito As Integer
         Public codice1 As String

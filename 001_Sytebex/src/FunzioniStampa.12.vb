@@ -95,9 +95,9 @@ Partial Module FunzioniStampa
 
             'Stampo esito esame + parere competenza
             Qri = systemDB.VociLinguaElenco("EsitoEsame", currentRecord.elencoEsami(codiceEsame).stato)
-            ' The note from entry 3782 is appended only when the exam is AMBIGUO and statoComp is
+            ' The note from entry 3782 is appended only when the exam is altered and statoComp is
             ' "S". Every other state prints the plain outcome.
-            If currentRecord.elencoEsami(codiceEsame).stato = StatoAccertamenti.AMBIGUO Then
+            If currentRecord.elencoEsami(codiceEsame).stato = StatoEsame.Alterato Then
                 If currentRecord.elencoEsami(codiceEsame).statoComp = "S" Then
                     Qri &= "  (" & systemDB.VociLingua(3782, "compatibile con i rischi professionali") & ")"
                 End If

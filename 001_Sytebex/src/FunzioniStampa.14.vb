@@ -16,7 +16,7 @@ Partial Module FunzioniStampa
     Private Function riempiTab_Visita_Righe(ByRef actStampa As FunzioniLoc.Record_Stampa_Tes, ByRef numRiga As Integer, ByRef numGruppo As Integer, codiceVisita As Integer, scriviAnagrafica As Boolean, _
     Optional cartellaSan As String = "") As Integer
 
-        Dim datiVisita As GestioneDB.Record_Lav_Visite = Nothing
+        Dim datiVisita As Record_Lav_Visite = Nothing
 
         Dim visitaPrevPer As Boolean = False
         Dim visitaPrevAttr As Boolean = False
@@ -44,7 +44,7 @@ Partial Module FunzioniStampa
         Try
 
             ' recupero i dati della visita
-            datiVisita = archivioDB.Table_LavVisite_Get(codiceVisita)
+            datiVisita = archivioDB.Table_LavVisite_Get(codiceVisita, False)
             ' 1/1/1900 means no visit was found. The function returns before touching actStampa.
             If datiVisita.data = #1/1/1900# Then Return -1
 

@@ -113,7 +113,7 @@ Partial Module FunzioniStampa
                     durataMansZ = 0
 
                     ' calcolo l'età
-                    sEta = archivioDB.GetAttributo("L_nascita", codAnamLav, CDate(DataNULL), CDate(DataNULL), "", 0)
+                    sEta = archivioDB.GetAttributo("L_nascita", codAnamLav, CDate(defaultDate), CDate(defaultDate), "", 0)
                     ' A missing or unparsable birth date adds nothing to the age sum, but the
                     ' worker still counts in the divisor below.
                     If (sEta <> "") Then
@@ -130,7 +130,7 @@ Partial Module FunzioniStampa
                     End If
 
                     ' calcolo il sesso
-                    sSesso = archivioDB.GetAttributo("L_sesso", codAnamLav, CDate(DataNULL), CDate(DataNULL), "", 0)
+                    sSesso = archivioDB.GetAttributo("L_sesso", codAnamLav, CDate(defaultDate), CDate(defaultDate), "", 0)
                     ' Anything other than "F", including an empty value, counts as male.
                     If (sSesso = "F") Then
                         durataFem += 1
@@ -160,8 +160,8 @@ Partial Module FunzioniStampa
                     'calcolo l'anzianita nella azienda
                     ElencoCodiciMansioniLav = New List(Of Integer)
 
-                    dataInizioMansCorrente = CDate(DataNULL)
-                    dataInizioMansorCodDitta = CDate(DataNULL)
+                    dataInizioMansCorrente = CDate(defaultDate)
+                    dataInizioMansorCodDitta = CDate(defaultDate)
                     dataFineLavFuturo = dataFine
                     dataFineMans = dataFine
 
@@ -187,14 +187,14 @@ Partial Module FunzioniStampa
 
                                 trovatoCodDitta = True
                                 nMansioneCorrente = actAnamMans.mansione
-                                If (actAnamMans.inizio <> CDate(DataNULL)) Then
+                                If (actAnamMans.inizio <> CDate(defaultDate)) Then
                                     dataInizioMansorCodDitta = actAnamMans.inizio
                                     dataInizioMansCorrente = actAnamMans.inizio
                                 End If
 
                                 ' End dates come only from the first matching record. They can
                                 ' bring the end earlier than dataFine, never later.
-                                If (actAnamMans.fine <> CDate(DataNULL)) Then
+                                If (actAnamMans.fine <> CDate(defaultDate)) Then
                                     If (actAnamMans.fine < dataFineLavFuturo) Then
                                         dataFineLavFuturo = actAnamMans.fine
                                     End If
@@ -216,7 +216,7 @@ Partial Module FunzioniStampa
                                     trovatoCodDittaDopoMansCorr = True
                                 End If
 
-                                If (actAnamMans.inizio <> CDate(DataNULL)) Then
+                                If (actAnamMans.inizio <> CDate(defaultDate)) Then
                                     dataInizioMansorCodDitta = actAnamMans.inizio
                                     If trovatoCodDittaDopoMansCorr = False Then
                                         dataInizioMansCorrente = actAnamMans.inizio
@@ -230,11 +230,11 @@ Partial Module FunzioniStampa
 
                     ' A worker with no start date contributes 0 years here but still counts in the
                     ' divisor below.
-                    If (dataInizioMansorCodDitta <> CDate(DataNULL)) Then
+                    If (dataInizioMansorCodDitta <> CDate(defaultDate)) Then
                         durataAzZ = DateDiff(DateInterval.Year, dataInizioMansorCodDitta, dataFineLavFuturo)
                     End If
 
-                    If (dataInizioMansCorrente <> CDate(DataNULL)) Then
+                    If (dataInizioMansCorrente <> CDate(defaultDate)) Then
                         durataMansZ = DateDiff(DateInterval.Year, dataInizioMansCorrente, dataFineMans)
                     End If
 

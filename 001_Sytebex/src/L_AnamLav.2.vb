@@ -91,7 +91,7 @@ Partial Public Class L_AnamLav
 #End Region
 
 #Region "Form"
-    Private Sub L_AnamLav_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub L_AnamLav_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'salvataggio
         If _modificato Then
             ' Answering No cancels the close and keeps the edits. Answering Yes lets the form
@@ -105,7 +105,7 @@ Partial Public Class L_AnamLav
 
         End If
     End Sub
-    Private Sub L_AnamLav_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub L_AnamLav_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'colora del colore del form
             ColoraForm(Me)
@@ -124,7 +124,7 @@ Partial Public Class L_AnamLav
             ExceptionMessage(ex)
         End Try
     End Sub
-    Private Sub L_AnamLav_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub L_AnamLav_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         'colora del colore del form
         ColoraForm(Me)
 

@@ -8,7 +8,11 @@ Partial Public Class L_AnamLav
 
     Public codice As Integer
     Public codiceLavoratore As Integer
+    Public codiceModello As Integer
     Private _codiceDitta As Integer
+    Private _editabile As Boolean
+    Private _codiceDaSostituire As Integer
+    Private _flagGruppi As Boolean
 
     Private _codPrev As Integer
     Private _codNext As Integer

@@ -44,7 +44,7 @@ Partial Public Class L_EsameZoom
         Try
             If _modificato Then
                 If MessageBox.Show(FunzioniLoc.systemDB.VociLingua(5574, "Annullare le modifiche?"),
-                    FunzioniGen.C_RENRARIX,
+                    My.Application.Info.Title,
                        MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
                     ' Answering No keeps the form open. No is the default button, so pressing
                     ' Enter keeps unsaved changes.

@@ -182,7 +182,7 @@ Partial Public Class L_Visita
         End Try
     End Sub
 
-    Private Sub L_Visita_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub L_Visita_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' _modificato is set on entering edit, not per keystroke. Any close in edit mode asks, and
         ' answering No keeps the form open.
         If _modificato Then
@@ -194,7 +194,7 @@ Partial Public Class L_Visita
         End If
     End Sub
 
-    Private Sub L_Visita_Load(sender As Object, e As EventArgs)
+    Private Sub L_Visita_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ColoraForm(Me)
             Aggiorna()
@@ -203,7 +203,7 @@ Partial Public Class L_Visita
         End Try
     End Sub
 
-    Private Sub L_Visita_Resize(sender As Object, e As EventArgs)
+    Private Sub L_Visita_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ColoraForm(Me)
     End Sub
 

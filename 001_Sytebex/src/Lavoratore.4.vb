@@ -65,7 +65,6 @@ Partial Public Class Lavoratore
       SplitToolStripButton.Text = systemDB.VociLingua(5568, SplitToolStripButton.Text)
 
       'Pannello testata
-      TabIce_1.Text = systemDB.VociLingua(9999, TabIce_1.Text)
       LabelNome.Text = systemDB.VociLingua(9999, LabelNome.Text)
       LabelSesso.Text = systemDB.VociLingua(9999, LabelSesso.Text)
       LabelDataNascita.Text = systemDB.VociLingua(9999, LabelDataNascita.Text)

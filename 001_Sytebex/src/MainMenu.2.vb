@@ -8,7 +8,7 @@ Partial Public Class MainMenu
     '      Form principale
     ' ====================================================================
     '
-    Private Sub mnuManut_EliminaRimossi_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuManut_EliminaRimossi_Click(sender As System.Object, e As System.EventArgs) Handles mnuManut_EliminaRimossi.Click
         Dim tmp As Integer
         Dim msg As String
 
@@ -43,7 +43,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuManut_EliminaOrfani_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuManut_EliminaOrfani_Click(sender As System.Object, e As System.EventArgs) Handles mnuManut_EliminaOrfani.Click
 
         Try
             Dim tmp As Integer
@@ -87,7 +87,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuManut_ImportaExcel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuManut_ImportaExcel_Click(sender As System.Object, e As System.EventArgs) Handles mnuManut_ImportaExcel.Click
         Dim tipoDB As DataAccess.Database.DbType
         Dim indxConn As Integer
         Dim indxDB As Integer
@@ -186,7 +186,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuManut_EsportaLeonardo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuManut_EsportaLeonardo_Click(sender As System.Object, e As System.EventArgs) Handles mnuManut_EsportaLeonardo.Click
         Dim actDb As New DataAccess.Database
         Dim actDbOk As Boolean = True
         Dim fDati As String = ""
@@ -243,7 +243,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Esplora_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Esplora_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Esplora.Click
         Dim c As resCascata
 
         Try
@@ -253,7 +253,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Modifica_Aziende_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Modifica_Aziende_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Modifica_Aziende.Click
         Dim af As New PR_Edit
 
         Try
@@ -269,7 +269,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Modifica_Mansioni_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Modifica_Mansioni_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Modifica_Mansioni.Click
         Dim af As New PR_Edit
 
         Try
@@ -282,7 +282,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Modifica_Rischi_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Modifica_Rischi_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Modifica_Rischi.Click
         Dim af As New PR_Edit
 
         Try
@@ -295,7 +295,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Modifica_Esami_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Modifica_Esami_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Modifica_Esami.Click
         Dim af As New PR_Edit
 
         Try
@@ -308,7 +308,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Archivio_da_PR_Aziende_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Archivio_da_PR_Aziende_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Archivio_da_PR_Aziende.Click
         Dim msg As String
 
         Try
@@ -330,7 +330,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Archivio_da_PR_Lavoratori_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Archivio_da_PR_Lavoratori_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Archivio_da_PR_Lavoratori.Click
         Dim msg As String
 
         Try
@@ -352,17 +352,17 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_ImportaDaArchivio_WXS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_ImportaDaArchivio_WXS_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_ImportaDaArchivio_WXS.Click
 
         ImportaPR_da_Archivio("wsx")
 
     End Sub
-    Private Sub mnuPR_ImportaDaArchivio_DB_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_ImportaDaArchivio_DB_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_ImportaDaArchivio_DB.Click
 
         ImportaPR_da_Archivio("db")
 
     End Sub
-    Private Sub mnuPR_Importa_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Importa_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Importa.Click
         Dim listaLib As New List(Of Record_PR_Lib)
         Dim listaLink As New List(Of Record_PR_Link)
 
@@ -389,7 +389,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuPR_Esporta_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuPR_Esporta_Click(sender As System.Object, e As System.EventArgs) Handles mnuPR_Esporta.Click
         Dim esito As Integer
         Dim listaLib As New List(Of Record_PR_Lib)
         Dim listaLink As New List(Of Record_PR_Link)
@@ -430,17 +430,17 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuSistema_Visualizza_Toolbar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Visualizza_Toolbar_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Visualizza_Toolbar.Click
         ToolStrip.Visible = mnuSistema_Visualizza_Toolbar.Checked
     End Sub
-    Private Sub mnuSistema_Visualizza_Statusbar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Visualizza_Statusbar_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Visualizza_Statusbar.Click
         StatusStrip.Visible = mnuSistema_Visualizza_Statusbar.Checked
     End Sub
-    Private Sub mnuSistema_Opzioni_CertificatoEvravel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_CertificatoEvravel_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Opzioni_CertificatoEvravel.Click
         ' Unlike the options below, this flag is not written through systemDB here.
         VersioniCustom.CertCustZentario = mnuSistema_Opzioni_CertificatoEvravel.Checked
     End Sub
-    Private Sub mnuSistema_Opzioni_Test_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Test_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Test.Click
         Dim tmp As String
 
         ' Each option below stores "S" when its menu item is checked and "N" otherwise, reading
@@ -453,7 +453,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.LocTest) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_TemaClassic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_TemaClassic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_TemaClassic.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_TemaClassic.Checked Then
@@ -465,7 +465,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.LocTemaVisuale) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_BloccaCascata_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_BloccaCascata_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_BloccaCascata.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_BloccaCascata.Checked Then
@@ -476,7 +476,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaMenuCascata) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_BloccaTrad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_BloccaTrad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_BloccaTrad.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_BloccaTrad.Checked Then
@@ -487,7 +487,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaTradContenuti) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_OmettiDataStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_OmettiDataStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_OmettiDataStampa.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_OmettiDataStampa.Checked Then
@@ -498,7 +498,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaDataStampa) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_Protocollo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_Protocollo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_Protocollo.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_Protocollo.Checked Then
@@ -509,7 +509,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoProtocollo) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_UltimiEsami_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_UltimiEsami_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_UltimiEsami.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_UltimiEsami.Checked Then
@@ -520,7 +520,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoUltimiEsami) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_Date_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_Date_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_Date.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_Date.Checked Then
@@ -531,7 +531,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoDate) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_ProxScadenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_ProxScadenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_ProxScadenza.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_ProxScadenza.Checked Then
@@ -542,7 +542,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoProxScad) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_NumPagina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_NumPagina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_NumPagina.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_NumPagina.Checked Then
@@ -553,7 +553,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoNumPag) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_FirmaLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_FirmaLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_FirmaLav.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_FirmaLav.Checked Then
@@ -564,7 +564,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoFirmaLav) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_Residenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_Residenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_Residenza.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_Residenza.Checked Then
@@ -575,7 +575,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoResidenza) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_Certificato_RapportoLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_Certificato_RapportoLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_Certificato_RapportoLav.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_Certificato_RapportoLav.Checked Then
@@ -586,7 +586,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCertificatoRapportoLav) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_CartSan_FirmaLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_CartSan_FirmaLav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_CartSan_FirmaLav.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_CartSan_FirmaLav.Checked Then
@@ -597,7 +597,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysBloccaCartSanFirmaLav) = tmp
 
     End Sub
-    Private Sub mnuSistema_Opzioni_ContaLavLivelliInf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Opzioni_ContaLavLivelliInf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Opzioni_ContaLavLivelliInf.Click
         Dim tmp As String
 
         If mnuSistema_Opzioni_ContaLavLivelliInf.Checked Then
@@ -608,7 +608,7 @@ Partial Public Class MainMenu
         systemDB(DbSistema.ParamType.SysContaLavLivelliInf) = tmp
 
     End Sub
-    Private Sub mnuSistema_Lingua_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_Lingua_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_Lingua.SelectedIndexChanged
         Dim i As Integer
 
         ' Index changes are ignored while _flagAggiornamentoLingua is set.
@@ -621,7 +621,7 @@ Partial Public Class MainMenu
         End If
 
     End Sub
-    Private Sub mnuSistema_DbSistema_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSistema_DbSistema_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSistema_DbSistema.Click
         Dim esito As Integer = 0
         Dim msg As String
         Dim descr As String
@@ -656,7 +656,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuSistema_Utenti_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Utenti_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Utenti.Click
         Dim af As New ElencoUtenti
 
         Try
@@ -667,7 +667,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuSistema_DatiUtente_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_DatiUtente_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_DatiUtente.Click
         Dim af As New UtenteEdit
         Dim datiUtente As New Utente
 
@@ -687,7 +687,7 @@ Partial Public Class MainMenu
         End Try
 
     End Sub
-    Private Sub mnuSistema_Password_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Password_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Password.Click
         Dim pwd As New PwdChange
 
         pwd.tipoPwd = PwdType.Utente
@@ -696,7 +696,7 @@ Partial Public Class MainMenu
         pwd.Dispose()
 
     End Sub
-    Private Sub mnuSistema_Login_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub mnuSistema_Login_Click(sender As System.Object, e As System.EventArgs) Handles mnuSistema_Login.Click
 
         UserLogin()
 

@@ -6,7 +6,7 @@ Partial Public Class MainMenu
 
 #Region "Menu Custom"
 
-    Private Sub mnuCustom_SceltaVersione_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuCustom_SceltaVersione_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCustom_SceltaVersione.Click
         Try
             ' Without the "sviluppo" permission nothing happens and no message is shown.
             If VersioniCustom.CustPermesso("sviluppo") Then
@@ -18,7 +18,7 @@ Partial Public Class MainMenu
         End Try
     End Sub
 
-    Private Sub mnuCustom_Gestione_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuCustom_Gestione_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCustom_Gestione.Click
         Dim aggiornato As Boolean = False
         Dim operaz, idKeyPc As String
         Dim dataScadenza As String = ""       '2016/01/01
@@ -112,37 +112,37 @@ Partial Public Class MainMenu
 
 #Region "Menu Finestra"
 
-    Private Sub mnuFinestra_Sovrapponi_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_Sovrapponi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_Sovrapponi.Click
         Me.LayoutMdi(MdiLayout.Cascade)
     End Sub
 
-    Private Sub mnuFinestra_AffiancaVert_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_AffiancaVert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_AffiancaVert.Click
         Me.LayoutMdi(MdiLayout.TileVertical)
     End Sub
 
-    Private Sub mnuFinestra_AffiancaOrizz_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_AffiancaOrizz_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_AffiancaOrizz.Click
         Me.LayoutMdi(MdiLayout.TileHorizontal)
     End Sub
 
-    Private Sub mnuFinestra_Riduci_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_Riduci_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_Riduci.Click
         Dim frmMDI As Form
         For Each frmMDI In MdiChildren
             frmMDI.WindowState = FormWindowState.Minimized
         Next
     End Sub
 
-    Private Sub mnuFinestra_Ripristina_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_Ripristina_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_Ripristina.Click
         Dim frmMDI As Form
         For Each frmMDI In MdiChildren
             frmMDI.WindowState = FormWindowState.Normal
         Next
     End Sub
 
-    Private Sub mnuFinestra_DisponiIcone_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_DisponiIcone_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_DisponiIcone.Click
         Me.LayoutMdi(MdiLayout.ArrangeIcons)
     End Sub
 
-    Private Sub mnuFinestra_Chiudi_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuFinestra_Chiudi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuFinestra_Chiudi.Click
         ' MdiChildren returns an array, so closing forms inside the loop does not disturb the
         ' iteration. Each child's own FormClosing can still cancel its close.
         For Each frmMDI As Form In MdiChildren
@@ -154,7 +154,7 @@ Partial Public Class MainMenu
 
 #Region "Menu Help"
 
-    Private Sub mnuHelp_Manuale_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuHelp_Manuale_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuHelp_Manuale.Click
         Try
             ' The manual must be in the program folder. Process.Start opens it with the PDF viewer
             ' registered in Windows, and a missing file or viewer is reported through
@@ -166,7 +166,7 @@ Partial Public Class MainMenu
         End Try
     End Sub
 
-    Private Sub mnuHelp_Link_MedicoCompetente_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuHelp_Link_MedicoCompetente_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuHelp_Link_MedicoCompetente.Click
         Try
             Process.Start("http://www.portale-medicina.example")
         Catch ex As Exception
@@ -174,7 +174,7 @@ Partial Public Class MainMenu
         End Try
     End Sub
 
-    Private Sub mnuHelp_Link_Sytebex_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuHelp_Link_Sytebex_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuHelp_Link_Sytebex.Click
         Try
             Process.Start("http://sytebex.portale-medicina.example")
         Catch ex As Exception
@@ -182,7 +182,7 @@ Partial Public Class MainMenu
         End Try
     End Sub
 
-    Private Sub mnuHelp_Link_SviluppoSW_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuHelp_Link_SviluppoSW_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuHelp_Link_SviluppoSW.Click
         Try
             Process.Start("http://www.sviluppo-software.example")
         Catch ex As Exception
@@ -190,7 +190,7 @@ Partial Public Class MainMenu
         End Try
     End Sub
 
-    Private Sub mnuHelp_Credits_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuHelp_Credits_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuHelp_Credits.Click
         Dim dlgSplash As New SplashScreen
         Try
             dlgSplash.stato = 3
@@ -319,7 +319,7 @@ Partial Public Class MainMenu
         mnuSistema_Opzioni_CartellaAllegatiLoc.Text = systemDB.VociLingua(9999, mnuSistema_Opzioni_CartellaAllegatiLoc.Text)
         mnuSistema_Opzioni_Test.Text = systemDB.VociLingua(5396, mnuSistema_Opzioni_Test.Text)
         mnuSistema_Opzioni_TemaClassic.Text = systemDB.VociLingua(9999, mnuSistema_Opzioni_TemaClassic.Text)
-        mnuSistema_Opzioni_CertificatoBiolabor.Text = systemDB.VociLingua(9999, mnuSistema_Opzioni_CertificatoBiolabor.Text)
+        mnuSistema_Opzioni_CertificatoEvravel.Text = systemDB.VociLingua(9999, mnuSistema_Opzioni_CertificatoEvravel.Text)
         mnuSistema_Opzioni_CartellaAllegatiRem.Text = systemDB.VociLingua(9999, mnuSistema_Opzioni_CartellaAllegatiRem.Text)
         mnuSistema_Opzioni_BloccaCascata.Text = systemDB.VociLingua(5246, mnuSistema_Opzioni_BloccaCascata.Text)
         mnuSistema_Opzioni_BloccaTrad.Text = systemDB.VociLingua(5240, mnuSistema_Opzioni_BloccaTrad.Text)

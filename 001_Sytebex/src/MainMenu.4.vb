@@ -71,7 +71,7 @@ Partial Public Class MainMenu
     mnuPR_Esporta.Enabled = actUser.IsLoggato And actUser.IsAdmin
 
     mnuSistema_Opzioni.Enabled = actUser.IsLoggato
-    mnuSistema_Opzioni_CertificatoBiolabor.Visible = actUser.IsLoggato And (Not actUser.IsAdmin) And CustPermesso("certId_flagCustom")
+    mnuSistema_Opzioni_CertificatoEvravel.Visible = actUser.IsLoggato And (Not actUser.IsAdmin) And CustPermesso("certId_flagCustom")
     mnuSistema_Opzioni_CartellaAllegatiLoc.Enabled = actUser.IsLoggato And (Not actUser.IsAdmin)
     mnuSistema_Opzioni_CartellaAllegatiRem.Enabled = actUser.IsLoggato And actUser.IsAdmin
     mnuSistema_Opzioni_BloccaCascata.Enabled = actUser.IsLoggato And actUser.IsAdmin
@@ -96,7 +96,7 @@ Partial Public Class MainMenu
     ' any other value shows as unchecked.
     mnuSistema_Opzioni_Test.Checked = systemDB.Item(DbSistema.ParamType.LocTest) = "S"
     mnuSistema_Opzioni_TemaClassic.Checked = systemDB.Item(DbSistema.ParamType.LocTemaVisuale) = "CL"
-    mnuSistema_Opzioni_CertificatoBiolabor.Checked = CertCustZentario
+    mnuSistema_Opzioni_CertificatoEvravel.Checked = CertCustZentario
     mnuSistema_Opzioni_BloccaCascata.Checked = systemDB.Item(DbSistema.ParamType.SysBloccaMenuCascata) = "S"
     mnuSistema_Opzioni_BloccaTrad.Checked = systemDB.Item(DbSistema.ParamType.SysBloccaTradContenuti) = "S"
     mnuSistema_Opzioni_OmettiDataStampa.Checked = systemDB.Item(DbSistema.ParamType.SysBloccaDataStampa) = "S"
@@ -161,7 +161,7 @@ Partial Public Class MainMenu
     StatusBar_ProgressButtonAnnulla.Visible = _progressBarButtonAnnullaAttivo
     '-----------------------------------------------------------------------------------
   End Sub
-  Private Sub StatusBar_ProgressButtonAnnulla_Click(sender As Object, e As EventArgs)
+  Private Sub StatusBar_ProgressButtonAnnulla_Click(sender As Object, e As EventArgs) Handles StatusBar_ProgressButtonAnnulla.Click
 
     Try
       ' Acts only while the bar was started with the cancel button. A Yes answer just raises a
@@ -377,7 +377,7 @@ Partial Public Class MainMenu
   End Function
 
 
-  Private Sub mnuSistema_Opzioni_CartellaAllegatiLoc_Click(sender As Object, e As EventArgs)
+  Private Sub mnuSistema_Opzioni_CartellaAllegatiLoc_Click(sender As Object, e As EventArgs) Handles mnuSistema_Opzioni_CartellaAllegatiLoc.Click
     '---------------------------------------------------------------------------------------------------------------
     ' imposta la cartella di lavoro dati sul pc utente
     '---------------------------------------------------------------------------------------------------------------
@@ -421,7 +421,7 @@ Partial Public Class MainMenu
   ''' Same flow as the local setting, but on the Sys parameter. CambiaStato enables this one only
   ''' for administrators and the local one only for non-administrators.
   ''' </summary>
-  Private Sub mnuSistema_Opzioni_CartellaAllegatiRem_Click(sender As Object, e As EventArgs)
+  Private Sub mnuSistema_Opzioni_CartellaAllegatiRem_Click(sender As Object, e As EventArgs) Handles mnuSistema_Opzioni_CartellaAllegatiRem.Click
     '---------------------------------------------------------------------------------------------------------------
     ' imposta la cartella di lavoro remota del server specifico
     '---------------------------------------------------------------------------------------------------------------
@@ -457,7 +457,7 @@ Partial Public Class MainMenu
     End Try
   End Sub
 
-  Private Sub mnuCustom_Reset_Click(sender As Object, e As EventArgs)
+  Private Sub mnuCustom_Reset_Click(sender As Object, e As EventArgs) Handles mnuCustom_Reset.Click
     '-------------------------------------------------------------------------------------------------
     Try
       ' AddOnReset reports success as a Boolean, and on success the user is told to restart. These

@@ -244,51 +244,51 @@ Partial Public Class SelezioneLavoratori
                         ' 22 of _elencoEsami. That list must already hold at least 23 items when
                         ' this runs, or Item throws. valore must convert to a Short, from -32768
                         ' to 32767.
-                        _elencoEsami.Item(0).stato = CShort(rec.valore)
+                        _elencoEsami(0).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_2
-                        _elencoEsami.Item(1).stato = CShort(rec.valore)
+                        _elencoEsami(1).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_3
-                        _elencoEsami.Item(2).stato = CShort(rec.valore)
+                        _elencoEsami(2).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_4
-                        _elencoEsami.Item(3).stato = CShort(rec.valore)
+                        _elencoEsami(3).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_5
-                        _elencoEsami.Item(4).stato = CShort(rec.valore)
+                        _elencoEsami(4).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_6
-                        _elencoEsami.Item(5).stato = CShort(rec.valore)
+                        _elencoEsami(5).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_7
-                        _elencoEsami.Item(6).stato = CShort(rec.valore)
+                        _elencoEsami(6).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_8
-                        _elencoEsami.Item(7).stato = CShort(rec.valore)
+                        _elencoEsami(7).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_9
-                        _elencoEsami.Item(8).stato = CShort(rec.valore)
+                        _elencoEsami(8).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_10
-                        _elencoEsami.Item(9).stato = CShort(rec.valore)
+                        _elencoEsami(9).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_11
-                        _elencoEsami.Item(10).stato = CShort(rec.valore)
+                        _elencoEsami(10).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_12
-                        _elencoEsami.Item(11).stato = CShort(rec.valore)
+                        _elencoEsami(11).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_13
-                        _elencoEsami.Item(12).stato = CShort(rec.valore)
+                        _elencoEsami(12).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_14
-                        _elencoEsami.Item(13).stato = CShort(rec.valore)
+                        _elencoEsami(13).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_15
-                        _elencoEsami.Item(14).stato = CShort(rec.valore)
+                        _elencoEsami(14).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_16
-                        _elencoEsami.Item(15).stato = CShort(rec.valore)
+                        _elencoEsami(15).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_17
-                        _elencoEsami.Item(16).stato = CShort(rec.valore)
+                        _elencoEsami(16).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_18
-                        _elencoEsami.Item(17).stato = CShort(rec.valore)
+                        _elencoEsami(17).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_19
-                        _elencoEsami.Item(18).stato = CShort(rec.valore)
+                        _elencoEsami(18).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_20
-                        _elencoEsami.Item(19).stato = CShort(rec.valore)
+                        _elencoEsami(19).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_21
-                        _elencoEsami.Item(20).stato = CShort(rec.valore)
+                        _elencoEsami(20).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_22
-                        _elencoEsami.Item(21).stato = CShort(rec.valore)
+                        _elencoEsami(21).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_23
-                        _elencoEsami.Item(22).stato = CShort(rec.valore)
+                        _elencoEsami(22).stato = CShort(rec.valore)
 
                     Case FunzioniLoc.TipoCriterioSel.giudizi_soloUltimoSN
                         CheckBox_10_soloUltimo.Checked = (rec.valore = "S")

@@ -25,9 +25,9 @@ Partial Public Class SelezioneLavoratori
             ' Two passes so that all exams (tipo "E") are listed before all questionnaires (tipo
             ' "Q"); items of any other tipo are never shown.
             For k As Int32 = 1 To 2
-                Nome = systemDB.VociLingua(Lingua, 9999, "Esame")
+                Nome = systemDB.VociLingua(systemDB.LinguaCorrenteIndice, 9999, "Esame")
                 If k = 2 Then
-                    Nome = systemDB.VociLingua(Lingua, 9999, "Questionario")
+                    Nome = systemDB.VociLingua(systemDB.LinguaCorrenteIndice, 9999, "Questionario")
                 End If
                 ' Needs _elencoEsami to hold at least 23 entries; otherwise indexing throws, the
                 ' Catch reports it and the grid is left unbound.
@@ -42,7 +42,7 @@ Partial Public Class SelezioneLavoratori
                             If _elencoEsami(i).stato = -1 Then
                                 Riga("Stato") = ""
                             Else
-                                Riga("Stato") = systemDB.VociLinguaElenco(Lingua, "EsitoEsame", _elencoEsami(i).stato)
+                                Riga("Stato") = systemDB.VociLinguaElenco(systemDB.LinguaCorrenteIndice, "EsitoEsame", _elencoEsami(i).stato)
                             End If
                             newTable.Rows.Add(Riga)
                         End If
@@ -56,8 +56,8 @@ Partial Public Class SelezioneLavoratori
                 DataGrid_9_Esami.Columns(i).ReadOnly = True
             Next
 
-            DataGrid_9_Esami.Columns("Descrizione").HeaderText = systemDB.VociLingua(Lingua, 9999, "Esame\Questionario")
-            DataGrid_9_Esami.Columns("Stato").HeaderText = systemDB.VociLingua(Lingua, 9999, "Stato")
+            DataGrid_9_Esami.Columns("Descrizione").HeaderText = systemDB.VociLingua(systemDB.LinguaCorrenteIndice, 9999, "Esame\Questionario")
+            DataGrid_9_Esami.Columns("Stato").HeaderText = systemDB.VociLingua(systemDB.LinguaCorrenteIndice, 9999, "Stato")
 
             DataGrid_9_Esami.Columns("Codice").Visible = False
 

@@ -3,7 +3,8 @@
 ''' </summary>
 Public Class cursore
 
-  Private _rd As IDataReader
+  ' Lettore OleDb o SqlClient (tipi diversi con gli stessi membri)
+  Private _rd As Object
   Private _eof As Boolean = True
 
   ''' <summary>
@@ -11,7 +12,7 @@ Public Class cursore
   ''' </summary>
   ''' <param name="db">Database che ha eseguito la query</param>
   ''' <param name="rd">Lettore dei dati</param>
-  Sub New(db As Database, rd As IDataReader)
+  Sub New(db As Database, rd As Object)
     _rd = rd
     _eof = Not _rd.Read()
   End Sub
@@ -56,10 +57,11 @@ Public Class cursore
   ''' Campo del record corrente
   ''' </summary>
   Class Campo
-    Private _rd As IDataReader
+    ' Lettore OleDb o SqlClient (tipi diversi con gli stessi membri)
+  Private _rd As Object
     Private _indice As Integer
 
-    Sub New(rd As IDataReader, indice As Integer)
+    Sub New(rd As Object, indice As Integer)
       _rd = rd
       _indice = indice
     End Sub

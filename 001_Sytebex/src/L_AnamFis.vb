@@ -1,0 +1,370 @@
+Option Strict On
+Option Explicit On
+
+''' <summary>
+''' The record card for a worker's physiological history. Set codice to open a record, or leave
+''' it 0 with codiceModello or codiceLavoratore set to create one. Same shell as L_Allegato.
+''' </summary>
+Public Class L_AnamFis
+    ''' <summary>
+    ''' Parametro in lettura scrittura: contiene il codice univoco che identifica il record da associare
+    ''' </summary>
+    Public codice As Int32 = 0
+    ''' <summary>
+    ''' Parametro in lettura/scrittura: contiene il codice lavoratore al quale è associato il record
+    ''' </summary>
+    Public codiceLavoratore As Int32 = 0
+    ''' <summary>
+    ''' Parametro in scrittura: utilizzato per creare un nuovo documento come copia di uno già esistente
+    ''' </summary>
+    Public codiceModello As Int32 = 0
+    Private _codiceDaSostituire As Int32 = 0
+    Private _codPrev As Int32 = 0, _codNext As Int32 = 0
+    Private _stato As String = ""
+    Private _editabile As Boolean = False
+    Private _modificato As Boolean = False
+    Private _recordAttivo As Boolean = False
+
+    ''' <summary>
+    ''' Reloads the form from the public codes, as L_Allegato.Aggiorna does.
+    ''' </summary>
+    Public Sub Aggiorna()
+        Try
+            MainMenu.ProgressBar_Attiva(301, 30, False, "", False)
+            _codPrev = 0
+            _codNext = 0
+            If Me.codice = 0 Then
+                _editabile = True
+                'Documento Nuovo
+                If Me.codiceModello <> 0 Then
+                    Carica(Me.codiceModello)
+                Else
+                    _recordAttivo = True
+                    Reset()
+                End If
+                CambiaStato("edit")
+            Else
+                _editabile = False
+                Carica(Me.codice)
+                'cerca eventuali codici adiacenti (prev. e succ)
+                CalcolaCodiciAdiacenti("L_AnamFis", codiceLavoratore, codice, _codPrev, _codNext)
+                CambiaStato("readOnly")
+            End If
+            LeggiLabel()
+            Me.Text &= " - " & archivioDB.GetAttributo("L_nomeNascita", codiceLavoratore, #1/1/1900#, #1/1/1900#, "", 0)
+            If Not _recordAttivo Then
+                Me.Text &= " - " & systemDB.VociLingua(9999, "RIMOSSO")
+            End If
+            If actUser.Tipo > 2 Then 'Utente
+                mnuDocumento_Rimuovi.Enabled = False
+                mnuDocumento_Ripristina.Enabled = False
+            End If
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        Finally
+            MainMenu.ProgressBar_Disattiva()
+        End Try
+    End Sub
+
+    Private Sub L_AnamFis_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB.VociLingua(5574, "Annullare le modifiche?")) = MsgBoxResult.No Then
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub L_AnamFis_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
+            ColoraForm(Me)
+            Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub L_AnamFis_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ColoraForm(Me)
+    End Sub
+
+    Private Sub CambiaStato(ByVal newStato As String)
+        Try
+            _stato = newStato
+            Dim lettura As Boolean = (_stato = "readOnly")
+            ' In readOnly the record can be browsed, copied, changed or removed; in edit only
+            ' saved or cancelled. Entering edit counts as a change, so closing always asks.
+            _modificato = Not lettura
+            AggiornaToolStripButton.Enabled = lettura
+            PrecedenteToolStripButton.Enabled = lettura
+            SuccessivoToolStripButton.Enabled = lettura
+            SalvaToolStripButton.Enabled = Not lettura
+            SalvaEsciToolStripButton.Enabled = Not lettura
+            AnnullaToolStripButton.Enabled = Not lettura
+            ResetToolStripButton.Enabled = Not lettura
+            mnuDocumento_Nuovo.Enabled = lettura
+            mnuDocumento_Modifica.Enabled = lettura
+            mnuDocumento_ApriLavoratore.Enabled = lettura
+            mnuDocumento_Rimuovi.Enabled = lettura And _recordAttivo
+            mnuDocumento_Ripristina.Enabled = lettura And Not _recordAttivo
+            mnuControllo.Enabled = lettura
+            abilitaOggetti(Panel1, Not lettura, False)
+            ' The female history applies only to a female worker.
+            GroupBoxDonna.Enabled = (archivioDB.GetAttributo("L_sesso", codiceLavoratore, #1/1/1900#, #1/1/1900#, "", 0) = "F")
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub LeggiLabel()
+        Try
+            Me.Text = systemDB.VociLingua(9999, "Anamnesi fisiologica")
+            mnuDocumento.Text = systemDB.VociLingua(5581, mnuDocumento.Text)
+            mnuDocumento_Nuovo.Text = systemDB.VociLingua(3054, mnuDocumento_Nuovo.Text)
+            mnuDocumento_Modifica.Text = systemDB.VociLingua(1070, mnuDocumento_Modifica.Text)
+            mnuDocumento_ApriLavoratore.Text = systemDB.VociLingua(9999, mnuDocumento_ApriLavoratore.Text)
+            mnuDocumento_Rimuovi.Text = systemDB.VociLingua(1045, mnuDocumento_Rimuovi.Text)
+            mnuDocumento_Ripristina.Text = systemDB.VociLingua(1046, mnuDocumento_Ripristina.Text)
+            mnuDocumento_Esci.Text = systemDB.VociLingua(3634, mnuDocumento_Esci.Text)
+            mnuControllo.Text = systemDB.VociLingua(3071, mnuControllo.Text)
+            AggiornaToolStripButton.Text = systemDB.VociLingua(5563, AggiornaToolStripButton.Text)
+            PrecedenteToolStripButton.Text = systemDB.VociLingua(9999, PrecedenteToolStripButton.Text)
+            SuccessivoToolStripButton.Text = systemDB.VociLingua(9999, SuccessivoToolStripButton.Text)
+            SalvaToolStripButton.Text = systemDB.VociLingua(3014, SalvaToolStripButton.Text)
+            SalvaEsciToolStripButton.Text = systemDB.VociLingua(9999, SalvaEsciToolStripButton.Text)
+            AnnullaToolStripButton.Text = systemDB.VociLingua(2031, AnnullaToolStripButton.Text)
+            ResetToolStripButton.Text = systemDB.VociLingua(3684, ResetToolStripButton.Text)
+            LabelParto.Text = systemDB.VociLingua(4230, LabelParto.Text)
+            LabelSviluppo.Text = systemDB.VociLingua(4231, LabelSviluppo.Text)
+            LabelScolarita.Text = systemDB.VociLingua(4232, LabelScolarita.Text)
+            LabelServMilit.Text = systemDB.VociLingua(9999, LabelServMilit.Text)
+            CheckBoxAttFis.Text = systemDB.VociLingua(9999, CheckBoxAttFis.Text)
+            LabelAttFisTipo.Text = systemDB.VociLingua(9999, LabelAttFisTipo.Text)
+            GroupBoxDonna.Text = systemDB.VociLingua(9999, GroupBoxDonna.Text)
+            LabelMenarca.Text = systemDB.VociLingua(3277, LabelMenarca.Text)
+            LabelCiclo.Text = systemDB.VociLingua(3278, LabelCiclo.Text)
+            CheckBoxDismenorrea.Text = systemDB.VociLingua(9999, CheckBoxDismenorrea.Text)
+            LabelNoteCiclo.Text = systemDB.VociLingua(9999, LabelNoteCiclo.Text)
+            LabelAnamOstetrica1.Text = systemDB.VociLingua(3291, LabelAnamOstetrica1.Text)
+            LabelAnamOstetrica2.Text = systemDB.VociLingua(3292, LabelAnamOstetrica2.Text)
+            LabelAnamOstetrica3.Text = systemDB.VociLingua(3293, LabelAnamOstetrica3.Text)
+            LabelAnamOstetrica4.Text = systemDB.VociLingua(3294, LabelAnamOstetrica4.Text)
+            LabelMenop_Tipo.Text = systemDB.VociLingua(3282, LabelMenop_Tipo.Text)
+            LabelMenop_Anni.Text = systemDB.VociLingua(3283, LabelMenop_Anni.Text)
+            LabelMenop_Disturbi.Text = systemDB.VociLingua(3284, LabelMenop_Disturbi.Text)
+            LabelCommenti.Text = systemDB.VociLingua(3216, LabelCommenti.Text)
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+#Region "*** Procedure per la gestione della Toolbar"
+    Private Sub AggiornaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornaToolStripButton.Click
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub SalvaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaToolStripButton.Click
+        Dim rec As New Record_Lav_AnamFis
+        Dim ret As Int32
+        Try
+            eliminaSpazi(Panel1)
+            troncaTesti(Panel1)
+            rec.Reset(True)
+            rec.codice = Me.codice
+            rec.codLav = Me.codiceLavoratore
+            ' Military service is stored as a code: "" not given, A assolto, N non espletato, E esonerato.
+            If ComboBoxServMilit.SelectedIndex > 0 Then rec.servMilit = "ANE".Substring(ComboBoxServMilit.SelectedIndex - 1, 1)
+            If CheckBoxAttFis.Checked Then rec.attFis = "S"
+            If CheckBoxDismenorrea.Checked Then rec.dismenorrea = "S"
+            If TextBoxParto.Text <> "" Then rec.parto = TextBoxParto.Text
+            If TextBoxSviluppo.Text <> "" Then rec.sviluppo = TextBoxSviluppo.Text
+            If TextBoxScolarita.Text <> "" Then rec.scolarita = TextBoxScolarita.Text
+            If TextBoxAttFisTipo.Text <> "" Then rec.attFisTipo = TextBoxAttFisTipo.Text
+            If TextBoxCiclo.Text <> "" Then rec.ciclo = TextBoxCiclo.Text
+            If TextBoxNoteCiclo.Text <> "" Then rec.noteCiclo = TextBoxNoteCiclo.Text
+            If TextBoxMenop_Tipo.Text <> "" Then rec.menop_tipo = TextBoxMenop_Tipo.Text
+            If TextBoxMenop_Disturbi.Text <> "" Then rec.menop_disturbi = TextBoxMenop_Disturbi.Text
+            If TextBoxCommenti.Text <> "" Then rec.commenti = TextBoxCommenti.Text
+            If IsNumeric(TextBoxMenarca.Text) Then rec.menarca = CInt(TextBoxMenarca.Text)
+            If IsNumeric(TextBoxAnamOstetrica1.Text) Then rec.anamOstetrica1 = CInt(TextBoxAnamOstetrica1.Text)
+            If IsNumeric(TextBoxAnamOstetrica2.Text) Then rec.anamOstetrica2 = CInt(TextBoxAnamOstetrica2.Text)
+            If IsNumeric(TextBoxAnamOstetrica3.Text) Then rec.anamOstetrica3 = CInt(TextBoxAnamOstetrica3.Text)
+            If IsNumeric(TextBoxAnamOstetrica4.Text) Then rec.anamOstetrica4 = CInt(TextBoxAnamOstetrica4.Text)
+            If IsNumeric(TextBoxMenop_Anni.Text) Then rec.menop_anni = CInt(TextBoxMenop_Anni.Text)
+            If _recordAttivo Then rec.attivo = "S" Else rec.attivo = "N"
+            rec.mod_data = Now.Date
+            rec.mod_user = actUser.CF
+            If rec.DatiValidi(True) Then
+                ' Worker records are never updated in place: a save always inserts.
+                If Me.codice = 0 Then ret = archivioDB.Table_LavAnamFis_Insert(rec, True)
+                If ret <= 0 Then
+                    Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2084, "Errore. Documento non salvato"))
+                    Exit Sub
+                End If
+                Me.codice = ret
+                Me.codiceModello = 0
+                ' "Modifica": the replaced record is switched off only after the insert succeeded.
+                If _codiceDaSostituire <> 0 Then
+                    archivioDB.Ri_Dis_Attiva("L_AnamFis", _codiceDaSostituire, "N", True)
+                    _codiceDaSostituire = 0
+                End If
+                Me.Aggiorna()
+            End If
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub AnnullaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnnullaToolStripButton.Click
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB.VociLingua(5574, "Annullare le modifiche?")) = MsgBoxResult.Yes Then
+                Me.Aggiorna()
+            End If
+        End If
+    End Sub
+
+    Private Sub ResetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripButton.Click
+        Reset()
+    End Sub
+
+    Private Sub PrecedenteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrecedenteToolStripButton.Click
+        If _codPrev > 0 Then
+            ApriScheda("L_AnamFis", _codPrev, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SuccessivoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuccessivoToolStripButton.Click
+        If _codNext > 0 Then
+            ApriScheda("L_AnamFis", _codNext, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SalvaEsciToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaEsciToolStripButton.Click
+        SalvaToolStripButton_Click(sender, e)
+        If Not _modificato Then Me.Close()
+    End Sub
+#End Region
+
+#Region "*** Procedure per la gestione del Menù"
+    Private Sub mnuDocumento_Nuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Nuovo.Click
+        ' The current record becomes the template of the new one and stays active.
+        Me.codiceModello = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Modifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Modifica.Click
+        ' A new version: copied into a new record, and this one is deactivated on save.
+        Me.codiceModello = Me.codice
+        _codiceDaSostituire = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Rimuovi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Rimuovi.Click
+        CambiaAttivo("N")
+    End Sub
+
+    Private Sub mnuDocumento_Ripristina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
+        CambiaAttivo("S")
+    End Sub
+
+    Private Sub CambiaAttivo(ByVal newStato As String)
+        Try
+            If actUser.Tipo > 2 Then 'Utente
+                Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
+                Exit Sub
+            End If
+            If archivioDB.Ri_Dis_Attiva("L_AnamFis", Me.codice, newStato, True) > 0 Then Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub mnuDocumento_Esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Esci.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuDocumento_ApriLavoratore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_ApriLavoratore.Click
+        If codiceLavoratore > 0 Then ApriScheda("Lavoratore", codiceLavoratore, 0, 0, "")
+    End Sub
+
+    Private Sub mnuControllo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuControllo.Click
+        archivioDB.ShowControlloInfo("L_AnamFis", Me.codice)
+    End Sub
+#End Region
+
+    Private Sub Reset()
+        ComboBoxServMilit.SelectedIndex = 0
+        CheckBoxAttFis.Checked = False
+        CheckBoxDismenorrea.Checked = False
+        TextBoxParto.Text = ""
+        TextBoxSviluppo.Text = ""
+        TextBoxScolarita.Text = ""
+        TextBoxAttFisTipo.Text = ""
+        TextBoxCiclo.Text = ""
+        TextBoxNoteCiclo.Text = ""
+        TextBoxMenop_Tipo.Text = ""
+        TextBoxMenop_Disturbi.Text = ""
+        TextBoxCommenti.Text = ""
+        TextBoxMenarca.Text = ""
+        TextBoxAnamOstetrica1.Text = ""
+        TextBoxAnamOstetrica2.Text = ""
+        TextBoxAnamOstetrica3.Text = ""
+        TextBoxAnamOstetrica4.Text = ""
+        TextBoxMenop_Anni.Text = ""
+    End Sub
+
+    Private Sub Carica(ByVal codice As Int32)
+        Dim rec As Record_Lav_AnamFis
+        Try
+            rec = archivioDB.Table_LavAnamFis_Get(codice, True)
+            _recordAttivo = (rec.attivo = "S")
+            Me.codiceLavoratore = rec.codLav
+            Dim servizio As String = Testo(rec.servMilit).ToUpper
+            ComboBoxServMilit.SelectedIndex = 0
+            If servizio <> "" Then ComboBoxServMilit.SelectedIndex = "ANE".IndexOf(servizio) + 1
+            CheckBoxAttFis.Checked = (rec.attFis = "S")
+            CheckBoxDismenorrea.Checked = (rec.dismenorrea = "S")
+            TextBoxParto.Text = Testo(rec.parto)
+            TextBoxSviluppo.Text = Testo(rec.sviluppo)
+            TextBoxScolarita.Text = Testo(rec.scolarita)
+            TextBoxAttFisTipo.Text = Testo(rec.attFisTipo)
+            TextBoxCiclo.Text = Testo(rec.ciclo)
+            TextBoxNoteCiclo.Text = Testo(rec.noteCiclo)
+            TextBoxMenop_Tipo.Text = Testo(rec.menop_tipo)
+            TextBoxMenop_Disturbi.Text = Testo(rec.menop_disturbi)
+            TextBoxCommenti.Text = Testo(rec.commenti)
+            TextBoxMenarca.Text = Numero(rec.menarca)
+            TextBoxAnamOstetrica1.Text = Numero(rec.anamOstetrica1)
+            TextBoxAnamOstetrica2.Text = Numero(rec.anamOstetrica2)
+            TextBoxAnamOstetrica3.Text = Numero(rec.anamOstetrica3)
+            TextBoxAnamOstetrica4.Text = Numero(rec.anamOstetrica4)
+            TextBoxMenop_Anni.Text = Numero(rec.menop_anni)
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' "@@@@@" (value not set) shows as an empty box.
+    ''' </summary>
+    Private Function Testo(ByVal valore As String) As String
+        If valore = "@@@@@" Then Return ""
+        Return valore
+    End Function
+
+    ''' <summary>
+    ''' -99 (number not set) shows as an empty box.
+    ''' </summary>
+    Private Function Numero(ByVal valore As Integer) As String
+        If valore = -99 Then Return ""
+        Return valore.ToString
+    End Function
+
+End Class

@@ -1,0 +1,191 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class L_Nota
+    Inherits System.Windows.Forms.Form
+
+    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
+        Me.mnuDocumento = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuDocumento_Nuovo = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuDocumento_Modifica = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.mnuDocumento_ApriLavoratore = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.mnuDocumento_Rimuovi = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuDocumento_Ripristina = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.mnuDocumento_Esci = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuControllo = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.AggiornaToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.PrecedenteToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.SuccessivoToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator
+        Me.SalvaToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.SalvaEsciToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.AnnullaToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.ResetToolStripButton = New System.Windows.Forms.ToolStripButton
+        Me.MenuStrip2 = New System.Windows.Forms.MenuStrip
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.LabelTesto = New System.Windows.Forms.Label
+        Me.TextBoxTesto = New System.Windows.Forms.TextBox
+        Me.MenuStrip1.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        Me.Panel1.Controls.Add(Me.LabelTesto)
+        Me.Panel1.Controls.Add(Me.TextBoxTesto)
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDocumento, Me.mnuControllo})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(665, 24)
+        Me.MenuStrip1.TabIndex = 7
+        Me.mnuDocumento.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDocumento_Nuovo, Me.mnuDocumento_Modifica, Me.ToolStripSeparator3, Me.mnuDocumento_ApriLavoratore, Me.ToolStripSeparator4, Me.mnuDocumento_Rimuovi, Me.mnuDocumento_Ripristina, Me.ToolStripSeparator1, Me.mnuDocumento_Esci})
+        Me.mnuDocumento.Name = "mnuDocumento"
+        Me.mnuDocumento.Text = "Documento"
+        Me.mnuDocumento_Nuovo.Name = "mnuDocumento_Nuovo"
+        Me.mnuDocumento_Nuovo.Text = "Nuovo"
+        Me.mnuDocumento_Nuovo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuDocumento_Modifica.Name = "mnuDocumento_Modifica"
+        Me.mnuDocumento_Modifica.Text = "Modifica"
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.mnuDocumento_ApriLavoratore.Name = "mnuDocumento_ApriLavoratore"
+        Me.mnuDocumento_ApriLavoratore.Text = "Apri Lavoratore"
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.mnuDocumento_Rimuovi.Name = "mnuDocumento_Rimuovi"
+        Me.mnuDocumento_Rimuovi.Text = "Rimuovi"
+        Me.mnuDocumento_Ripristina.Name = "mnuDocumento_Ripristina"
+        Me.mnuDocumento_Ripristina.Text = "Ripristina"
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.mnuDocumento_Esci.Name = "mnuDocumento_Esci"
+        Me.mnuDocumento_Esci.Text = "Esci"
+        Me.mnuDocumento_Esci.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuControllo.Name = "mnuControllo"
+        Me.mnuControllo.Text = "Controllo"
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AggiornaToolStripButton, Me.ToolStripSeparator2, Me.PrecedenteToolStripButton, Me.SuccessivoToolStripButton, Me.ToolStripSeparator5, Me.SalvaToolStripButton, Me.SalvaEsciToolStripButton, Me.AnnullaToolStripButton, Me.ResetToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(665, 25)
+        Me.ToolStrip1.TabIndex = 8
+        Me.AggiornaToolStripButton.Name = "AggiornaToolStripButton"
+        Me.AggiornaToolStripButton.Text = "Aggiorna"
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.PrecedenteToolStripButton.Name = "PrecedenteToolStripButton"
+        Me.PrecedenteToolStripButton.Text = "Precedente"
+        Me.SuccessivoToolStripButton.Name = "SuccessivoToolStripButton"
+        Me.SuccessivoToolStripButton.Text = "Successivo"
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.SalvaToolStripButton.Name = "SalvaToolStripButton"
+        Me.SalvaToolStripButton.Text = "Salva"
+        Me.SalvaEsciToolStripButton.Name = "SalvaEsciToolStripButton"
+        Me.SalvaEsciToolStripButton.Text = "Salva + Esci"
+        Me.AnnullaToolStripButton.Name = "AnnullaToolStripButton"
+        Me.AnnullaToolStripButton.Text = "Annulla"
+        Me.ResetToolStripButton.Name = "ResetToolStripButton"
+        Me.ResetToolStripButton.Text = "Reset"
+        '
+        'MenuStrip2
+        '
+        Me.MenuStrip2.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip2.Name = "MenuStrip2"
+        Me.MenuStrip2.TabIndex = 9
+        Me.MenuStrip2.Visible = False
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.AutoScroll = True
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Panel1.Location = New System.Drawing.Point(0, 52)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(665, 206)
+        Me.Panel1.TabIndex = 10
+        '
+        'LabelTesto
+        '
+        Me.LabelTesto.AutoSize = True
+        Me.LabelTesto.Location = New System.Drawing.Point(12, 6)
+        Me.LabelTesto.Name = "LabelTesto"
+        Me.LabelTesto.Text = "Testo"
+        '
+        'TextBoxTesto
+        '
+        Me.TextBoxTesto.Location = New System.Drawing.Point(12, 22)
+        Me.TextBoxTesto.Name = "TextBoxTesto"
+        Me.TextBoxTesto.Size = New System.Drawing.Size(641, 150)
+        Me.TextBoxTesto.Multiline = True
+        Me.TextBoxTesto.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TextBoxTesto.TabIndex = 1
+        '
+        'L_Nota
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(665, 258)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Controls.Add(Me.MenuStrip2)
+        Me.MainMenuStrip = Me.MenuStrip2
+        Me.Name = "L_Nota"
+        Me.Text = "Nota"
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDocumento_Nuovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDocumento_Modifica As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDocumento_ApriLavoratore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDocumento_Rimuovi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDocumento_Ripristina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDocumento_Esci As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuControllo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents AggiornaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrecedenteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SuccessivoToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalvaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SalvaEsciToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AnnullaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ResetToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelTesto As System.Windows.Forms.Label
+    Friend WithEvents TextBoxTesto As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,22 @@
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        'Il database di sistema è aperto prima che MainMenu_Load lo usi
+        Protected Overrides Sub OnCreateMainForm()
+            systemDB = New DbSistema
+            systemDB.Apri()
+            Me.MainForm = Global.Sytebex.MainMenu
+        End Sub
+
+    End Class
+
+End Namespace
