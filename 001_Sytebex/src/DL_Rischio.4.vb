@@ -335,4 +335,92 @@ Partial Public Class DL_Rischio
 
 #End Region
 
+#Region "Cascate e campi numerici delle righe"
+
+    ''' <summary>
+    ''' The control of the given family on the same row (same number) as sender.
+    ''' </summary>
+    Private Function ControlloRiga(ByVal famiglia As String, ByVal sender As Object) As Control
+        Dim nome As String = CType(sender, Control).Name
+        Return Me.Controls.Find(famiglia & nome.Substring(nome.LastIndexOf("_")), True)(0)
+    End Function
+
+    ''' <summary>
+    ''' Same lookup as ButtonLookupUM_Click, for the unit of each row.
+    ''' </summary>
+    Private Sub ButtonLookUpUM_n_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            ButtonLookUpUM_1.Click, ButtonLookUpUM_2.Click, ButtonLookUpUM_3.Click, ButtonLookUpUM_4.Click, _
+            ButtonLookUpUM_5.Click, ButtonLookUpUM_6.Click, ButtonLookUpUM_7.Click, ButtonLookUpUM_8.Click, _
+            ButtonLookUpUM_9.Click, ButtonLookUpUM_10.Click, ButtonLookUpUM_11.Click, ButtonLookUpUM_12.Click
+        Try
+            Dim res As resCascata = goCascata(TipoCascata.L, "", "2373", False)
+            If res.esito = 0 Then ControlloRiga("TextBoxUM", sender).Text = res.testo
+        Catch ex As Exception : ExceptionMessage(ex) : End Try
+    End Sub
+
+    ''' <summary>
+    ''' Same lookup as ButtonLookupNCas_1_Click, for rows 6 to 12.
+    ''' </summary>
+    Private Sub ButtonLookupNCas_n_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            ButtonLookupNCas_6.Click, ButtonLookupNCas_7.Click, ButtonLookupNCas_8.Click, ButtonLookupNCas_9.Click, _
+            ButtonLookupNCas_10.Click, ButtonLookupNCas_11.Click, ButtonLookupNCas_12.Click
+        Try
+            Dim textBoxNCas As Control = ControlloRiga("TextBoxNCas", sender)
+            Dim res As resCascata
+            If _isAllegatoXLII Then
+                res = goCascata(TipoCascata.XLII, textBoxNCas.Text.Trim, "", False)
+            Else
+                res = goCascata(TipoCascata.NC, textBoxNCas.Text.Trim, "", False)
+            End If
+            If res.esito = 0 Then textBoxNCas.Text = res.codice1
+        Catch ex As Exception : ExceptionMessage(ex) : End Try
+    End Sub
+
+    ''' <summary>
+    ''' F9 on an N.CAS field opens its lookup (the [F9] label over the column).
+    ''' </summary>
+    Private Sub TextBoxNCas_n_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _
+            TextBoxNCas_1.KeyDown, TextBoxNCas_2.KeyDown, TextBoxNCas_3.KeyDown, TextBoxNCas_4.KeyDown, _
+            TextBoxNCas_5.KeyDown, TextBoxNCas_6.KeyDown, TextBoxNCas_7.KeyDown, TextBoxNCas_8.KeyDown, _
+            TextBoxNCas_9.KeyDown, TextBoxNCas_10.KeyDown, TextBoxNCas_11.KeyDown, TextBoxNCas_12.KeyDown
+        If e.KeyCode = Keys.F9 Then CType(ControlloRiga("ButtonLookupNCas", sender), Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Numeric fields: only digits and the decimal comma are typed, as in L_EsameZoom.
+    ''' </summary>
+    Private Sub MaskedTextBoxNumerico_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MaskedTextBoxMisura.KeyPress, _
+            MaskedTextBoxQtaAnno_1.KeyPress, MaskedTextBoxQtaAnno_2.KeyPress, MaskedTextBoxQtaAnno_3.KeyPress, MaskedTextBoxQtaAnno_4.KeyPress, _
+            MaskedTextBoxQtaAnno_5.KeyPress, MaskedTextBoxQtaAnno_6.KeyPress, MaskedTextBoxQtaAnno_7.KeyPress, MaskedTextBoxQtaAnno_8.KeyPress, _
+            MaskedTextBoxQtaAnno_9.KeyPress, MaskedTextBoxQtaAnno_10.KeyPress, MaskedTextBoxQtaAnno_11.KeyPress, MaskedTextBoxQtaAnno_12.KeyPress
+        Try
+            e.KeyChar = FunzioniGen.forzaInputNumerico(e, True)
+        Catch ex As Exception
+            Call FunzioniGen.ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Empty passes; non-numeric text is cleared with a beep and focus is held.
+    ''' </summary>
+    Private Sub MaskedTextBoxNumerico_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MaskedTextBoxMisura.Validating, _
+            MaskedTextBoxQtaAnno_1.Validating, MaskedTextBoxQtaAnno_2.Validating, MaskedTextBoxQtaAnno_3.Validating, MaskedTextBoxQtaAnno_4.Validating, _
+            MaskedTextBoxQtaAnno_5.Validating, MaskedTextBoxQtaAnno_6.Validating, MaskedTextBoxQtaAnno_7.Validating, MaskedTextBoxQtaAnno_8.Validating, _
+            MaskedTextBoxQtaAnno_9.Validating, MaskedTextBoxQtaAnno_10.Validating, MaskedTextBoxQtaAnno_11.Validating, MaskedTextBoxQtaAnno_12.Validating
+        Try
+            Dim campo As MaskedTextBox = CType(sender, MaskedTextBox)
+            If campo.Text <> "" Then
+                If Not IsNumeric(campo.Text) Then
+                    campo.Text = ""
+                    Beep()
+                    e.Cancel = True
+                End If
+            End If
+        Catch ex As Exception
+            Call FunzioniGen.ExceptionMessage(ex)
+        End Try
+    End Sub
+
+#End Region
+
 End Class

@@ -43,7 +43,7 @@ Partial Public Class DbArchivio
                     Return -1
                 End If
 
-                If Encrypt(oldPwd, "+") <> _password Then
+                If Encrypt(oldPwd.ToUpper, "+") <> _password Then
                     Messaggio(TipoMsg.Exclamation, _
                                 systemDB.VociLingua(12, "Password errata"))
                     Return -1
@@ -65,7 +65,7 @@ Partial Public Class DbArchivio
             End If
 
             If newPwd <> "" Then
-                nuovoCodice = Encrypt(newPwd, "+")
+                nuovoCodice = Encrypt(newPwd.ToUpper, "+")
                 nuovoOwner = userID
             Else
                 nuovoCodice = ""

@@ -91,13 +91,13 @@ Public Class ElencoGen
         dt = archivioDB.GetDataTable("ElencoNDN")
         dt.Columns.Add("Valore", Type.GetType("System.String"))
         For Each r As DataRow In dt.Rows
-          r("Valore") = LeggiValore("", "NDN", r("Rif1").ToString, r("Rif2").ToString).valore
+          r("Valore") = LeggiValore("", "NDN", r("Rif1").ToString, r("Rif2").ToString).valore.Replace("@@@@@", "")
         Next
       Case "TXT"
         dt = archivioDB.GetDataTable("ElencoTXT")
         dt.Columns.Add("Valore", Type.GetType("System.String"))
         For Each r As DataRow In dt.Rows
-          r("Valore") = LeggiValore(r("Codice").ToString, "TXT", "@@@@@", "@@@@@").valore
+          r("Valore") = LeggiValore(r("Codice").ToString, "TXT", "@@@@@", "@@@@@").valore.Replace("@@@@@", "")
         Next
       Case "Tariffe"
         dt = archivioDB.GetDataTable("ElencoTariffe")

@@ -216,29 +216,6 @@ Partial Class L_Accertamento
     Friend WithEvents AnnullaToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ResetToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents mnuDocumento As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuDocumento_Nuovo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuDocumento_Modifica As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuDocumento_ApriLavoratore As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuDocumento_Rimuovi As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuDocumento_Ripristina As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuDocumento_Esci As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuControllo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-    Friend WithEvents AggiornaToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PrecedenteToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SuccessivoToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SalvaToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SalvaEsciToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents AnnullaToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ResetToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents LabelScadenza As System.Windows.Forms.Label
     Friend WithEvents DateTimePickerScadenza As System.Windows.Forms.DateTimePicker

@@ -185,7 +185,7 @@ Public Class L_Anagrafica
             rec.codice = Me.codice
             rec.codLav = Me.codiceLavoratore
             If TextBoxNome.Text <> "" Then rec.nome = TextBoxNome.Text
-            If ComboBoxSesso.Text <> "" Then rec.sesso = ComboBoxSesso.Text
+            If ComboBoxSesso.SelectedIndex >= 0 Then rec.sesso = CStr(ComboBoxSesso.SelectedItem)
             If DateTimePickerN_Data.Checked Then rec.n_data = DateTimePickerN_Data.Value.Date
             If DateTimePickerDataAssunzione.Checked Then rec.dataAssunzione = DateTimePickerDataAssunzione.Value.Date
             If TextBoxCF.Text <> "" Then rec.cf = TextBoxCF.Text
@@ -322,7 +322,7 @@ Public Class L_Anagrafica
     Private Sub Reset()
         ' A blank new worker takes the name passed by the caller, if any.
         TextBoxNome.Text = nomeNuovoLavoratore
-        ComboBoxSesso.Text = "M"
+        ComboBoxSesso.SelectedItem = "M"
         DateTimePickerN_Data.Value = Now.Date
         DateTimePickerN_Data.Checked = False
         DateTimePickerDataAssunzione.Value = Now.Date
@@ -354,7 +354,7 @@ Public Class L_Anagrafica
             rec = archivioDB.Table_LavAnagrafica_Get(codice, False)
             _recordAttivo = (rec.attivo = "S")
             Me.codiceLavoratore = rec.codLav
-            ComboBoxSesso.Text = rec.sesso
+            ComboBoxSesso.SelectedItem = rec.sesso
             If rec.n_data <> #1/1/1900# Then DateTimePickerN_Data.Value = rec.n_data
             DateTimePickerN_Data.Checked = (rec.n_data <> #1/1/1900#)
             If rec.dataAssunzione <> #1/1/1900# Then DateTimePickerDataAssunzione.Value = rec.dataAssunzione

@@ -128,7 +128,7 @@ Partial Class L_Diario
         Me.Panel1.Controls.Add(Me.TextBoxTesto)
         Me.Panel1.Location = New System.Drawing.Point(0, 52)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(665, 246)
+        Me.Panel1.Size = New System.Drawing.Size(665, 247)
         Me.Panel1.TabIndex = 10
         '
         Me.LabelData.AutoSize = True
@@ -145,8 +145,8 @@ Partial Class L_Diario
         Me.LabelAutore.Location = New System.Drawing.Point(150, 6)
         Me.LabelAutore.Name = "LabelAutore"
         Me.LabelAutore.Text = "Autore"
+        Me.TextBoxAutore.MaxLength = 30
         Me.TextBoxAutore.Location = New System.Drawing.Point(150, 22)
-        Me.TextBoxAutore.MaxLength = 100
         Me.TextBoxAutore.Name = "TextBoxAutore"
         Me.TextBoxAutore.Size = New System.Drawing.Size(503, 20)
         Me.TextBoxAutore.TabIndex = 1
@@ -154,11 +154,11 @@ Partial Class L_Diario
         Me.LabelTesto.Location = New System.Drawing.Point(12, 51)
         Me.LabelTesto.Name = "LabelTesto"
         Me.LabelTesto.Text = "Testo"
-        Me.TextBoxTesto.Location = New System.Drawing.Point(12, 67)
         Me.TextBoxTesto.MaxLength = 4000
         Me.TextBoxTesto.Multiline = True
-        Me.TextBoxTesto.Name = "TextBoxTesto"
         Me.TextBoxTesto.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TextBoxTesto.Location = New System.Drawing.Point(12, 67)
+        Me.TextBoxTesto.Name = "TextBoxTesto"
         Me.TextBoxTesto.Size = New System.Drawing.Size(641, 160)
         Me.TextBoxTesto.TabIndex = 2
         '
@@ -166,7 +166,7 @@ Partial Class L_Diario
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(665, 298)
+        Me.ClientSize = New System.Drawing.Size(665, 299)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)

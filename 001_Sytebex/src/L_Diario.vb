@@ -115,11 +115,10 @@ Public Class L_Diario
 
     Private Sub LeggiLabel()
         Try
-            If _editabile Then
-                LabelTesto.ForeColor = coloreCampoObbligatorio
-            Else
-                LabelTesto.ForeColor = SystemColors.ControlText
-            End If
+            ' Mandatory fields are marked only while the fields can be edited.
+            Dim colore As Color = SystemColors.ControlText
+            If _editabile Then colore = coloreCampoObbligatorio
+            LabelTesto.ForeColor = colore
             Me.Text = systemDB.VociLingua(9999, "Diario assistenziale")
             mnuDocumento.Text = systemDB.VociLingua(5581, mnuDocumento.Text)
             mnuDocumento_Nuovo.Text = systemDB.VociLingua(3054, mnuDocumento_Nuovo.Text)

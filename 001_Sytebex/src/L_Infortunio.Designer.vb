@@ -45,7 +45,7 @@ Partial Class L_Infortunio
         Me.MenuStrip2 = New System.Windows.Forms.MenuStrip
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.LabelData = New System.Windows.Forms.Label
-        Me.MaskedTextBoxData = New System.Windows.Forms.MaskedTextBox
+        Me.DateTimePickerData = New System.Windows.Forms.DateTimePicker
         Me.LabelTipo = New System.Windows.Forms.Label
         Me.TextBoxTipo = New System.Windows.Forms.TextBox
         Me.LabelTipoDanno1 = New System.Windows.Forms.Label
@@ -66,7 +66,7 @@ Partial Class L_Infortunio
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         Me.Panel1.Controls.Add(Me.LabelData)
-        Me.Panel1.Controls.Add(Me.MaskedTextBoxData)
+        Me.Panel1.Controls.Add(Me.DateTimePickerData)
         Me.Panel1.Controls.Add(Me.LabelTipo)
         Me.Panel1.Controls.Add(Me.TextBoxTipo)
         Me.Panel1.Controls.Add(Me.LabelTipoDanno1)
@@ -161,24 +161,25 @@ Partial Class L_Infortunio
         Me.LabelData.Name = "LabelData"
         Me.LabelData.Text = "Data"
         '
-        'MaskedTextBoxData
+        'DateTimePickerData
         '
-        Me.MaskedTextBoxData.Location = New System.Drawing.Point(12, 22)
-        Me.MaskedTextBoxData.Name = "MaskedTextBoxData"
-        Me.MaskedTextBoxData.Size = New System.Drawing.Size(80, 20)
-        Me.MaskedTextBoxData.Mask = "00/00/0000"
-        Me.MaskedTextBoxData.TabIndex = 1
+        Me.DateTimePickerData.Location = New System.Drawing.Point(12, 22)
+        Me.DateTimePickerData.Name = "DateTimePickerData"
+        Me.DateTimePickerData.Size = New System.Drawing.Size(110, 20)
+        Me.DateTimePickerData.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.DateTimePickerData.ShowCheckBox = True
+        Me.DateTimePickerData.TabIndex = 1
         '
         'LabelTipo
         '
         Me.LabelTipo.AutoSize = True
-        Me.LabelTipo.Location = New System.Drawing.Point(110, 6)
+        Me.LabelTipo.Location = New System.Drawing.Point(140, 6)
         Me.LabelTipo.Name = "LabelTipo"
         Me.LabelTipo.Text = "Ambito"
         '
         'TextBoxTipo
         '
-        Me.TextBoxTipo.Location = New System.Drawing.Point(110, 22)
+        Me.TextBoxTipo.Location = New System.Drawing.Point(140, 22)
         Me.TextBoxTipo.Name = "TextBoxTipo"
         Me.TextBoxTipo.Size = New System.Drawing.Size(300, 20)
         Me.TextBoxTipo.MaxLength = 100
@@ -328,7 +329,7 @@ Partial Class L_Infortunio
     Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents LabelData As System.Windows.Forms.Label
-    Friend WithEvents MaskedTextBoxData As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents DateTimePickerData As System.Windows.Forms.DateTimePicker
     Friend WithEvents LabelTipo As System.Windows.Forms.Label
     Friend WithEvents TextBoxTipo As System.Windows.Forms.TextBox
     Friend WithEvents LabelTipoDanno1 As System.Windows.Forms.Label

@@ -170,7 +170,7 @@ Public Class L_Infortunio
         rec.Reset(True)
         rec.codice = Me.codice
         rec.codLav = Me.codiceLavoratore
-        If IsDate(MaskedTextBoxData.Text) Then rec.data = CDate(MaskedTextBoxData.Text)
+        If DateTimePickerData.Checked Then rec.data = DateTimePickerData.Value.Date
         If TextBoxTipo.Text <> "" Then rec.tipo = TextBoxTipo.Text
         If ComboBoxTipoDanno1.Text.Trim <> "" Then rec.tipoDanno1 = ComboBoxTipoDanno1.Text.Trim
         If ComboBoxTipoDanno2.Text.Trim <> "" Then rec.tipoDanno2 = ComboBoxTipoDanno2.Text.Trim
@@ -289,7 +289,7 @@ Public Class L_Infortunio
 
     Private Sub Reset()
         Try
-            MaskedTextBoxData.Text = ""
+            ImpostaData(DateTimePickerData, Now.Date)
             TextBoxTipo.Text = ""
             ComboBoxTipoDanno1.Text = ""
             ComboBoxTipoDanno2.Text = ""
@@ -309,7 +309,7 @@ Public Class L_Infortunio
             rec = archivioDB.Table_LavInfortuni_Get(codice, False)
             _recordAttivo = (rec.attivo = "S")
             Me.codiceLavoratore = rec.codLav
-            MaskedTextBoxData.Text = TestoData(rec.data)
+            ImpostaData(DateTimePickerData, rec.data)
             TextBoxTipo.Text = rec.tipo
             ComboBoxTipoDanno1.Text = rec.tipoDanno1
             ComboBoxTipoDanno2.Text = rec.tipoDanno2
@@ -337,8 +337,9 @@ Public Class L_Infortunio
         End Try
     End Sub
 
-    Private Shared Function TestoData(ByVal d As Date) As String
-        If d = #1/1/1900# Then Return ""
-        Return d.ToString("dd/MM/yyyy")
-    End Function
+    ''' <summary>1/1/1900 marks a date not given: the box is then left unchecked.</summary>
+    Private Shared Sub ImpostaData(ByVal dtp As DateTimePicker, ByVal d As Date)
+        dtp.Value = If(d = #1/1/1900#, Now.Date, d)
+        dtp.Checked = (d <> #1/1/1900#)
+    End Sub
 End Class

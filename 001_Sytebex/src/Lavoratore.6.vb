@@ -377,7 +377,7 @@ Partial Public Class Lavoratore
     Private Sub ButtonPrint_12_Click(sender As Object, e As EventArgs) Handles ButtonPrint_12.Click
         ApriElemento(12, True)
     End Sub
-    Private Sub ButtonPrint_13_Click(sender As Object, e As EventArgs) Handles ButtonPrint_13.Click
+    Private Sub ButtonPrint_13_Click(sender As Object, e As EventArgs) Handles ButtonPrint_13.Click, ButtonApri_13.Click
         ApriElemento(13, True)
     End Sub
     Private Sub ButtonPrint_14_Click(sender As Object, e As EventArgs) Handles ButtonPrint_14.Click

@@ -2287,6 +2287,7 @@ Partial Class Lavoratore
         Me.ButtonAdd_13.Image = CType(resources.GetObject("ButtonAdd_13.Image"), System.Drawing.Image)
         Me.ButtonAdd_13.Location = New System.Drawing.Point(112, 87)
         Me.ButtonAdd_13.Name = "ButtonAdd_13"
+        Me.ButtonAdd_13.Visible = False
         Me.ButtonAdd_13.Size = New System.Drawing.Size(27, 23)
         Me.ButtonAdd_13.TabIndex = 36
         Me.ButtonAdd_13.UseVisualStyleBackColor = True

@@ -242,7 +242,7 @@ Partial Public Class SelezioneLavoratori
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_1
                         ' The criteria visite_statoEQ_1 to visite_statoEQ_23 map to positions 0 to
                         ' 22 of _elencoEsami. That list must already hold at least 23 items when
-                        ' this runs, or Item throws. valore must convert to a Short, from -32768
+                        ' this runs, or indexing throws. valore must convert to a Short, from -32768
                         ' to 32767.
                         _elencoEsami(0).stato = CShort(rec.valore)
                     Case FunzioniLoc.TipoCriterioSel.visite_statoEQ_2

@@ -34,13 +34,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim doc As StampaDoc = StampaDoc.Carica(Me, RecordSelectionFormula)
             doc.Stampa(nCopies, collated, startPageN, endPageN)
         End Sub
-
-        ''' <summary>Report name used for the page layout (the class name, e.g. "docSan").</summary>
-        Friend Overridable ReadOnly Property NomeReport() As String
-            Get
-                Return Me.GetType().Name
-            End Get
-        End Property
     End Class
 
     Public Class ReportClass

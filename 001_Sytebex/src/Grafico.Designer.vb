@@ -1,0 +1,43 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Grafico
+  Inherits System.Windows.Forms.Form
+
+  'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    Try
+      If disposing AndAlso components IsNot Nothing Then
+        components.Dispose()
+      End If
+    Finally
+      MyBase.Dispose(disposing)
+    End Try
+  End Sub
+
+  'Richiesto da Progettazione form
+  Private components As System.ComponentModel.IContainer
+
+  <System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    Me.Chart1 = New System.Windows.Forms.DataVisualization.Charting.Chart()
+    Me.SuspendLayout()
+    '
+    'Chart1
+    '
+    Me.Chart1.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.Chart1.Name = "Chart1"
+    '
+    'Grafico
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(640, 480)
+    Me.Controls.Add(Me.Chart1)
+    Me.Name = "Grafico"
+    Me.Text = "Grafico"
+    Me.ResumeLayout(False)
+    Me.PerformLayout()
+
+  End Sub
+  Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
+End Class

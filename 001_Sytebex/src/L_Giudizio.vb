@@ -1,0 +1,436 @@
+Option Strict On
+Option Explicit On
+
+''' <summary>
+''' The record card for one fitness-for-work judgement of a worker. Set codice to open a record, or leave it 0 with
+''' codiceModello or codiceLavoratore set to create one. Modelled on L_Allegato.
+''' </summary>
+Public Class L_Giudizio
+    ''' <summary>Codice del record visualizzato (0 = nuovo)</summary>
+    Public codice As Int32 = 0
+    ''' <summary>Codice del lavoratore al quale è associato il record</summary>
+    Public codiceLavoratore As Int32 = 0
+    ''' <summary>Record da usare come modello per un nuovo documento</summary>
+    Public codiceModello As Int32 = 0
+    Private _codiceDaSostituire As Int32 = 0
+    Private _codPrev As Int32 = 0, _codNext As Int32 = 0
+    Private _stato As String = ""
+    Private _editabile As Boolean = False
+    Private _modificato As Boolean = False
+    ' True until a loaded record says otherwise: a blank new record is active.
+    Private _recordAttivo As Boolean = True
+    ' Free-text judgements of older records, carried over to a new version.
+    Private _mansGiudizio As String = "", _riGiudizio As String = ""
+    Private ReadOnly Property _rischi As RadioButton()
+        Get
+            Return New RadioButton() {RadioButtonRischi_0, RadioButtonRischi_1, RadioButtonRischi_2, RadioButtonRischi_3, RadioButtonRischi_4, RadioButtonRischi_5}
+        End Get
+    End Property
+    Private ReadOnly Property _altriRischi As CheckBox()
+        Get
+            Return New CheckBox() {CheckBoxAltriRischi_1, CheckBoxAltriRischi_2, CheckBoxAltriRischi_3, CheckBoxAltriRischi_4, CheckBoxAltriRischi_5}
+        End Get
+    End Property
+
+    Public Sub Aggiorna()
+        Try
+            MainMenu.ProgressBar_Attiva(301, 30, False, "", False)
+            MainMenu.ProgressBar_Incrementa()
+            _codPrev = 0
+            _codNext = 0
+            RiempiCombo()
+            If Me.codice = 0 Then
+                _editabile = True
+                If Me.codiceModello <> 0 Then
+                    Carica(Me.codiceModello)
+                Else
+                    _recordAttivo = True
+                    Reset()
+                End If
+                CambiaStato("edit")
+            Else
+                _editabile = False
+                Carica(Me.codice)
+                CalcolaCodiciAdiacenti("L_Giudizio", codiceLavoratore, codice, _codPrev, _codNext)
+                CambiaStato("readOnly")
+            End If
+            LeggiLabel()
+            Me.Text &= " - " & archivioDB.GetAttributo("L_nomeNascita", codiceLavoratore, #1/1/1900#, #1/1/1900#, "", 0)
+            If Not _recordAttivo Then
+                Me.Text &= " - " & systemDB(9999, "RIMOSSO")
+            End If
+            If actUser.Tipo > 2 Then 'Utente
+                mnuDocumento_Rimuovi.Enabled = False
+                mnuDocumento_Ripristina.Enabled = False
+            End If
+            MainMenu.ProgressBar_Incrementa()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        Finally
+            MainMenu.ProgressBar_Disattiva()
+        End Try
+    End Sub
+
+    Private Sub L_Giudizio_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB(5574, "Annullare le modifiche?")) = MsgBoxResult.No Then
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub L_Giudizio_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
+            ColoraForm(Me)
+            Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub L_Giudizio_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ColoraForm(Me)
+    End Sub
+
+    Private Sub CambiaStato(ByVal newStato As String)
+        Try
+            _stato = newStato
+            Dim modifica As Boolean = (_stato = "edit")
+            ' Entering edit counts as a change, so closing or cancelling always asks.
+            _modificato = modifica
+            AggiornaToolStripButton.Enabled = Not modifica
+            PrecedenteToolStripButton.Enabled = Not modifica
+            SuccessivoToolStripButton.Enabled = Not modifica
+            SalvaToolStripButton.Enabled = modifica
+            SalvaEsciToolStripButton.Enabled = modifica
+            AnnullaToolStripButton.Enabled = modifica
+            ResetToolStripButton.Enabled = modifica
+            mnuDocumento_Nuovo.Enabled = Not modifica
+            mnuDocumento_Modifica.Enabled = Not modifica
+            mnuDocumento_ApriLavoratore.Enabled = Not modifica
+            mnuDocumento_Rimuovi.Enabled = (Not modifica) And _recordAttivo
+            mnuDocumento_Ripristina.Enabled = (Not modifica) And Not _recordAttivo
+            mnuControllo.Enabled = Not modifica
+            abilitaOggetti(Panel1, modifica, False)
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub LeggiLabel()
+        Try
+            If _editabile Then
+                LabelData.ForeColor = coloreCampoObbligatorio
+            Else
+                LabelData.ForeColor = SystemColors.ControlText
+            End If
+            Me.Text = systemDB(9999, "Giudizio di idoneità")
+            mnuDocumento.Text = systemDB(5581, mnuDocumento.Text)
+            mnuDocumento_Nuovo.Text = systemDB(3054, mnuDocumento_Nuovo.Text)
+            mnuDocumento_Modifica.Text = systemDB(1070, mnuDocumento_Modifica.Text)
+            mnuDocumento_ApriLavoratore.Text = systemDB(9999, mnuDocumento_ApriLavoratore.Text)
+            mnuDocumento_Rimuovi.Text = systemDB(1045, mnuDocumento_Rimuovi.Text)
+            mnuDocumento_Ripristina.Text = systemDB(1046, mnuDocumento_Ripristina.Text)
+            mnuDocumento_Esci.Text = systemDB(3634, mnuDocumento_Esci.Text)
+            mnuControllo.Text = systemDB(3071, mnuControllo.Text)
+            AggiornaToolStripButton.Text = systemDB(5563, AggiornaToolStripButton.Text)
+            PrecedenteToolStripButton.Text = systemDB(9999, PrecedenteToolStripButton.Text)
+            SuccessivoToolStripButton.Text = systemDB(9999, SuccessivoToolStripButton.Text)
+            SalvaToolStripButton.Text = systemDB(3014, SalvaToolStripButton.Text)
+            SalvaEsciToolStripButton.Text = systemDB(9999, SalvaEsciToolStripButton.Text)
+            AnnullaToolStripButton.Text = systemDB(2031, AnnullaToolStripButton.Text)
+            ResetToolStripButton.Text = systemDB(3684, ResetToolStripButton.Text)
+            LabelData.Text = systemDB(3057, LabelData.Text)
+            CheckBoxAltriRischi_1.Text = systemDB(9999, CheckBoxAltriRischi_1.Text)
+            CheckBoxAltriRischi_2.Text = systemDB(9999, CheckBoxAltriRischi_2.Text)
+            CheckBoxAltriRischi_3.Text = systemDB(9999, CheckBoxAltriRischi_3.Text)
+            CheckBoxAltriRischi_4.Text = systemDB(9999, CheckBoxAltriRischi_4.Text)
+            CheckBoxAltriRischi_5.Text = systemDB(9999, CheckBoxAltriRischi_5.Text)
+            LabelMansTipoGiudizio.Text = systemDB(5639, LabelMansTipoGiudizio.Text)
+            LabelRITipoGiudizio.Text = systemDB(5640, LabelRITipoGiudizio.Text)
+            LabelMansLimitazioni.Text = systemDB(9999, LabelMansLimitazioni.Text)
+            LabelRICondizioni.Text = systemDB(9999, LabelRICondizioni.Text)
+            LabelMansPrescrizioni.Text = systemDB(9999, LabelMansPrescrizioni.Text)
+            LabelRIPrescrizioni.Text = systemDB(9999, LabelRIPrescrizioni.Text)
+            LabelLimCat.Text = systemDB(9999, LabelLimCat.Text)
+            LabelPrescCat.Text = systemDB(9999, LabelPrescCat.Text)
+            LabelCommenti.Text = systemDB(3216, LabelCommenti.Text)
+            For i As Integer = 0 To 5
+                ' The exposure classes are named by the language list, as in L_Visita.
+                Dim voce As String = systemDB.VociLinguaElenco("TipoRischio", i)
+                If voce <> "" Then _rischi(i).Text = voce
+            Next
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+#Region "*** Procedure per la gestione della Toolbar"
+    Private Sub AggiornaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornaToolStripButton.Click
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub SalvaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaToolStripButton.Click
+        Try
+            If Salva() Then Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reads the fields into a new record and inserts it (worker records are never updated in
+    ''' place). After "Modifica" the replaced record is deactivated once the insert has succeeded.
+    ''' Returns False when the data are not valid or the insert fails; codice then stays 0.
+    ''' </summary>
+    Friend Function Salva() As Boolean
+        Dim rec As New Record_Lav_Giudizi
+        Dim ret As Int32 = 0
+        eliminaSpazi(Panel1)
+        troncaTesti(Panel1)
+        rec.Reset(True)
+        rec.codice = Me.codice
+        rec.codLav = Me.codiceLavoratore
+        If DateTimePickerData.Checked Then rec.data = DateTimePickerData.Value.Date
+        rec.tipoRischio = 5
+        For i As Short = 0 To 5
+            If _rischi(i).Checked Then rec.tipoRischio = i
+        Next
+        For i As Integer = 0 To 4
+            If _altriRischi(i).Checked Then rec.altriRischi(i) = "S"
+        Next
+        If ComboBoxMansTipoGiudizio.SelectedValue IsNot Nothing Then rec.mansTipoGiudizio = CShort(ComboBoxMansTipoGiudizio.SelectedValue)
+        If ComboBoxRITipoGiudizio.SelectedValue IsNot Nothing Then rec.riTipoGiudizio = CShort(ComboBoxRITipoGiudizio.SelectedValue)
+        If _mansGiudizio <> "" Then rec.mansGiudizio = _mansGiudizio
+        If _riGiudizio <> "" Then rec.riGiudizio = _riGiudizio
+        If ComboBoxMansLimitazioni.Text.Trim <> "" Then rec.mansLimitazioni = ComboBoxMansLimitazioni.Text.Trim
+        If ComboBoxMansPrescrizioni.Text.Trim <> "" Then rec.mansPrescrizioni = ComboBoxMansPrescrizioni.Text.Trim
+        If ComboBoxRICondizioni.Text.Trim <> "" Then rec.riCondizioni = ComboBoxRICondizioni.Text.Trim
+        If TextBoxRIPrescrizioni.Text <> "" Then rec.riPrescrizioni = TextBoxRIPrescrizioni.Text
+        For i As Integer = 0 To CheckedListBoxLimCat.Items.Count - 1
+            If CheckedListBoxLimCat.GetItemChecked(i) Then rec.mansLimitazioniCategorie(i) = "S"
+        Next
+        For i As Integer = 0 To CheckedListBoxPrescCat.Items.Count - 1
+            If CheckedListBoxPrescCat.GetItemChecked(i) Then rec.mansPrescrizioniCategorie(i) = "S"
+        Next
+        If TextBoxCommenti.Text <> "" Then rec.commenti = TextBoxCommenti.Text
+        If _recordAttivo Then
+            rec.attivo = "S"
+        Else
+            rec.attivo = "N"
+        End If
+        rec.mod_data = Now.Date
+        rec.mod_user = actUser.CF
+        If Not rec.DatiValidi(True) Then Return False
+        If Me.codice = 0 Then ret = archivioDB.Table_LavGiudizi_Insert(rec, True)
+        If ret <= 0 Then
+            Messaggio(TipoMsg.Exclamation, systemDB(2084, "Errore. Documento non salvato"))
+            Return False
+        End If
+        Me.codice = ret
+        Me.codiceModello = 0
+        If _codiceDaSostituire <> 0 Then
+            archivioDB.Ri_Dis_Attiva("L_Giudizio", _codiceDaSostituire, "N", True)
+            _codiceDaSostituire = 0
+        End If
+        Return True
+    End Function
+
+    Private Sub AnnullaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnnullaToolStripButton.Click
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB(5574, "Annullare le modifiche?")) = MsgBoxResult.Yes Then
+                Me.Aggiorna()
+            End If
+        End If
+    End Sub
+
+    Private Sub ResetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripButton.Click
+        Reset()
+    End Sub
+
+    Private Sub PrecedenteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrecedenteToolStripButton.Click
+        If _codPrev > 0 Then
+            ApriScheda("L_Giudizio", _codPrev, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SuccessivoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuccessivoToolStripButton.Click
+        If _codNext > 0 Then
+            ApriScheda("L_Giudizio", _codNext, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SalvaEsciToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaEsciToolStripButton.Click
+        SalvaToolStripButton_Click(sender, e)
+        If Not _modificato Then Me.Close()
+    End Sub
+#End Region
+
+#Region "*** Procedure per la gestione del Menu"
+    Private Sub mnuDocumento_Nuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Nuovo.Click
+        Me.codiceModello = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Modifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Modifica.Click
+        ' The record is copied into a new one; on save this one is deactivated.
+        Me.codiceModello = Me.codice
+        _codiceDaSostituire = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Rimuovi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Rimuovi.Click
+        CambiaAttivo("N")
+    End Sub
+
+    Private Sub mnuDocumento_Ripristina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
+        CambiaAttivo("S")
+    End Sub
+
+    Private Sub CambiaAttivo(ByVal stato As String)
+        Try
+            If actUser.Tipo > 2 Then 'Utente
+                Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
+                Exit Sub
+            End If
+            If archivioDB.Ri_Dis_Attiva("L_Giudizio", Me.codice, stato, True) > 0 Then
+                Me.Aggiorna()
+            End If
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub mnuDocumento_Esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Esci.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuDocumento_ApriLavoratore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_ApriLavoratore.Click
+        If codiceLavoratore > 0 Then ApriScheda("Lavoratore", codiceLavoratore, 0, 0, "")
+    End Sub
+
+    Private Sub mnuControllo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuControllo.Click
+        archivioDB.ShowControlloInfo("L_Giudizio", Me.codice)
+    End Sub
+#End Region
+
+    Private Sub Reset()
+        Try
+            ImpostaData(DateTimePickerData, Now.Date)
+            ' As Record_Lav_Giudizi.Reset: exposure to the risks of 81/2008.
+            RadioButtonRischi_4.Checked = True
+            For i As Integer = 0 To 4
+                _altriRischi(i).Checked = False
+            Next
+            ComboBoxMansTipoGiudizio.SelectedValue = 0
+            ComboBoxRITipoGiudizio.SelectedValue = 0
+            _mansGiudizio = ""
+            _riGiudizio = ""
+            ComboBoxMansLimitazioni.Text = ""
+            ComboBoxMansPrescrizioni.Text = ""
+            ComboBoxRICondizioni.Text = ""
+            TextBoxRIPrescrizioni.Text = ""
+            For i As Integer = 0 To CheckedListBoxLimCat.Items.Count - 1
+                CheckedListBoxLimCat.SetItemChecked(i, False)
+            Next
+            For i As Integer = 0 To CheckedListBoxPrescCat.Items.Count - 1
+                CheckedListBoxPrescCat.SetItemChecked(i, False)
+            Next
+            TextBoxCommenti.Text = ""
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub Carica(ByVal codice As Int32)
+        Dim rec As New Record_Lav_Giudizi
+        Try
+            rec = archivioDB.Table_LavGiudizi_Get(codice, False)
+            _recordAttivo = (rec.attivo = "S")
+            Me.codiceLavoratore = rec.codLav
+            ImpostaData(DateTimePickerData, rec.data)
+            If rec.tipoRischio >= 0 And rec.tipoRischio <= 4 Then
+                _rischi(rec.tipoRischio).Checked = True
+            Else
+                RadioButtonRischi_5.Checked = True
+            End If
+            For i As Integer = 0 To 4
+                _altriRischi(i).Checked = (rec.altriRischi(i) = "S")
+            Next
+            ComboBoxMansTipoGiudizio.SelectedValue = CInt(rec.mansTipoGiudizio)
+            ComboBoxRITipoGiudizio.SelectedValue = CInt(rec.riTipoGiudizio)
+            ' Judgements of older versions hold free text instead of a coded type: it is kept.
+            _mansGiudizio = rec.mansGiudizio
+            _riGiudizio = rec.riGiudizio
+            ComboBoxMansLimitazioni.Text = rec.mansLimitazioni
+            ComboBoxMansPrescrizioni.Text = rec.mansPrescrizioni
+            ComboBoxRICondizioni.Text = rec.riCondizioni
+            TextBoxRIPrescrizioni.Text = rec.riPrescrizioni
+            For i As Integer = 0 To CheckedListBoxLimCat.Items.Count - 1
+                CheckedListBoxLimCat.SetItemChecked(i, rec.mansLimitazioniCategorie(i) = "S")
+            Next
+            For i As Integer = 0 To CheckedListBoxPrescCat.Items.Count - 1
+                CheckedListBoxPrescCat.SetItemChecked(i, rec.mansPrescrizioniCategorie(i) = "S")
+            Next
+            TextBoxCommenti.Text = rec.commenti
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the lists: the coded judgements and the categories from the language lists (their
+    ''' entry -1 gives the count), the texts already used in the archive for the free fields.
+    ''' </summary>
+    Private Sub RiempiCombo()
+        Try
+            ComboBoxMansTipoGiudizio.DataSource = ElencoTipi("TipoGiudizio")
+            ComboBoxMansTipoGiudizio.ValueMember = "Codice"
+            ComboBoxMansTipoGiudizio.DisplayMember = "Descrizione"
+            ComboBoxRITipoGiudizio.DataSource = ElencoTipi("TipoGiudizioRI")
+            ComboBoxRITipoGiudizio.ValueMember = "Codice"
+            ComboBoxRITipoGiudizio.DisplayMember = "Descrizione"
+            For Each cmb As ComboBox In New ComboBox() {ComboBoxMansLimitazioni, ComboBoxMansPrescrizioni}
+                cmb.DataSource = archivioDB.GetDataTable("ListaGiudizi_ConsigliMans")
+                cmb.DisplayMember = "Descrizione"
+            Next
+            ComboBoxRICondizioni.DataSource = archivioDB.GetDataTable("ListaGiudizi_CondizioniRI")
+            ComboBoxRICondizioni.DisplayMember = "Descrizione"
+            CheckedListBoxLimCat.Items.Clear()
+            For i As Integer = 1 To CInt(Val(systemDB.VociLinguaElenco("CategorieLimitazioni", -1)))
+                CheckedListBoxLimCat.Items.Add(systemDB.VociLinguaElenco("CategorieLimitazioni", i))
+            Next
+            CheckedListBoxPrescCat.Items.Clear()
+            For i As Integer = 1 To CInt(Val(systemDB.VociLinguaElenco("CategoriePrescrizioni", -1)))
+                CheckedListBoxPrescCat.Items.Add(systemDB.VociLinguaElenco("CategoriePrescrizioni", i))
+            Next
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Shared Function ElencoTipi(ByVal elenco As String) As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("Codice", GetType(Int32))
+        dt.Columns.Add("Descrizione", GetType(String))
+        dt.Rows.Add(0, "")
+        For i As Integer = 1 To CInt(Val(systemDB.VociLinguaElenco(elenco, -1)))
+            dt.Rows.Add(i, systemDB.VociLinguaElenco(elenco, i))
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>1/1/1900 marks a date not given: the box is then left unchecked.</summary>
+    Private Shared Sub ImpostaData(ByVal dtp As DateTimePicker, ByVal d As Date)
+        dtp.Value = If(d = #1/1/1900#, Now.Date, d)
+        dtp.Checked = (d <> #1/1/1900#)
+    End Sub
+End Class

@@ -1,0 +1,353 @@
+Option Strict On
+Option Explicit On
+
+''' <summary>
+''' The record card for one vaccination (up to five doses) of a worker. Set codice to open a record, or leave it 0 with
+''' codiceModello or codiceLavoratore set to create one. Modelled on L_Allegato.
+''' </summary>
+Public Class L_Vaccinazione
+    ''' <summary>Codice del record visualizzato (0 = nuovo)</summary>
+    Public codice As Int32 = 0
+    ''' <summary>Codice del lavoratore al quale è associato il record</summary>
+    Public codiceLavoratore As Int32 = 0
+    ''' <summary>Record da usare come modello per un nuovo documento</summary>
+    Public codiceModello As Int32 = 0
+    Private _codiceDaSostituire As Int32 = 0
+    Private _codPrev As Int32 = 0, _codNext As Int32 = 0
+    Private _stato As String = ""
+    Private _editabile As Boolean = False
+    Private _modificato As Boolean = False
+    ' True until a loaded record says otherwise: a blank new record is active.
+    Private _recordAttivo As Boolean = True
+    ' The five doses, in the order of rec.data and rec.prestExt.
+    Private ReadOnly Property _dataDose As DateTimePicker()
+        Get
+            Return New DateTimePicker() {DateTimePickerData_1, DateTimePickerData_2, DateTimePickerData_3, DateTimePickerData_4, DateTimePickerData_5}
+        End Get
+    End Property
+    Private ReadOnly Property _prestExt As CheckBox()
+        Get
+            Return New CheckBox() {CheckBoxPrestExt_1, CheckBoxPrestExt_2, CheckBoxPrestExt_3, CheckBoxPrestExt_4, CheckBoxPrestExt_5}
+        End Get
+    End Property
+
+    Public Sub Aggiorna()
+        Try
+            MainMenu.ProgressBar_Attiva(301, 30, False, "", False)
+            MainMenu.ProgressBar_Incrementa()
+            _codPrev = 0
+            _codNext = 0
+            ComboBoxRisposta.DataSource = archivioDB.GetDataTable("ListaVaccinazioni_Risposta")
+            ComboBoxRisposta.DisplayMember = "Risposta"
+            If Me.codice = 0 Then
+                _editabile = True
+                If Me.codiceModello <> 0 Then
+                    Carica(Me.codiceModello)
+                Else
+                    _recordAttivo = True
+                    Reset()
+                End If
+                CambiaStato("edit")
+            Else
+                _editabile = False
+                Carica(Me.codice)
+                CalcolaCodiciAdiacenti("L_Vaccinazione", codiceLavoratore, codice, _codPrev, _codNext)
+                CambiaStato("readOnly")
+            End If
+            LeggiLabel()
+            Me.Text &= " - " & archivioDB.GetAttributo("L_nomeNascita", codiceLavoratore, #1/1/1900#, #1/1/1900#, "", 0)
+            If Not _recordAttivo Then
+                Me.Text &= " - " & systemDB(9999, "RIMOSSO")
+            End If
+            If actUser.Tipo > 2 Then 'Utente
+                mnuDocumento_Rimuovi.Enabled = False
+                mnuDocumento_Ripristina.Enabled = False
+            End If
+            MainMenu.ProgressBar_Incrementa()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        Finally
+            MainMenu.ProgressBar_Disattiva()
+        End Try
+    End Sub
+
+    Private Sub L_Vaccinazione_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB(5574, "Annullare le modifiche?")) = MsgBoxResult.No Then
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub L_Vaccinazione_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
+            ColoraForm(Me)
+            Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub L_Vaccinazione_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ColoraForm(Me)
+    End Sub
+
+    Private Sub CambiaStato(ByVal newStato As String)
+        Try
+            _stato = newStato
+            Dim modifica As Boolean = (_stato = "edit")
+            ' Entering edit counts as a change, so closing or cancelling always asks.
+            _modificato = modifica
+            AggiornaToolStripButton.Enabled = Not modifica
+            PrecedenteToolStripButton.Enabled = Not modifica
+            SuccessivoToolStripButton.Enabled = Not modifica
+            SalvaToolStripButton.Enabled = modifica
+            SalvaEsciToolStripButton.Enabled = modifica
+            AnnullaToolStripButton.Enabled = modifica
+            ResetToolStripButton.Enabled = modifica
+            mnuDocumento_Nuovo.Enabled = Not modifica
+            mnuDocumento_Modifica.Enabled = Not modifica
+            mnuDocumento_ApriLavoratore.Enabled = Not modifica
+            mnuDocumento_Rimuovi.Enabled = (Not modifica) And _recordAttivo
+            mnuDocumento_Ripristina.Enabled = (Not modifica) And Not _recordAttivo
+            mnuControllo.Enabled = Not modifica
+            abilitaOggetti(Panel1, modifica, False)
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub LeggiLabel()
+        Try
+            If _editabile Then
+                LabelTipo.ForeColor = coloreCampoObbligatorio
+                LabelData_1.ForeColor = coloreCampoObbligatorio
+            Else
+                LabelTipo.ForeColor = SystemColors.ControlText
+                LabelData_1.ForeColor = SystemColors.ControlText
+            End If
+            Me.Text = systemDB(9999, "Vaccinazione")
+            mnuDocumento.Text = systemDB(5581, mnuDocumento.Text)
+            mnuDocumento_Nuovo.Text = systemDB(3054, mnuDocumento_Nuovo.Text)
+            mnuDocumento_Modifica.Text = systemDB(1070, mnuDocumento_Modifica.Text)
+            mnuDocumento_ApriLavoratore.Text = systemDB(9999, mnuDocumento_ApriLavoratore.Text)
+            mnuDocumento_Rimuovi.Text = systemDB(1045, mnuDocumento_Rimuovi.Text)
+            mnuDocumento_Ripristina.Text = systemDB(1046, mnuDocumento_Ripristina.Text)
+            mnuDocumento_Esci.Text = systemDB(3634, mnuDocumento_Esci.Text)
+            mnuControllo.Text = systemDB(3071, mnuControllo.Text)
+            AggiornaToolStripButton.Text = systemDB(5563, AggiornaToolStripButton.Text)
+            PrecedenteToolStripButton.Text = systemDB(9999, PrecedenteToolStripButton.Text)
+            SuccessivoToolStripButton.Text = systemDB(9999, SuccessivoToolStripButton.Text)
+            SalvaToolStripButton.Text = systemDB(3014, SalvaToolStripButton.Text)
+            SalvaEsciToolStripButton.Text = systemDB(9999, SalvaEsciToolStripButton.Text)
+            AnnullaToolStripButton.Text = systemDB(2031, AnnullaToolStripButton.Text)
+            ResetToolStripButton.Text = systemDB(3684, ResetToolStripButton.Text)
+            LabelTipo.Text = systemDB(9999, LabelTipo.Text)
+            LabelData_1.Text = systemDB(9999, LabelData_1.Text)
+            LabelData_2.Text = systemDB(9999, LabelData_2.Text)
+            LabelData_3.Text = systemDB(9999, LabelData_3.Text)
+            LabelData_4.Text = systemDB(9999, LabelData_4.Text)
+            LabelData_5.Text = systemDB(9999, LabelData_5.Text)
+            CheckBoxPrestExt_1.Text = systemDB(9999, CheckBoxPrestExt_1.Text)
+            CheckBoxPrestExt_2.Text = systemDB(9999, CheckBoxPrestExt_2.Text)
+            CheckBoxPrestExt_3.Text = systemDB(9999, CheckBoxPrestExt_3.Text)
+            CheckBoxPrestExt_4.Text = systemDB(9999, CheckBoxPrestExt_4.Text)
+            CheckBoxPrestExt_5.Text = systemDB(9999, CheckBoxPrestExt_5.Text)
+            LabelRisposta.Text = systemDB(9999, LabelRisposta.Text)
+            LabelProxScadenza.Text = systemDB(9999, LabelProxScadenza.Text)
+            CheckBoxCicloCompleto.Text = systemDB(9999, CheckBoxCicloCompleto.Text)
+            LabelTitoli.Text = systemDB(9999, LabelTitoli.Text)
+            LabelCommenti.Text = systemDB(3216, LabelCommenti.Text)
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+#Region "*** Procedure per la gestione della Toolbar"
+    Private Sub AggiornaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornaToolStripButton.Click
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub SalvaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaToolStripButton.Click
+        Try
+            If Salva() Then Me.Aggiorna()
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reads the fields into a new record and inserts it (worker records are never updated in
+    ''' place). After "Modifica" the replaced record is deactivated once the insert has succeeded.
+    ''' Returns False when the data are not valid or the insert fails; codice then stays 0.
+    ''' </summary>
+    Friend Function Salva() As Boolean
+        Dim rec As New Record_Lav_Vaccinazioni
+        Dim ret As Int32 = 0
+        eliminaSpazi(Panel1)
+        troncaTesti(Panel1)
+        rec.Reset(True)
+        rec.codice = Me.codice
+        rec.codLav = Me.codiceLavoratore
+        If TextBoxTipo.Text <> "" Then rec.tipo = TextBoxTipo.Text
+        For i As Integer = 0 To 4
+            If _dataDose(i).Checked Then rec.data(i) = _dataDose(i).Value.Date
+            If _prestExt(i).Checked Then rec.prestExt(i) = "S"
+        Next
+        If ComboBoxRisposta.Text.Trim <> "" Then rec.risposta = ComboBoxRisposta.Text.Trim
+        If CheckBoxCicloCompleto.Checked Then rec.cicloCompleto = "S"
+        If DateTimePickerProxScadenza.Checked Then rec.proxScadenza = DateTimePickerProxScadenza.Value.Date
+        If TextBoxTitoli.Text <> "" Then rec.titoli = TextBoxTitoli.Text
+        If TextBoxCommenti.Text <> "" Then rec.commenti = TextBoxCommenti.Text
+        If _recordAttivo Then
+            rec.attivo = "S"
+        Else
+            rec.attivo = "N"
+        End If
+        rec.mod_data = Now.Date
+        rec.mod_user = actUser.CF
+        If Not rec.DatiValidi(True) Then Return False
+        If Me.codice = 0 Then ret = archivioDB.Table_LavVaccinazioni_Insert(rec, True)
+        If ret <= 0 Then
+            Messaggio(TipoMsg.Exclamation, systemDB(2084, "Errore. Documento non salvato"))
+            Return False
+        End If
+        Me.codice = ret
+        Me.codiceModello = 0
+        If _codiceDaSostituire <> 0 Then
+            archivioDB.Ri_Dis_Attiva("L_Vaccinazione", _codiceDaSostituire, "N", True)
+            _codiceDaSostituire = 0
+        End If
+        Return True
+    End Function
+
+    Private Sub AnnullaToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnnullaToolStripButton.Click
+        If _modificato Then
+            If Messaggio(TipoMsg.YesNo, systemDB(5574, "Annullare le modifiche?")) = MsgBoxResult.Yes Then
+                Me.Aggiorna()
+            End If
+        End If
+    End Sub
+
+    Private Sub ResetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripButton.Click
+        Reset()
+    End Sub
+
+    Private Sub PrecedenteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrecedenteToolStripButton.Click
+        If _codPrev > 0 Then
+            ApriScheda("L_Vaccinazione", _codPrev, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SuccessivoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuccessivoToolStripButton.Click
+        If _codNext > 0 Then
+            ApriScheda("L_Vaccinazione", _codNext, 0, 0, "")
+            Me.Close()
+        Else
+            Beep()
+        End If
+    End Sub
+
+    Private Sub SalvaEsciToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvaEsciToolStripButton.Click
+        SalvaToolStripButton_Click(sender, e)
+        If Not _modificato Then Me.Close()
+    End Sub
+#End Region
+
+#Region "*** Procedure per la gestione del Menu"
+    Private Sub mnuDocumento_Nuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Nuovo.Click
+        Me.codiceModello = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Modifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Modifica.Click
+        ' The record is copied into a new one; on save this one is deactivated.
+        Me.codiceModello = Me.codice
+        _codiceDaSostituire = Me.codice
+        Me.codice = 0
+        Me.Aggiorna()
+    End Sub
+
+    Private Sub mnuDocumento_Rimuovi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Rimuovi.Click
+        CambiaAttivo("N")
+    End Sub
+
+    Private Sub mnuDocumento_Ripristina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
+        CambiaAttivo("S")
+    End Sub
+
+    Private Sub CambiaAttivo(ByVal stato As String)
+        Try
+            If actUser.Tipo > 2 Then 'Utente
+                Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
+                Exit Sub
+            End If
+            If archivioDB.Ri_Dis_Attiva("L_Vaccinazione", Me.codice, stato, True) > 0 Then
+                Me.Aggiorna()
+            End If
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub mnuDocumento_Esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Esci.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuDocumento_ApriLavoratore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_ApriLavoratore.Click
+        If codiceLavoratore > 0 Then ApriScheda("Lavoratore", codiceLavoratore, 0, 0, "")
+    End Sub
+
+    Private Sub mnuControllo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuControllo.Click
+        archivioDB.ShowControlloInfo("L_Vaccinazione", Me.codice)
+    End Sub
+#End Region
+
+    Private Sub Reset()
+        Try
+            TextBoxTipo.Text = ""
+            For i As Integer = 0 To 4
+                ImpostaData(_dataDose(i), #1/1/1900#)
+                _prestExt(i).Checked = False
+            Next
+            ComboBoxRisposta.Text = ""
+            CheckBoxCicloCompleto.Checked = False
+            ImpostaData(DateTimePickerProxScadenza, #1/1/1900#)
+            TextBoxTitoli.Text = ""
+            TextBoxCommenti.Text = ""
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    Private Sub Carica(ByVal codice As Int32)
+        Dim rec As New Record_Lav_Vaccinazioni
+        Try
+            rec = archivioDB.Table_LavVaccinazioni_Get(codice, False)
+            _recordAttivo = (rec.attivo = "S")
+            Me.codiceLavoratore = rec.codLav
+            TextBoxTipo.Text = rec.tipo
+            For i As Integer = 0 To 4
+                ImpostaData(_dataDose(i), rec.data(i))
+                _prestExt(i).Checked = (rec.prestExt(i) = "S")
+            Next
+            ComboBoxRisposta.Text = rec.risposta
+            CheckBoxCicloCompleto.Checked = (rec.cicloCompleto = "S")
+            ImpostaData(DateTimePickerProxScadenza, rec.proxScadenza)
+            TextBoxTitoli.Text = rec.titoli
+            TextBoxCommenti.Text = rec.commenti
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>1/1/1900 marks a date not given: the box is then left unchecked.</summary>
+    Private Shared Sub ImpostaData(ByVal dtp As DateTimePicker, ByVal d As Date)
+        dtp.Value = If(d = #1/1/1900#, Now.Date, d)
+        dtp.Checked = (d <> #1/1/1900#)
+    End Sub
+End Class

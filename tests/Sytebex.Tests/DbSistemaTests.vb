@@ -1,0 +1,189 @@
+''' <summary>
+''' DbSistema (database di sistema) su un Sistema.mdb nuovo, fatto con sqlite3 da Schema/Sistema.mdb.sql
+''' </summary>
+Public Class DbSistemaTests
+  Implements IDisposable
+
+  Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-sys-" & Guid.NewGuid.ToString("N"))
+  Private ReadOnly _file As String = Path.Combine(_cartella, "Sistema.mdb")
+  Private _sys As New GestioneDB.DbSistema
+
+  Sub New()
+    Directory.CreateDirectory(_cartella)
+    Dim cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+    While Not File.Exists(Path.Combine(cartella.FullName, "001_Sytebex", "src", "Schema", "Sistema.mdb.sql"))
+      cartella = cartella.Parent
+    End While
+    Dim p As New System.Diagnostics.Process
+    p.StartInfo = New System.Diagnostics.ProcessStartInfo("sqlite3", """" & _file & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+    p.Start()
+    p.StandardInput.Write(File.ReadAllText(Path.Combine(cartella.FullName, "001_Sytebex", "src", "Schema", "Sistema.mdb.sql")))
+    p.StandardInput.Close()
+    p.WaitForExit()
+    Assert.True(_sys.Apri(_file))
+  End Sub
+
+  Sub Dispose() Implements IDisposable.Dispose
+    _sys.Chiudi()
+    Try
+      Directory.Delete(_cartella, True)
+    Catch ex As Exception
+    End Try
+  End Sub
+
+  Private Sub Riapri()
+    _sys.Chiudi()
+    _sys = New GestioneDB.DbSistema
+    Assert.True(_sys.Apri(_file))
+  End Sub
+
+  Private Function Login(userID As String, pwd As String) As Sytebex.FunzioniLoc.Utente
+    Dim u As New Sytebex.FunzioniLoc.Utente
+    Assert.Equal(1, _sys.UserLogin(userID, pwd, u))
+    Return u
+  End Function
+
+  <Fact>
+  Sub AmministratoreEntraECambiaLaPassword()
+    Dim u As Sytebex.FunzioniLoc.Utente = Login("SA", "")
+    Assert.True(u.IsLoggato And u.IsAdmin And u.MustChangePwd)
+    Assert.Equal(0, _sys.UserLogin("sa", "sbagliata", u))
+    Assert.Equal(0, _sys.UserLogin("nessuno", "", u))
+
+    Assert.Equal(1, _sys.UserSetPwd("sa", "Nuova1", False))
+    Assert.Equal(0, _sys.UserLogin("sa", "", u))
+    Assert.False(Login("sa", "Nuova1").MustChangePwd)
+  End Sub
+
+  <Fact>
+  Sub UtenteAggiuntoAttivatoEModificato()
+    Dim u As New Sytebex.FunzioniLoc.Utente
+    u.Reset()
+    u.UserID = "rossi" : u.Cognome = "Rossi" : u.Nome = "Mario" : u.CF = "RSSMRA70A01H501U" : u.Timbro1 = "Dott. Mario Rossi" : u.Tipo = 2
+    Assert.True(_sys.UserInsert(u) > 0)
+    Assert.Equal(-1, _sys.UserLogin("rossi", "", u))
+
+    Assert.Equal(1, _sys.UserSetPwd("rossi", "pippo", True))
+    u = Login("rossi", "pippo")
+    Assert.True(u.MustChangePwd)
+    Assert.False(u.IsAdmin)
+    Assert.Equal(2S, u.Tipo)
+
+    u.Cognome = "Bianchi" : u.Timbro2 = "Medico competente" : u.Tipo = 3
+    Assert.True(_sys.UserUpdate(u) > 0)
+    Assert.Equal("Bianchi Mario", _sys.GetUserName("RSSMRA70A01H501U"))
+    Assert.Equal({"Dott. Mario Rossi", "Medico competente"}, _sys.GetTimbroMedico("RSSMRA70A01H501U"))
+    Assert.Equal({"", ""}, _sys.GetTimbroMedico("xyz"))
+    Assert.Equal("", _sys.GetUserName(""))
+    Assert.Equal(3S, _sys.Table_Utenti_Get("rossi").Tipo)
+    Assert.Equal("", _sys.Table_Utenti_Get("manca").UserID)
+  End Sub
+
+  <Fact>
+  Sub ParametriSopravvivonoAllaRiapertura()
+    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
+    Assert.Equal("N", _sys(GestioneDB.DbSistema.ParamType.SysBloccaCertificatoDate))
+    Assert.Equal("", _sys(GestioneDB.DbSistema.ParamType.LocCartellaAllegati))
+
+    _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa) = "S"
+    _sys.Param(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipoConn) = "1"
+    _sys.LinguaCorrenteIndice = 3
+    Riapri()
+    Assert.Equal("S", _sys.Parametro(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa))
+    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipo))
+    Assert.Equal("3", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
+    Assert.Equal(3S, _sys.LinguaCorrenteIndice)
+  End Sub
+
+  <Fact>
+  Sub TraduzioneUsataOTestoDelChiamante()
+    Dim db As New Database
+    Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
+    db.EseguiComando("INSERT INTO VociLingua VALUES (2001, 'Chiudere?', 'Close?', Null, Null, Null)")
+    db.EseguiComando("INSERT INTO VociLinguaElenco VALUES ('TipoUtente', 1, 'Medico', 'Doctor', Null, Null, Null)")
+    db.Chiudi()
+    Riapri()
+    Assert.Equal("Chiudere?", _sys.VociLingua(2001, "x"))
+    _sys.LinguaCorrenteIndice = 2
+    Assert.Equal("Close?", _sys.get_VociLingua(2001, "x"))
+    Assert.Equal("Close?", _sys(2001, "x"))
+    Assert.Equal("Doctor", _sys.get_VociLinguaElenco("TIPOUTENTE", 1))
+    Assert.Equal("1", _sys.VociLinguaElenco("TipoUtente", -1))
+    _sys.LinguaCorrenteIndice = 4
+    Assert.Equal("Default", _sys.VociLingua(2001, "Default"))
+    Assert.Equal("Altro", _sys.VociLingua(2002, "Altro"))
+    Assert.Equal("Segnaposto", _sys.VociLingua(9999, "Segnaposto"))
+    Assert.Equal("", _sys.VociLinguaElenco("Manca", 1))
+  End Sub
+
+  <Fact>
+  Sub ConnessioneMemorizzataERiletta()
+    Dim c As New Sytebex.FunzioniLoc.Connessione
+    c.reset()
+    c.nome = "Server" : c.tipo = Database.DbType.SqlServer : c.stringa = "User ID=u;Password = p'q;Initial Catalog=Sytebex_File;Data Source=srv"
+    Dim codice As Integer = _sys.Table_Connessione_Insert(c)
+    Assert.True(codice > 0)
+    Dim letta As Sytebex.FunzioniLoc.Connessione = _sys.Table_Connessione_Get(codice)
+    Assert.Equal("Server", letta.nome)
+    Assert.Equal(Database.DbType.SqlServer, letta.tipo)
+    Assert.Equal(c.stringa, letta.stringa)
+    Assert.Equal(0, _sys.Table_Connessione_Get(codice + 1).codice)
+    Assert.Equal("Sistema.mdb", _sys.getRemDB_descr)
+  End Sub
+
+  <Fact>
+  Sub StampaConRigheScrittaERiletta()
+    Dim tes As New Sytebex.FunzioniLoc.Record_Stampa_Tes
+    tes.Reset()
+    tes.titolo = "Certificato" : tes.testo(0) = "Rossi" : tes.docKey(1) = "certId.rpt"
+    For i As Integer = 1 To 2
+      Dim det As New Sytebex.FunzioniLoc.Record_Stampa_Det
+      det.Reset()
+      det.riga = i : det.descrizione = "Riga " & i : det.ore(29) = "8"
+      tes.elencoRighe.Add(det)
+    Next
+    Dim id As Integer = _sys.Table_Stampa_Insert(tes)
+    Assert.True(id > 0)
+    Assert.Equal(id + 1, _sys.Table_Stampa_Insert(tes))
+
+    Dim db As New Database
+    Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
+    Dim t As DataTable = db.GetDataTable("SELECT * FROM TestataGen WHERE ID = " & id)
+    Assert.Equal("Certificato", t.Rows(0)("Titolo"))
+    Assert.Equal("certId.rpt", t.Rows(0)("DocKey_2"))
+    Assert.Equal(DBNull.Value, t.Rows(0)("Testo2"))
+    Dim r As DataTable = db.GetDataTable("SELECT * FROM RigheGen WHERE Testata = " & id & " ORDER BY Riga")
+    Assert.Equal(2, r.Rows.Count)
+    Assert.Equal("Riga 2", r.Rows(1)("Descrizione"))
+    Assert.Equal("8", r.Rows(1)("Ore30"))
+    db.Chiudi()
+  End Sub
+
+  <Fact>
+  Sub VocePRAggiuntaCollegataEdEliminata()
+    Dim nessuno As New List(Of Sytebex.Record_PR_Parenti)
+    Dim ditta As New Sytebex.Record_PR_Lib
+    ditta.Reset(True)
+    ditta.codice = -1 : ditta.tipo = "L" : ditta.descrizione(0) = "OFFICINA"
+    Dim codDitta As Integer = _sys.Table_PR_Lib_Insert(ditta, nessuno, nessuno, True, True)
+    Assert.True(codDitta > 22)
+
+    Dim mansione As New Sytebex.Record_PR_Lib
+    mansione.Reset(True)
+    mansione.codice = -1 : mansione.tipo = "M" : mansione.descrizione(0) = "SALDATORE"
+    Dim padre As New Sytebex.Record_PR_Parenti With {.codice = codDitta, .tipo = "L"}
+    Dim codMans As Integer = _sys.Table_PR_Lib_Insert(mansione, New List(Of Sytebex.Record_PR_Parenti) From {padre}, nessuno, True, True)
+
+    Dim elenco As DataTable = _sys.GetDataTable("PR_DR", "2")
+    Dim riga As DataRow = elenco.Select("C2 = '" & codDitta & "'").Single
+    Assert.Equal(0, elenco.Rows.IndexOf(elenco.Select("C2 = '2'").Single))
+    Assert.Equal({"OFFICINA", "S", "L"}, {riga("C1"), riga("C4"), riga("C5")})
+    Assert.Equal("SALDATORE", _sys.Table_PR_Lib_GetPR_Parenti(codDitta, "F").Single.descrizione)
+    Assert.Equal(2, _sys.Table_PR_Lib_GetPR_Parenti(codMans, "P").Count)
+
+    Assert.True(_sys.Table_PR_Lib_Delete(codMans, True) > 0)
+    Assert.Empty(_sys.Table_PR_Lib_GetPR_Parenti(codDitta, "F"))
+    Assert.Equal(0, _sys.Table_PR_Lib_Get(codMans, False).codice)
+  End Sub
+
+End Class
