@@ -32,7 +32,7 @@ Namespace Global.GestioneDB
                 Dim inizio As String = If(filtro, "") & "%"
                 Select Case tipo
                     Case "Comuni"
-                        cur = _dbLoc.Query(Sql("SELECT * FROM Comuni WHERE Comune LIKE ? ORDER BY Comune", inizio))
+                        cur = _dbLoc.Query("SELECT * FROM Comuni WHERE Comune LIKE @p0 ORDER BY Comune", inizio)
                         While cur IsNot Nothing AndAlso Not cur.Eof
                             Dim prov As String = Testo(cur, "Provincia")
                             AggiungiRiga(dt, Testo(cur, "Comune") & If(prov = "", "", " (" & prov & ")"), Testo(cur, "Comune"), Testo(cur, "CodIstat"), Testo(cur, "CAP"))
@@ -42,7 +42,7 @@ Namespace Global.GestioneDB
                         Dim tabella As String = If(tipo = "Profess", "Professioni", If(tipo = "XLII", "AllegatoXLII", "NCas"))
                         Dim campoCodice As String = If(tipo = "NCas", "NCas", "Codice")
                         If tipo = "XLII" Then inizio = "%"
-                        cur = _dbLoc.Query(Sql("SELECT * FROM " & tabella & " WHERE Descrizione LIKE ? OR " & campoCodice & " LIKE ? ORDER BY Descrizione", inizio, inizio))
+                        cur = _dbLoc.Query("SELECT * FROM " & tabella & " WHERE Descrizione LIKE @p0 OR " & campoCodice & " LIKE @p1 ORDER BY Descrizione", inizio, inizio)
                         While cur IsNot Nothing AndAlso Not cur.Eof
                             Dim testoVoce As String = Testo(cur, "Descrizione")
                             AggiungiRiga(dt, If(tipo = "NCas", Testo(cur, "NCas") & " " & testoVoce, testoVoce), testoVoce, Testo(cur, campoCodice))
@@ -51,8 +51,8 @@ Namespace Global.GestioneDB
                     Case "LibCascata"
                         Dim lingua As String = "Lingua_" & LinguaContenuti.ToString
                         Dim testoLingua As String = "CASE WHEN " & lingua & " IS NULL OR " & lingua & " = '' THEN Lingua_1 ELSE " & lingua & " END"
-                        AggiungiRiga(dt, ValoreTesto(_dbLoc, Sql("SELECT " & testoLingua & " FROM LibCascata WHERE Codice = ?", Val(filtro))), "", filtro, "", "N")
-                        cur = _dbLoc.Query(Sql("SELECT Codice, " & testoLingua & " AS Testo, (SELECT COUNT(*) FROM LibCascata f WHERE f.Padre = LibCascata.Codice) AS Figli FROM LibCascata WHERE Padre = ? ORDER BY Ordine, Codice", Val(filtro)))
+                        AggiungiRiga(dt, ValoreTesto(_dbLoc, "SELECT " & testoLingua & " FROM LibCascata WHERE Codice = @p0", Val(filtro)), "", filtro, "", "N")
+                        cur = _dbLoc.Query("SELECT Codice, " & testoLingua & " AS Testo, (SELECT COUNT(*) FROM LibCascata f WHERE f.Padre = LibCascata.Codice) AS Figli FROM LibCascata WHERE Padre = @p0 ORDER BY Ordine, Codice", Val(filtro))
                         While cur IsNot Nothing AndAlso Not cur.Eof
                             AggiungiRiga(dt, Testo(cur, "Testo"), Testo(cur, "Testo"), Testo(cur, "Codice"), "", If(CInt(cur("Figli").Valore) > 0, "S", "N"))
                             cur.MoveNext()
@@ -62,7 +62,7 @@ Namespace Global.GestioneDB
                         AggiungiRiga(dt, DescrizionePR(padre), DescrizionePR(padre), filtro, "", "N", padre.tipo)
                         Dim figli As New List(Of String())
                         For Each figlio As Sytebex.Record_PR_Parenti In Table_PR_Lib_GetPR_Parenti(CInt(Val(filtro)), "F")
-                            Dim n As Object = _dbSys.QueryScalar(Sql("SELECT COUNT(*) FROM PR_Link WHERE Codice_1 = ?", figlio.codice))
+                            Dim n As Object = _dbSys.QueryScalar("SELECT COUNT(*) FROM PR_Link WHERE Codice_1 = @p0", figlio.codice)
                             figli.Add({figlio.descrizione, figlio.descrizione, figlio.codice.ToString, "", If(n IsNot Nothing AndAlso CInt(n) > 0, "S", "N"), figlio.tipo})
                         Next
                         For Each figlio As String() In figli.OrderBy(Function(f) f(0))
@@ -72,7 +72,7 @@ Namespace Global.GestioneDB
                         dt = New DataTable
                         dt.Columns.Add("Codice", GetType(Int32))
                         dt.Columns.Add("Descrizione", GetType(String))
-                        cur = _dbSys.Query(Sql("SELECT * FROM PR_Lib WHERE Tipo = ?", filtro))
+                        cur = _dbSys.Query("SELECT * FROM PR_Lib WHERE Tipo = @p0", filtro)
                         While cur IsNot Nothing AndAlso Not cur.Eof
                             dt.Rows.Add(CInt(cur("Codice").Valore), DescrizionePR(LeggiPR(cur, False)))
                             cur.MoveNext()
@@ -80,7 +80,7 @@ Namespace Global.GestioneDB
                     Case "Utenti"
                         dt = _dbSys.GetDataTable("SELECT UserID, Cognome, Nome, CF, Tipo, Attivo FROM Utenti ORDER BY UserID")
                     Case "Connessioni"
-                        dt = _dbLoc.GetDataTable(Sql("SELECT Codice, Nome, Tipo, Stringa FROM Connessioni WHERE Nome <> ? ORDER BY Nome", NomeRemSysDB))
+                        dt = _dbLoc.GetDataTable("SELECT Codice, Nome, Tipo, Stringa FROM Connessioni WHERE Nome <> @p0 ORDER BY Nome", NomeRemSysDB)
                 End Select
             Catch ex As Exception
                 Sytebex.FunzioniGen.ExceptionMessage(ex)
@@ -93,7 +93,7 @@ Namespace Global.GestioneDB
 
         '''<summary>Modulo di dettaglio per il tipo di esame: 1 udito, 2 spirometria, 3 chimico clinico, 4 otto; 0 se nessuno</summary>
         Public Function getTipoZoom(ByVal tipoEsame As String) As Short
-            Dim v As String = ValoreTesto(_dbLoc, Sql("SELECT TipoZoom FROM TipoZoom WHERE Esame = ?", If(tipoEsame, "")))
+            Dim v As String = ValoreTesto(_dbLoc, "SELECT TipoZoom FROM TipoZoom WHERE Esame = @p0", If(tipoEsame, ""))
             If IsNumeric(v) Then Return CShort(v)
             Return 0
         End Function
@@ -120,7 +120,7 @@ Namespace Global.GestioneDB
                 For i As Integer = 0 To 24 : valori.Add(NullSeDefault(rec.ore(i))) : Next
                 For i As Integer = 0 To 9 : valori.Add(NullSeDefault(rec.docKey(i))) : Next
                 _dbLoc.TransBegin(False)
-                If _dbLoc.EseguiComando(Sql("INSERT INTO TestataGen VALUES (" & Segnaposti(valori.Count) & ")", valori.ToArray)) <= 0 Then
+                If _dbLoc.EseguiComando("INSERT INTO TestataGen VALUES (" & Segnaposti(valori.Count) & ")", valori.ToArray) <= 0 Then
                     _dbLoc.TransRollBack()
                     Return -1
                 End If
@@ -128,7 +128,7 @@ Namespace Global.GestioneDB
                     valori.Clear()
                     valori.AddRange({rec.ID, riga.riga, riga.gruppo, NullSeDefault(riga.tipo), NullSeDefault(riga.tipo2), NullSeDefault(riga.tipo3), NullSeDefault(riga.descrizione)})
                     For i As Integer = 0 To 29 : valori.Add(NullSeDefault(riga.ore(i))) : Next
-                    If _dbLoc.EseguiComando(Sql("INSERT INTO RigheGen VALUES (" & Segnaposti(valori.Count) & ")", valori.ToArray)) <= 0 Then
+                    If _dbLoc.EseguiComando("INSERT INTO RigheGen VALUES (" & Segnaposti(valori.Count) & ")", valori.ToArray) <= 0 Then
                         _dbLoc.TransRollBack()
                         Return -1
                     End If
@@ -143,7 +143,7 @@ Namespace Global.GestioneDB
         End Function
 
         Private Shared Function Segnaposti(ByVal n As Integer) As String
-            Return String.Join(",", Enumerable.Repeat("?", n))
+            Return String.Join(",", Enumerable.Range(0, n).Select(Function(i) "@p" & i.ToString))
         End Function
 
 #End Region
@@ -186,7 +186,7 @@ Namespace Global.GestioneDB
         Public Function Table_PR_Lib_Get(ByVal codice As Integer, ByVal flagDefault As Boolean, Optional ByVal tipo As String = "") As Sytebex.Record_PR_Lib
             Dim rec As New Sytebex.Record_PR_Lib
             rec.Reset(flagDefault)
-            Dim cur As cursore = _dbSys.Query(Sql("SELECT * FROM PR_Lib WHERE Codice = ?", codice) & If(tipo <> "", Sql(" AND Tipo = ?", tipo), ""))
+            Dim cur As cursore = _dbSys.Query("SELECT * FROM PR_Lib WHERE Codice = @p0" & If(tipo <> "", " AND Tipo = @p1", ""), codice, tipo)
             If cur Is Nothing Then Return rec
             If Not cur.Eof Then rec = LeggiPR(cur, flagDefault)
             cur.Chiudi()
@@ -198,7 +198,7 @@ Namespace Global.GestioneDB
             Dim elenco As New List(Of Sytebex.Record_PR_Parenti)
             Dim altro As String = If(direzione = "P", "Codice_1", "Codice_2")
             Dim questo As String = If(direzione = "P", "Codice_2", "Codice_1")
-            Dim cur As cursore = _dbSys.Query(Sql("SELECT l.*, k.Periodo FROM PR_Lib l, PR_Link k WHERE k." & questo & " = ? AND l.Codice = k." & altro, codice))
+            Dim cur As cursore = _dbSys.Query("SELECT l.*, k.Periodo FROM PR_Lib l, PR_Link k WHERE k." & questo & " = @p0 AND l.Codice = k." & altro, codice)
             If cur Is Nothing Then Return elenco
             While Not cur.Eof
                 Dim p As New Sytebex.Record_PR_Parenti
@@ -225,15 +225,15 @@ Namespace Global.GestioneDB
             For i As Integer = 0 To 4
                 d(i) = If(rec.descrizione(i) = "", Nothing, NullSeDefault(rec.descrizione(i)))
             Next
-            If _dbSys.EseguiComando(Sql("UPDATE PR_Lib SET Tipo = ?, Descrizione_1 = ?, Descrizione_2 = ?, Descrizione_3 = ?, Descrizione_4 = ?, Descrizione_5 = ? WHERE Codice = ?", rec.tipo, d(0), d(1), d(2), d(3), d(4), rec.codice)) > 0 Then Return 1
-            Return _dbSys.EseguiComando(Sql("INSERT INTO PR_Lib (Codice, Tipo, Descrizione_1, Descrizione_2, Descrizione_3, Descrizione_4, Descrizione_5) VALUES (?, ?, ?, ?, ?, ?, ?)", rec.codice, rec.tipo, d(0), d(1), d(2), d(3), d(4)))
+            If _dbSys.EseguiComando("UPDATE PR_Lib SET Tipo = @p0, Descrizione_1 = @p1, Descrizione_2 = @p2, Descrizione_3 = @p3, Descrizione_4 = @p4, Descrizione_5 = @p5 WHERE Codice = @p6", rec.tipo, d(0), d(1), d(2), d(3), d(4), rec.codice) > 0 Then Return 1
+            Return _dbSys.EseguiComando("INSERT INTO PR_Lib (Codice, Tipo, Descrizione_1, Descrizione_2, Descrizione_3, Descrizione_4, Descrizione_5) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)", rec.codice, rec.tipo, d(0), d(1), d(2), d(3), d(4))
         End Function
 
         Private Function ScriviLink(ByVal padre As Integer, ByVal figlio As Integer, ByVal periodo As Short) As Integer
-            Dim n As Object = _dbSys.QueryScalar(Sql("SELECT COUNT(*) FROM PR_Link WHERE Codice_1 = ? AND Codice_2 = ?", padre, figlio))
+            Dim n As Object = _dbSys.QueryScalar("SELECT COUNT(*) FROM PR_Link WHERE Codice_1 = @p0 AND Codice_2 = @p1", padre, figlio)
             If n Is Nothing Then Return -1
             If CInt(n) > 0 Then Return 1
-            Return _dbSys.EseguiComando(Sql("INSERT INTO PR_Link (Codice_1, Codice_2, Periodo) VALUES (?, ?, ?)", padre, figlio, periodo))
+            Return _dbSys.EseguiComando("INSERT INTO PR_Link (Codice_1, Codice_2, Periodo) VALUES (@p0, @p1, @p2)", padre, figlio, periodo)
         End Function
 
         Private Function ScriviLegami(ByVal codice As Integer, ByVal padri As List(Of Sytebex.Record_PR_Parenti), ByVal figli As List(Of Sytebex.Record_PR_Parenti)) As Boolean
@@ -279,7 +279,7 @@ Namespace Global.GestioneDB
             Return InTransazione(flagTransazioneLoc,
                 Function()
                     If ScriviPR(rec) <= 0 Then Return -1
-                    If _dbSys.EseguiComando(Sql("DELETE FROM PR_Link WHERE Codice_1 = ? OR Codice_2 = ?", rec.codice, rec.codice)) < 0 Then Return -1
+                    If _dbSys.EseguiComando("DELETE FROM PR_Link WHERE Codice_1 = @p0 OR Codice_2 = @p1", rec.codice, rec.codice) < 0 Then Return -1
                     If Not ScriviLegami(rec.codice, padri, figli) Then Return -1
                     Return 1
                 End Function)
@@ -288,8 +288,8 @@ Namespace Global.GestioneDB
         Public Function Table_PR_Lib_Delete(ByVal codice As Integer, Optional ByVal flagTransazioneLoc As Boolean = False) As Integer
             Return InTransazione(flagTransazioneLoc,
                 Function()
-                    If _dbSys.EseguiComando(Sql("DELETE FROM PR_Link WHERE Codice_1 = ? OR Codice_2 = ?", codice, codice)) < 0 Then Return -1
-                    Return _dbSys.EseguiComando(Sql("DELETE FROM PR_Lib WHERE Codice = ?", codice))
+                    If _dbSys.EseguiComando("DELETE FROM PR_Link WHERE Codice_1 = @p0 OR Codice_2 = @p1", codice, codice) < 0 Then Return -1
+                    Return _dbSys.EseguiComando("DELETE FROM PR_Lib WHERE Codice = @p0", codice)
                 End Function)
         End Function
 
@@ -297,8 +297,8 @@ Namespace Global.GestioneDB
         Public Function Table_PR_Lib_CambiaTipo(ByVal codice As Integer, ByVal nuovoTipo As String) As Integer
             Return InTransazione(True,
                 Function()
-                    If _dbSys.EseguiComando(Sql("UPDATE PR_Lib SET Tipo = ? WHERE Codice = ?", nuovoTipo, codice)) <= 0 Then Return -1
-                    If _dbSys.EseguiComando(Sql("DELETE FROM PR_Link WHERE Codice_1 = ? OR Codice_2 = ?", codice, codice)) < 0 Then Return -1
+                    If _dbSys.EseguiComando("UPDATE PR_Lib SET Tipo = @p0 WHERE Codice = @p1", nuovoTipo, codice) <= 0 Then Return -1
+                    If _dbSys.EseguiComando("DELETE FROM PR_Link WHERE Codice_1 = @p0 OR Codice_2 = @p1", codice, codice) < 0 Then Return -1
                     Return ScriviLink(CodiceCategoria(nuovoTipo), codice, 0)
                 End Function)
         End Function
@@ -317,7 +317,7 @@ Namespace Global.GestioneDB
                         Dim esistente As Object = Nothing
                         For i As Integer = 0 To 4
                             If rec.descrizione(i) <> "" And rec.descrizione(i) <> "@@@@@" Then
-                                esistente = _dbSys.QueryScalar(Sql("SELECT Codice FROM PR_Lib WHERE Tipo = ? AND Descrizione_" & (i + 1).ToString & " = ?", rec.tipo, rec.descrizione(i)))
+                                esistente = _dbSys.QueryScalar("SELECT Codice FROM PR_Lib WHERE Tipo = @p0 AND Descrizione_" & (i + 1).ToString & " = @p1", rec.tipo, rec.descrizione(i))
                                 Exit For
                             End If
                         Next
@@ -381,7 +381,7 @@ Namespace Global.GestioneDB
             Dim elenco As New List(Of Sytebex.Record_Protocollo)
             For Each rischio As Sytebex.Record_Rischi In elencoRischi
                 If rischio.rischio = "" Or rischio.rischio = "@@@@@" Then Continue For
-                Dim cur As cursore = _dbSys.Query(Sql("SELECT Codice FROM PR_Lib WHERE Tipo = 'R' AND (Descrizione_1 = ? OR Descrizione_2 = ? OR Descrizione_3 = ? OR Descrizione_4 = ? OR Descrizione_5 = ?)", rischio.rischio, rischio.rischio, rischio.rischio, rischio.rischio, rischio.rischio))
+                Dim cur As cursore = _dbSys.Query("SELECT Codice FROM PR_Lib WHERE Tipo = 'R' AND (Descrizione_1 = @p0 OR Descrizione_2 = @p1 OR Descrizione_3 = @p2 OR Descrizione_4 = @p3 OR Descrizione_5 = @p4)", rischio.rischio, rischio.rischio, rischio.rischio, rischio.rischio, rischio.rischio)
                 Dim codiciR As New List(Of Integer)
                 While cur IsNot Nothing AndAlso Not cur.Eof
                     codiciR.Add(CInt(cur("Codice").Valore))

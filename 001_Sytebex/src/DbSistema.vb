@@ -69,7 +69,7 @@ Namespace Global.GestioneDB
                 Chiudi()
                 If nomeFile = "" Then nomeFile = IO.Path.Combine(Sytebex.My.Application.Info.DirectoryPath, "Sistema.mdb")
                 If Not IO.File.Exists(nomeFile) Then
-                    Sytebex.FunzioniGen.Messaggio(Sytebex.FunzioniGen.TipoMsg.Critical, "Sistema.mdb ?" & vbCrLf & nomeFile)
+                    Sytebex.FunzioniGen.Messaggio(Sytebex.FunzioniGen.TipoMsg.Critical, VociLingua(9999, "Database di sistema non trovato") & vbCrLf & nomeFile)
                     Return False
                 End If
                 For Each pwd As String In Sytebex.FunzioniLoc.SysLocPwd
@@ -154,7 +154,7 @@ Namespace Global.GestioneDB
                 Dim conn As Sytebex.FunzioniLoc.Connessione = ConnessioneRemSysDB()
                 If conn.codice > 0 Then
                     ' remoto -> locale
-                    If _dbLoc.EseguiComando(Sql("DELETE FROM Connessioni WHERE Nome = ?", NomeRemSysDB)) <= 0 Then Return -1
+                    If _dbLoc.EseguiComando("DELETE FROM Connessioni WHERE Nome = @p0", NomeRemSysDB) <= 0 Then Return -1
                     Return 1
                 End If
                 ' locale -> remoto
@@ -190,7 +190,7 @@ Namespace Global.GestioneDB
             Dim tabelle() As String = {"Parametri", "Utenti", "PR_Lib", "PR_Link"}
             dbRem.TransBegin(False)
             For Each tabella As String In tabelle
-                Dim ddl As Object = _dbLoc.QueryScalar(Sql("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = ?", tabella))
+                Dim ddl As Object = _dbLoc.QueryScalar("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = @p0", tabella)
                 If ddl Is Nothing OrElse dbRem.EseguiComando(ddl.ToString) < 0 Then
                     dbRem.TransRollBack()
                     Return 0
@@ -198,14 +198,13 @@ Namespace Global.GestioneDB
                 Dim dt As DataTable = _dbLoc.GetDataTable("SELECT * FROM " & tabella)
                 For Each riga As DataRow In dt.Rows
                     If tabella = "Parametri" AndAlso CInt(riga(0)) < primoCodiceSys Then Continue For
-                    Dim segnaposti As String = String.Join(",", Enumerable.Repeat("?", dt.Columns.Count))
-                    If dbRem.EseguiComando(Sql("INSERT INTO " & tabella & " VALUES (" & segnaposti & ")", riga.ItemArray)) <= 0 Then
+                    If dbRem.EseguiComando("INSERT INTO " & tabella & " VALUES (" & Segnaposti(dt.Columns.Count) & ")", riga.ItemArray) <= 0 Then
                         dbRem.TransRollBack()
                         Return 0
                     End If
                 Next
             Next
-            dbRem.EseguiComando(Sql("INSERT INTO Parametri VALUES (2, ?)", Sytebex.FunzioniLoc.SysVersionRem.ToString))
+            dbRem.EseguiComando("INSERT INTO Parametri VALUES (2, @p0)", Sytebex.FunzioniLoc.SysVersionRem.ToString)
             dbRem.TransCommit()
             Return LeggiVersione(dbRem, 2)
         End Function
@@ -248,8 +247,8 @@ Namespace Global.GestioneDB
             Set(ByVal value As String)
                 If value Is Nothing Then value = ""
                 Dim db As Database = If(tipo < primoCodiceSys, _dbLoc, _dbSys)
-                If db.EseguiComando(Sql("UPDATE Parametri SET Valore = ? WHERE Codice = ?", value, CInt(tipo))) <= 0 Then
-                    db.EseguiComando(Sql("INSERT INTO Parametri (Codice, Valore) VALUES (?, ?)", CInt(tipo), value))
+                If db.EseguiComando("UPDATE Parametri SET Valore = @p0 WHERE Codice = @p1", value, CInt(tipo)) <= 0 Then
+                    db.EseguiComando("INSERT INTO Parametri (Codice, Valore) VALUES (@p0, @p1)", CInt(tipo), value)
                 End If
                 _parametri(tipo) = value
             End Set
@@ -379,7 +378,7 @@ Namespace Global.GestioneDB
 
         Public Function VociLinguaElenco(ByVal lingua As Short, ByVal elenco As String, ByVal indice As Integer) As String
             If lingua = LinguaContenuti Or indice = -1 Or lingua < 1 Or lingua > 5 Then Return VociLinguaElenco(elenco, indice)
-            Return ValoreTesto(_dbLoc, Sql("SELECT Lingua_" & lingua.ToString & " FROM VociLinguaElenco WHERE Elenco = ? AND Indice = ?", elenco, indice))
+            Return ValoreTesto(_dbLoc, "SELECT Lingua_" & lingua.ToString & " FROM VociLinguaElenco WHERE Elenco = @p0 AND Indice = @p1", elenco, indice)
         End Function
 
         Public Function get_VociLinguaElenco(ByVal elenco As String, ByVal indice As Integer) As String
@@ -388,7 +387,7 @@ Namespace Global.GestioneDB
 
         '''<summary>Testo lungo nella lingua corrente, "" se manca</summary>
         Public Function VociTestoLungo(ByVal codice As String) As String
-            Return ValoreTesto(_dbLoc, Sql("SELECT Lingua_" & LinguaContenuti.ToString & " FROM VociTestoLungo WHERE Codice = ?", codice))
+            Return ValoreTesto(_dbLoc, "SELECT Lingua_" & LinguaContenuti.ToString & " FROM VociTestoLungo WHERE Codice = @p0", codice)
         End Function
 
 #End Region
@@ -414,7 +413,7 @@ Namespace Global.GestioneDB
             Dim u As New Sytebex.FunzioniLoc.Utente
             u.Reset()
             Try
-                Dim cur As cursore = _dbSys.Query(Sql("SELECT * FROM Utenti WHERE UserID = ?", userID))
+                Dim cur As cursore = _dbSys.Query("SELECT * FROM Utenti WHERE UserID = @p0", userID)
                 If cur Is Nothing Then Return u
                 If Not cur.Eof Then u = LeggiUtente(cur)
                 cur.Chiudi()
@@ -429,7 +428,7 @@ Namespace Global.GestioneDB
         ''' l'amministratore) se corretti, 0 se utente o password sono errati, -1 se l'utente è disattivato.
         '''</summary>
         Public Function UserLogin(ByVal userID As String, ByVal pwd As String, ByRef utente As Sytebex.FunzioniLoc.Utente) As Integer
-            Dim cur As cursore = _dbSys.Query(Sql("SELECT * FROM Utenti WHERE UserID = ?", userID.Trim))
+            Dim cur As cursore = _dbSys.Query("SELECT * FROM Utenti WHERE UserID = @p0", userID.Trim)
             If cur Is Nothing Then Return 0
             Try
                 If cur.Eof Then Return 0
@@ -446,20 +445,20 @@ Namespace Global.GestioneDB
 
         '''<summary>Imposta la password dell'utente e lo attiva; mustChange obbliga a cambiarla al prossimo accesso</summary>
         Public Function UserSetPwd(ByVal userID As String, ByVal pwd As String, ByVal mustChange As Boolean) As Integer
-            Return _dbSys.EseguiComando(Sql("UPDATE Utenti SET Pwd = ?, MustChangePwd = ?, Attivo = 'S' WHERE UserID = ?", Sytebex.FunzioniGen.Encrypt(pwd, "+"), If(mustChange, 1, 0), userID))
+            Return _dbSys.EseguiComando("UPDATE Utenti SET Pwd = @p0, MustChangePwd = @p1, Attivo = 'S' WHERE UserID = @p2", Sytebex.FunzioniGen.Encrypt(pwd, "+"), If(mustChange, 1, 0), userID)
         End Function
 
         '''<summary>Nuovo utente, disattivato finché non gli si assegna una password. Ritorna &gt;0 se inserito</summary>
         Public Function UserInsert(ByVal utente As Sytebex.FunzioniLoc.Utente) As Integer
             Try
-                Dim n As Object = _dbSys.QueryScalar(Sql("SELECT COUNT(*) FROM Utenti WHERE UserID = ? OR CF = ?", utente.UserID, utente.CF))
+                Dim n As Object = _dbSys.QueryScalar("SELECT COUNT(*) FROM Utenti WHERE UserID = @p0 OR CF = @p1", utente.UserID, utente.CF)
                 If n Is Nothing Then Return -1
                 If CInt(n) > 0 Then
                     Sytebex.FunzioniGen.Messaggio(Sytebex.FunzioniGen.TipoMsg.Exclamation, VociLingua(9999, "Login o codice fiscale già presenti"))
                     Return 0
                 End If
-                Return _dbSys.EseguiComando(Sql("INSERT INTO Utenti (UserID, Pwd, Cognome, Nome, CF, Timbro1, Timbro2, Tipo, MustChangePwd, Attivo) VALUES (?, '', ?, ?, ?, ?, ?, ?, 1, 'N')",
-                                                utente.UserID, utente.Cognome, utente.Nome, utente.CF, utente.Timbro1, utente.Timbro2, utente.Tipo))
+                Return _dbSys.EseguiComando("INSERT INTO Utenti (UserID, Pwd, Cognome, Nome, CF, Timbro1, Timbro2, Tipo, MustChangePwd, Attivo) VALUES (@p0, '', @p1, @p2, @p3, @p4, @p5, @p6, 1, 'N')",
+                                                utente.UserID, utente.Cognome, utente.Nome, utente.CF, utente.Timbro1, utente.Timbro2, utente.Tipo)
             Catch ex As Exception
                 Sytebex.FunzioniGen.ExceptionMessage(ex)
                 Return -1
@@ -468,13 +467,13 @@ Namespace Global.GestioneDB
 
         '''<summary>Aggiorna i dati anagrafici (non la password); l'amministratore resta di tipo 0</summary>
         Public Function UserUpdate(ByVal utente As Sytebex.FunzioniLoc.Utente) As Integer
-            Return _dbSys.EseguiComando(Sql("UPDATE Utenti SET Cognome = ?, Nome = ?, CF = ?, Timbro1 = ?, Timbro2 = ?, Tipo = CASE WHEN Tipo = 0 THEN 0 ELSE ? END WHERE UserID = ?",
-                                            utente.Cognome, utente.Nome, utente.CF, utente.Timbro1, utente.Timbro2, utente.Tipo, utente.UserID))
+            Return _dbSys.EseguiComando("UPDATE Utenti SET Cognome = @p0, Nome = @p1, CF = @p2, Timbro1 = @p3, Timbro2 = @p4, Tipo = CASE WHEN Tipo = 0 THEN 0 ELSE @p5 END WHERE UserID = @p6",
+                                            utente.Cognome, utente.Nome, utente.CF, utente.Timbro1, utente.Timbro2, utente.Tipo, utente.UserID)
         End Function
 
         '''<summary>"Cognome Nome" dell'utente con codice fiscale cf, "" se non esiste</summary>
         Public Function GetUserName(ByVal cf As String) As String
-            Dim cur As cursore = _dbSys.Query(Sql("SELECT Cognome, Nome FROM Utenti WHERE CF = ? AND CF <> ''", If(cf, "")))
+            Dim cur As cursore = _dbSys.Query("SELECT Cognome, Nome FROM Utenti WHERE CF = @p0 AND CF <> ''", If(cf, ""))
             If cur Is Nothing Then Return ""
             Dim nome As String = ""
             If Not cur.Eof Then nome = (Testo(cur, "Cognome") & " " & Testo(cur, "Nome")).Trim
@@ -485,7 +484,7 @@ Namespace Global.GestioneDB
         '''<summary>Le due righe del timbro del medico con codice fiscale cf ({"", ""} se non esiste)</summary>
         Public Function GetTimbroMedico(ByVal cf As String) As String()
             Dim timbro() As String = {"", ""}
-            Dim cur As cursore = _dbSys.Query(Sql("SELECT Timbro1, Timbro2 FROM Utenti WHERE CF = ? AND CF <> ''", If(cf, "")))
+            Dim cur As cursore = _dbSys.Query("SELECT Timbro1, Timbro2 FROM Utenti WHERE CF = @p0 AND CF <> ''", If(cf, ""))
             If cur Is Nothing Then Return timbro
             If Not cur.Eof Then
                 timbro(0) = Testo(cur, "Timbro1")
@@ -502,10 +501,10 @@ Namespace Global.GestioneDB
 
 #Region "Connessioni"
 
-        Private Function LeggiConnessione(ByVal qry As String) As Sytebex.FunzioniLoc.Connessione
+        Private Function LeggiConnessione(ByVal qry As String, ParamArray ByVal valori() As Object) As Sytebex.FunzioniLoc.Connessione
             Dim conn As New Sytebex.FunzioniLoc.Connessione
             conn.reset()
-            Dim cur As cursore = _dbLoc.Query(qry)
+            Dim cur As cursore = _dbLoc.Query(qry, valori)
             If cur Is Nothing Then Return conn
             If Not cur.Eof Then
                 conn.codice = CInt(cur("Codice").Valore)
@@ -518,54 +517,29 @@ Namespace Global.GestioneDB
         End Function
 
         Private Function ConnessioneRemSysDB() As Sytebex.FunzioniLoc.Connessione
-            Return LeggiConnessione(Sql("SELECT * FROM Connessioni WHERE Nome = ?", NomeRemSysDB))
+            Return LeggiConnessione("SELECT * FROM Connessioni WHERE Nome = @p0", NomeRemSysDB)
         End Function
 
         '''<summary>Connessione memorizzata; codice 0 se non esiste</summary>
         Public Function Table_Connessione_Get(ByVal codice As Integer) As Sytebex.FunzioniLoc.Connessione
-            Return LeggiConnessione(Sql("SELECT * FROM Connessioni WHERE Codice = ?", codice))
+            Return LeggiConnessione("SELECT * FROM Connessioni WHERE Codice = @p0", codice)
         End Function
 
         '''<summary>Memorizza una connessione e ritorna il suo nuovo codice (&lt;=0 in caso di errore)</summary>
         Public Function Table_Connessione_Insert(ByVal conn As Sytebex.FunzioniLoc.Connessione) As Integer
-            If _dbLoc.EseguiComando(Sql("INSERT INTO Connessioni (Nome, Tipo, Stringa) VALUES (?, ?, ?)", conn.nome, CInt(conn.tipo), conn.stringa)) <= 0 Then Return -1
+            If _dbLoc.EseguiComando("INSERT INTO Connessioni (Nome, Tipo, Stringa) VALUES (@p0, @p1, @p2)", conn.nome, CInt(conn.tipo), conn.stringa) <= 0 Then Return -1
             Dim codice As Object = _dbLoc.QueryScalar("SELECT MAX(Codice) FROM Connessioni")
             If codice Is Nothing OrElse codice Is DBNull.Value Then Return -1
             Return CInt(codice)
         End Function
 
         Public Function Table_Connessione_Delete(ByVal codice As Integer) As Integer
-            Return _dbLoc.EseguiComando(Sql("DELETE FROM Connessioni WHERE Codice = ?", codice))
+            Return _dbLoc.EseguiComando("DELETE FROM Connessioni WHERE Codice = @p0", codice)
         End Function
 
 #End Region
 
 #Region "Strumenti"
-
-        '''<summary>
-        ''' Scrive nel testo SQL i valori al posto dei segnaposti ?, nell'ordine: testi tra apici (come
-        ''' TogliApici), numeri in formato invariante, Nothing e DBNull come Null.
-        '''</summary>
-        Private Shared Function Sql(ByVal testo As String, ParamArray ByVal valori() As Object) As String
-            Dim parti() As String = testo.Split("?"c)
-            Dim risultato As New Text.StringBuilder(parti(0))
-            For i As Integer = 1 To parti.Length - 1
-                Dim v As Object = valori(i - 1)
-                If v Is Nothing OrElse v Is DBNull.Value Then
-                    risultato.Append("Null")
-                ElseIf TypeOf v Is String Then
-                    risultato.Append("'").Append(CStr(v).Replace("'", "''")).Append("'")
-                ElseIf TypeOf v Is Boolean Then
-                    risultato.Append(If(CBool(v), "1", "0"))
-                ElseIf TypeOf v Is Date Then
-                    risultato.Append("'").Append(CDate(v).ToString("yyyy-MM-dd HH:mm:ss")).Append("'")
-                Else
-                    risultato.Append(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))
-                End If
-                risultato.Append(parti(i))
-            Next
-            Return risultato.ToString
-        End Function
 
         ' Testo di un campo, "" se Null
         Private Shared Function Testo(ByVal cur As cursore, ByVal campo As String) As String
@@ -574,8 +548,8 @@ Namespace Global.GestioneDB
         End Function
 
         ' Primo campo della prima riga come testo, "" se manca o è Null
-        Private Shared Function ValoreTesto(ByVal db As Database, ByVal qry As String) As String
-            Dim v As Object = db.QueryScalar(qry)
+        Private Shared Function ValoreTesto(ByVal db As Database, ByVal qry As String, ParamArray ByVal valori() As Object) As String
+            Dim v As Object = db.QueryScalar(qry, valori)
             If v Is Nothing OrElse v Is DBNull.Value Then Return ""
             Return v.ToString
         End Function

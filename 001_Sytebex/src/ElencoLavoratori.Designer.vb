@@ -57,7 +57,7 @@ Partial Class ElencoLavoratori
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButtonSeleziona, Me.ToolStripButtonAdd, Me.ToolStripButtonApri, Me.ToolStripSeparator1, Me.ToolStripButtonCriteri, Me.ToolStripButtonCriteriReset, Me.ToolStripSeparator2, Me.ToolStripComboBoxCriteri, Me.ToolStripButtonCriteriSalva, Me.ToolStripButtonCriteriElimina})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(792, 25)
+        Me.ToolStrip1.Size = New System.Drawing.Size(950, 25)
         Me.ToolStrip1.TabIndex = 1
         Me.ToolStripButtonSeleziona.Name = "ToolStripButtonSeleziona"
         Me.ToolStripButtonSeleziona.Text = "Inverti selezione"
@@ -97,7 +97,7 @@ Partial Class ElencoLavoratori
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 25)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(792, 448)
+        Me.Panel1.Size = New System.Drawing.Size(950, 448)
         Me.Panel1.TabIndex = 0
         '
         'RadioButtonAttivi, RadioButtonRimossi, RadioButtonTutti
@@ -110,12 +110,12 @@ Partial Class ElencoLavoratori
         Me.RadioButtonAttivi.TabStop = True
         Me.RadioButtonAttivi.Text = "Solo attivi"
         Me.RadioButtonRimossi.AutoSize = True
-        Me.RadioButtonRimossi.Location = New System.Drawing.Point(101, 5)
+        Me.RadioButtonRimossi.Location = New System.Drawing.Point(120, 5)
         Me.RadioButtonRimossi.Name = "RadioButtonRimossi"
         Me.RadioButtonRimossi.TabIndex = 1
         Me.RadioButtonRimossi.Text = "Solo rimossi"
         Me.RadioButtonTutti.AutoSize = True
-        Me.RadioButtonTutti.Location = New System.Drawing.Point(204, 5)
+        Me.RadioButtonTutti.Location = New System.Drawing.Point(240, 5)
         Me.RadioButtonTutti.Name = "RadioButtonTutti"
         Me.RadioButtonTutti.TabIndex = 2
         Me.RadioButtonTutti.Text = "Tutti"
@@ -161,7 +161,7 @@ Partial Class ElencoLavoratori
         Me.TextBoxCriteri.Name = "TextBoxCriteri"
         Me.TextBoxCriteri.ReadOnly = True
         Me.TextBoxCriteri.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.TextBoxCriteri.Size = New System.Drawing.Size(764, 50)
+        Me.TextBoxCriteri.Size = New System.Drawing.Size(922, 50)
         Me.TextBoxCriteri.TabIndex = 7
         Me.LabelSelezionati.AutoSize = True
         Me.LabelSelezionati.ForeColor = System.Drawing.Color.Blue
@@ -180,14 +180,14 @@ Partial Class ElencoLavoratori
         Me.DataGridElenco.Name = "DataGridElenco"
         Me.DataGridElenco.ReadOnly = True
         Me.DataGridElenco.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridElenco.Size = New System.Drawing.Size(788, 294)
+        Me.DataGridElenco.Size = New System.Drawing.Size(946, 294)
         Me.DataGridElenco.TabIndex = 8
         '
         'ElencoLavoratori
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(792, 473)
+        Me.ClientSize = New System.Drawing.Size(950, 473)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Name = "ElencoLavoratori"

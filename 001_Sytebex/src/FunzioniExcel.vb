@@ -408,13 +408,13 @@ Module FunzioniExcel
 
                     Select Case (comando.tipo)
                         Case XLS_formatType.Cell_Color
-                            actSheet.Cells(l_c, l_r).Interior.ColorIndex = val
+                            actSheet.Cells(l_r, l_c).Interior.ColorIndex = val
                         Case XLS_formatType.Cell_FontBold
-                            actSheet.Cells(l_c, l_r).Font.Bold = True
+                            actSheet.Cells(l_r, l_c).Font.Bold = True
                         Case XLS_formatType.Cell_HorizontalAlignment
-                            actSheet.Cells(l_c, l_r).HorizontalAlignment = val
+                            actSheet.Cells(l_r, l_c).HorizontalAlignment = val
                         Case XLS_formatType.Cell_VerticalAlignment
-                            actSheet.Cells(l_c, l_r).VerticalAlignment = val
+                            actSheet.Cells(l_r, l_c).VerticalAlignment = val
                     End Select
 
                     ' Colonna intera

@@ -42,7 +42,7 @@ Partial Module FunzioniStampa
                      TipoStampa.lav_DOSP,
                      TipoStampa.lav_visita,
                      TipoStampa.lav_esame,
-                     TipoStampa.lav_vaccinazione
+                     TipoStampa.lav_vaccinazione, TipoStampa.lav_cartellaSanitariaOld, TipoStampa.lav_cartellaSanitariaNew, TipoStampa.lav_diario
                     ' Worker documents share these keys: docKey(5) holds the worker code and
                     ' docKey(6) the name. docKey(7) is set only when the company attribute is not
                     ' "0"; otherwise it keeps the value left by Reset.

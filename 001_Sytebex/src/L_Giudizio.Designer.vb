@@ -179,7 +179,7 @@ Partial Class L_Giudizio
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Panel1.Location = New System.Drawing.Point(0, 52)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(665, 598)
+        Me.Panel1.Size = New System.Drawing.Size(665, 628)
         Me.Panel1.TabIndex = 10
         '
         'LabelData
@@ -424,7 +424,7 @@ Partial Class L_Giudizio
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(665, 650)
+        Me.ClientSize = New System.Drawing.Size(665, 680)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)

@@ -169,7 +169,7 @@ Partial Class L_Vaccinazione
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Panel1.Location = New System.Drawing.Point(0, 52)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(665, 248)
+        Me.Panel1.Size = New System.Drawing.Size(665, 308)
         Me.Panel1.TabIndex = 10
         '
         'LabelTipo
@@ -381,7 +381,7 @@ Partial Class L_Vaccinazione
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(665, 300)
+        Me.ClientSize = New System.Drawing.Size(665, 360)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)

@@ -93,7 +93,7 @@ Partial Public Class Lavoratore
             Else
                 i = n + 3
             End If
-            Dim rk As Record_Lav = archivioDB.Table_Lav_Get(codiceLavoratore, False)
+            Dim rk As Record_Lav = archivioDB.Table_Lav_Get(codiceLavoratore, True)
             Select Case rk.semaforo(i)
                 Case "0" : rk.semaforo(i) = "1"
                 Case "1" : rk.semaforo(i) = "2"

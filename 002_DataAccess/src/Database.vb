@@ -367,6 +367,83 @@ Public Class Database
   End Function
 
   ''' <summary>
+  ''' Comando con i valori passati come parametri: @p0, @p1, ... nel testo, nell'ordine dei valori
+  ''' </summary>
+  Private Function Comando(qry As String, valori() As Object) As Object
+    Dim cmd As Object
+    If _tipoDB = DbType.MsAccess Then
+      cmd = _oleDbConn.CreateCommand
+      If _transazioneAperta Then cmd.Transaction = _oleDbTrans
+    Else
+      cmd = _sqlDbConn.CreateCommand
+      If _transazioneAperta Then cmd.Transaction = _sqlDbTrans
+    End If
+    cmd.CommandType = CommandType.Text
+    cmd.CommandText = qry
+    For i As Integer = 0 To valori.Length - 1
+      cmd.Parameters.AddWithValue("@p" & i.ToString, If(valori(i), DBNull.Value))
+    Next
+    Return cmd
+  End Function
+
+  ''' <summary>
+  ''' Esegue un comando (Insert, Update, Delete) con i valori come parametri
+  ''' </summary>
+  ''' <returns>Numero di righe elaborate (&lt;0 in caso di errore)</returns>
+  Function EseguiComando(qry As String, ParamArray valori() As Object) As Integer
+    If Not IsConnesso Then Return -1
+    Try
+      Return Comando(qry, valori).ExecuteNonQuery
+    Catch ex As Exception
+      Return -1
+    End Try
+  End Function
+
+  ''' <summary>
+  ''' Richiede un valore scalare, con i valori come parametri
+  ''' </summary>
+  Function QueryScalar(qry As String, ParamArray valori() As Object) As Object
+    If Not IsConnesso Then Return Nothing
+    Try
+      Return Comando(qry, valori).ExecuteScalar
+    Catch ex As Exception
+      Return Nothing
+    End Try
+  End Function
+
+  ''' <summary>
+  ''' Richiede un cursore, con i valori come parametri
+  ''' </summary>
+  Function Query(qry As String, ParamArray valori() As Object) As cursore
+    If Not IsConnesso Then Return Nothing
+    Try
+      Return New cursore(Me, Comando(qry, valori).ExecuteReader)
+    Catch ex As Exception
+      Return Nothing
+    End Try
+  End Function
+
+  ''' <summary>
+  ''' Richiede un oggetto DataTable, con i valori come parametri
+  ''' </summary>
+  Function GetDataTable(qry As String, ParamArray valori() As Object) As DataTable
+    Dim ms As New DataSet
+    If Not IsConnesso Then Return Nothing
+    Try
+      If _tipoDB = DbType.MsAccess Then
+        Dim da As New OleDb.OleDbDataAdapter(CType(Comando(qry, valori), OleDb.OleDbCommand))
+        da.Fill(ms)
+      Else
+        Dim da As New SqlClient.SqlDataAdapter(CType(Comando(qry, valori), SqlClient.SqlCommand))
+        da.Fill(ms)
+      End If
+      Return ms.Tables(0)
+    Catch ex As Exception
+      Return Nothing
+    End Try
+  End Function
+
+  ''' <summary>
   ''' Formatta la data per inserirla nella query
   ''' </summary>
   ''' <param name="locData">Data come stringa</param>

@@ -65,13 +65,16 @@ Public MustInherit Class ComandoSqlite
 
   Property CommandType As CommandType = CommandType.Text
   Property CommandText As String = ""
-  ReadOnly Property Parameters As New Collections.ArrayList
+  ReadOnly Property Parameters As New ParametriSqlite
   Property Transaction As TransazioneSqlite
 
   Friend Function Prepara(sql As String) As SqliteCommand
     Dim cmd As SqliteCommand = _conn._conn.CreateCommand
     cmd.CommandText = sql
     If Transaction IsNot Nothing Then cmd.Transaction = Transaction._trans
+    For Each p As KeyValuePair(Of String, Object) In Parameters._elenco
+      cmd.Parameters.Add(New SqliteParameter(p.Key, p.Value))
+    Next
     Return cmd
   End Function
 
@@ -90,6 +93,23 @@ Public MustInherit Class ComandoSqlite
       Return cmd.ExecuteScalar
     End Using
   End Function
+
+End Class
+
+''' <summary>
+''' Parametri di un comando (@p0, @p1, ...)
+''' </summary>
+Public Class ParametriSqlite
+
+  Friend ReadOnly _elenco As New List(Of KeyValuePair(Of String, Object))
+
+  Sub Clear()
+    _elenco.Clear()
+  End Sub
+
+  Sub AddWithValue(name As String, value As Object)
+    _elenco.Add(New KeyValuePair(Of String, Object)(name, value))
+  End Sub
 
 End Class
 
@@ -170,12 +190,23 @@ Public MustInherit Class AdattatoreSqlite
   Private _sql As String
   Private _conn As ConnessioneSqlite
 
+  Private _comando As ComandoSqlite
+
   Protected Sub New(sql As String, conn As ConnessioneSqlite)
     _sql = sql
     _conn = conn
   End Sub
 
+  Protected Sub New(comando As ComandoSqlite)
+    _comando = comando
+  End Sub
+
   Function Fill(ds As DataSet) As Integer
+    If _comando IsNot Nothing Then
+      Using da As New SqliteDataAdapter(_comando.Prepara(Dialetto.Traduci(_comando.CommandText)))
+        Return da.Fill(ds)
+      End Using
+    End If
     Using da As New SqliteDataAdapter(Dialetto.Traduci(_sql), _conn._conn)
       Return da.Fill(ds)
     End Using

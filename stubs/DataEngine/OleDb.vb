@@ -60,6 +60,10 @@ Namespace OleDb
       MyBase.New(sql, conn)
     End Sub
 
+    Sub New(selectCommand As OleDbCommand)
+      MyBase.New(selectCommand)
+    End Sub
+
   End Class
 
 End Namespace

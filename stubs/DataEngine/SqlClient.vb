@@ -81,6 +81,10 @@ Namespace SqlClient
       MyBase.New(sql, conn)
     End Sub
 
+    Sub New(selectCommand As SqlCommand)
+      MyBase.New(selectCommand)
+    End Sub
+
   End Class
 
 End Namespace

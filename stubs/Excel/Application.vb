@@ -33,12 +33,6 @@ Public Class Workbook
 
     Public ReadOnly Property Worksheets As New Sheets
 
-    Public ReadOnly Property Sheets As Sheets
-        Get
-            Return Worksheets
-        End Get
-    End Property
-
     Public Sub New()
         Worksheets.Elenco.Add(New Worksheet("Foglio1"))
     End Sub
@@ -59,19 +53,10 @@ Public Class Sheets
 
     Friend ReadOnly Elenco As New List(Of Worksheet)
 
-    ''' <summary>Foglio per posizione (da 1) o per nome</summary>
+    ''' <summary>Foglio per posizione (da 1)</summary>
     Default Public ReadOnly Property Item(Index As Object) As Worksheet
         Get
-            If TypeOf Index Is String Then
-                Return Elenco.Find(Function(f) String.Equals(f.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-            End If
             Return Elenco(CInt(Index) - 1)
-        End Get
-    End Property
-
-    Public ReadOnly Property Count As Integer
-        Get
-            Return Elenco.Count
         End Get
     End Property
 

@@ -4,45 +4,28 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' Archivi (issue 5): creazione, apertura, chiusura, eliminazione, unione, password, importazioni ed
-''' esportazioni, attraverso le funzioni che chiamano i menu. Modelli e Sistema.mdb sono fatti dagli
-''' script di 001_Sytebex/src/Schema; i file SQL Server vanno in una cartella temporanea.
+''' esportazioni, attraverso le funzioni che chiamano i menu, sui modelli (Prt*.wsx, Sistema.mdb) fatti
+''' dalla build; i file SQL Server vanno in una cartella temporanea.
 ''' </summary>
 <Collection("Programma")>
 Public Class ArchiviTests
   Implements IDisposable
 
-  Private Shared ReadOnly _blocco As New Object
-  Private Shared _pronto As Boolean = False
   Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-arc-" & Guid.NewGuid.ToString("N"))
   Private ReadOnly _aperti As New List(Of DbArchivio)
   ''' <summary>Testi dei messaggi mostrati (MsgBox, InputBox) durante il test</summary>
   Private ReadOnly _messaggi As New List(Of String)
   Private _risposta As String = ""
   Private WithEvents _timer As New Timer With {.Interval = 50}
+  ' Cartella dei modelli (quella dove lo stub SqlClient cerca Sytebex_File.db)
+  Private Shared ReadOnly DirApp As String = AppDomain.CurrentDomain.BaseDirectory
 
   Sub New()
     Directory.CreateDirectory(_cartella)
-    SyncLock _blocco
-      If Not _pronto Then
-        Dim dirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
-        Dim schema As String = dirApp
-        Do Until Directory.Exists(Path.Combine(schema, "001_Sytebex", "src", "Schema"))
-          schema = Path.GetDirectoryName(schema)
-        Loop
-        schema = Path.Combine(schema, "001_Sytebex", "src")
-        For Each script In Directory.GetFiles(Path.Combine(schema, "Schema"), "*.sql")
-          Dim modello As String = Path.Combine(dirApp, Path.GetFileNameWithoutExtension(script))
-          If File.Exists(modello) Then Continue For
-          Using p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & modello & """ "".read '" & script & "'""") With {.WorkingDirectory = schema, .UseShellExecute = False})
-            p.WaitForExit()
-          End Using
-        Next
-        _pronto = True
-      End If
-    End SyncLock
+    archivioDB.ChiudiDB(True)
     Environment.SetEnvironmentVariable("SYTEBEX_SQLSERVER_DIR", Path.Combine(_cartella, "server"))
     Dim sistema As String = Path.Combine(_cartella, "Sistema.mdb")
-    File.Copy(Path.Combine(My.Application.Info.DirectoryPath, "Sistema.mdb"), sistema)
+    File.Copy(Path.Combine(DirApp, "Sistema.mdb"), sistema)
     systemDB = New GestioneDB.DbSistema
     Assert.True(systemDB.Apri(sistema))
     actUser.Reset()
@@ -50,6 +33,7 @@ Public Class ArchiviTests
     actUser.Tipo = 3
     actUser.UserID = "medico"
     actUser.CF = "MDCMDC70A01H501X"
+    _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
@@ -63,6 +47,8 @@ Public Class ArchiviTests
       Directory.Delete(_cartella, True)
     Catch ex As Exception
     End Try
+    ' nessun errore nascosto (ExceptionMessage) durante il test
+    Assert.DoesNotContain(_messaggi, Function(m) m.Contains("ERRORE"))
   End Sub
 
   ' Risponde ai dialoghi modali (MsgBox, InputBox) con _risposta e ne annota il testo
@@ -78,6 +64,9 @@ Public Class ArchiviTests
           daVisitare.Enqueue(figlio)
         Next
       Loop
+      ' il testo di MsgBox (Mono lo disegna, non è in un controllo)
+      Dim testo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+      If testo IsNot Nothing Then testi.Add(CStr(testo.GetValue(f)))
       _messaggi.Add(String.Join(" ", testi))
       f.DialogResult = DialogResult.OK
     Next
@@ -85,15 +74,19 @@ Public Class ArchiviTests
 
   ''' <summary>Nuovo archivio .wsx copiato dal modello Prt.wsx</summary>
   Private Function NuovoWsx(nome As String) As String
-    Dim file As String = Path.Combine(_cartella, nome & ".wsx")
-    My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\Prt.wsx", file, True)
-    Return file
+    Dim nomeFile As String = Path.Combine(_cartella, nome & ".wsx")
+    File.Copy(Path.Combine(DirApp, "Prt.wsx"), nomeFile, True)
+    Return nomeFile
   End Function
 
-  Private Function Apri(file As String) As DbArchivio
-    Dim a As New DbArchivio
-    _aperti.Add(a)
-    Assert.Equal(1, ApriArchivio(a, DataAccess.Database.DbType.MsAccess, 0, 0, file))
+  ''' <summary>Apre un .wsx in archivioDB, l'archivio corrente del programma, o se già aperto in un altro DbArchivio</summary>
+  Private Function Apri(nomeFile As String) As DbArchivio
+    Dim a As DbArchivio = archivioDB
+    If a.IsConnesso Then
+      a = New DbArchivio
+      _aperti.Add(a)
+    End If
+    Assert.Equal(1, ApriArchivio(a, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile))
     Return a
   End Function
 
@@ -112,17 +105,230 @@ Public Class ArchiviTests
     Return a.GetElencoCodici("ElencoRec_ditte", 0).Select(Function(c) a.Table_Ditte_Get(c, True).ragSoc).ToList
   End Function
 
+  Private Function NuovoLavoratore(a As DbArchivio, nome As String, ditta As Integer) As Integer
+    Dim ana As New Record_Lav_Anagrafica
+    ana.Reset(True)
+    ana.nome = nome
+    ana.sesso = "F"
+    ana.n_data = #3/4/1980#
+    ana.attivo = "S"
+    Dim codLav As Integer = a.Table_LavAnagrafica_Get(a.Table_LavAnagrafica_Insert(ana), True).codLav
+    Dim lav As New Record_Lav_AnamLav
+    lav.Reset(True)
+    lav.codLav = codLav
+    lav.codDitta = ditta
+    lav.mansione = "Saldatrice"
+    lav.inizio = #2/1/2020#
+    lav.attivo = "S"
+    Assert.True(a.Table_LavAnamLav_Insert(lav) > 0)
+    Return codLav
+  End Function
+
+  ''' <summary>File Access (SQLite) con le tabelle date</summary>
+  Private Function NuovoMdb(nome As String, ParamArray sql() As String) As String
+    Dim nomeFile As String = Path.Combine(_cartella, nome)
+    File.WriteAllBytes(nomeFile, New Byte() {})
+    Dim db As New Database
+    Assert.Equal(1S, ApriFileAccess(db, nomeFile, "mdb"))
+    For Each comando In sql
+      Assert.True(db.EseguiComando(comando) >= 0, comando)
+    Next
+    db.Chiudi()
+    Return nomeFile
+  End Function
+
+  Private Function Valori(nomeFile As String, sql As String) As List(Of String)
+    Dim db As New Database
+    ApriFileAccess(db, nomeFile, "mdb")
+    Dim tab As DataTable = db.GetDataTable(sql)
+    db.Chiudi()
+    Return tab.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToList
+  End Function
+
   <Fact>
   Sub NuovoWsxSiApreAllaVersioneCorrenteESiRiapreAlLogin()
-    Dim file As String = NuovoWsx("Nuovo")
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, file, True))
-    Assert.Equal(file, archivioDB.NomeArchivio)
-    Assert.Equal(119S, VersioneArchivioWsx(file))
+    Dim nomeFile As String = NuovoWsx("Nuovo")
+    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile, True))
+    Assert.Equal(nomeFile, archivioDB.NomeArchivio)
+    Assert.Equal(119S, VersioneArchivioWsx(nomeFile))
     ' parametri letti da UserLogin per riaprire l'ultimo archivio
     Assert.Equal(CInt(DataAccess.Database.DbType.MsAccess).ToString, systemDB(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipo))
-    Assert.Equal(file, systemDB(GestioneDB.DbSistema.ParamType.LocUltimoArchivioNome))
+    Assert.Equal(nomeFile, systemDB(GestioneDB.DbSistema.ParamType.LocUltimoArchivioNome))
     archivioDB.ChiudiDB(False)
     Assert.False(archivioDB.IsConnesso)
+  End Sub
+
+  <Fact>
+  Sub ArchivioSuServerSiCreaSiApreESiElimina()
+    Dim conn As New Connessione
+    conn.reset()
+    conn.nome = "Server di prova"
+    conn.tipo = DataAccess.Database.DbType.SQLServer
+    conn.stringa = "User ID=sa;Password = x;Initial Catalog=Sytebex_File;Data Source=PROVA;MultipleActiveResultSets=True"
+    conn.codice = systemDB.Table_Connessione_Insert(conn)
+    Dim codice As Integer = New DbArchivio().NuovoArchivio(conn.tipo, conn.stringa, "Clinica")
+    Assert.Equal(1, codice)
+    ' connessione e archivio si scelgono con ElencoConnessioni ed ElencoArchivi
+    Using elenco As New ElencoConnessioni With {.modoSelezione = True}
+      elenco.Show()
+      elenco.ButtonSeleziona.PerformClick()
+      Assert.Equal("Server di prova", elenco.connessioneScelta.nome)
+    End Using
+    Using elenco As New ElencoArchivi With {.connessione = conn}
+      elenco.Show()
+      elenco.ButtonSeleziona.PerformClick()
+      Assert.Equal(codice, elenco.codiceScelto)
+      Assert.Equal("Clinica", elenco.nomeScelto)
+    End Using
+    Assert.Equal(1, ApriArchivio(archivioDB, conn.tipo, conn.codice, codice, "Clinica"))
+    NuovaDitta(archivioDB, "Rossi srl")
+    archivioDB.ChiudiDB(False)
+    Assert.Equal(1, EliminaDB(conn.tipo, conn.codice, codice))
+    Assert.Equal(0, New DbArchivio().GetElencoArchivi(conn.tipo, conn.stringa).Rows.Count)
+    ' il codice torna libero e il nuovo archivio non ha i dati di quello eliminato
+    Assert.Equal(1, New DbArchivio().NuovoArchivio(conn.tipo, conn.stringa, "Clinica 2"))
+    Assert.Equal(1, ApriArchivio(archivioDB, conn.tipo, conn.codice, 1, "Clinica 2"))
+    Assert.Empty(Ditte(archivioDB))
+  End Sub
+
+  <Fact>
+  Sub UnioneCopiaLeDitteScelteEiLoroLavoratori()
+    Dim destinazione As DbArchivio = Apri(NuovoWsx("Destinazione"))
+    NuovaDitta(destinazione, "Rossi srl")
+    Dim origine As DbArchivio = Apri(NuovoWsx("Origine"))
+    Dim scelta As Integer = NuovaDitta(origine, "Bianchi spa")
+    NuovaDitta(origine, "Verdi snc")
+    Dim lav As Integer = NuovoLavoratore(origine, "Neri Anna", scelta)
+    Dim nr As Integer
+    Assert.True(destinazione.ImportaDati(origine, New List(Of Integer) From {scelta}, New List(Of Integer) From {lav}, nr))
+    Assert.Equal(0, nr)
+    Assert.Equal({"Rossi srl", "Bianchi spa"}, Ditte(destinazione))
+    Dim nuovoLav As Integer = destinazione.GetElencoCodici("ElencoRec_lav", 0).Single
+    Assert.Equal("Neri Anna", destinazione.Table_Lav_Get(nuovoLav, True).nome)
+    Assert.Equal(2, destinazione.Table_Lav_Get(nuovoLav, True).codDitta)
+  End Sub
+
+  <Fact>
+  Sub ArchivioConPasswordRifiutaQuellaSbagliata()
+    Dim nomeFile As String = NuovoWsx("Protetto")
+    Dim a As DbArchivio = Apri(nomeFile)
+    Assert.True(a.CambiaPwdArchivio(actUser.CF, "", "Segreta123") > 0)
+    a.ChiudiDB(True)
+    ' il proprietario entra senza password, gli altri la devono dare
+    Assert.Equal(1, ApriArchivio(a, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile))
+    a.ChiudiDB(True)
+    actUser.CF = "ALTRO"
+    _risposta = "sbagliata"
+    Assert.Equal(0, ApriArchivio(a, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile))
+    Assert.False(a.IsConnesso)
+    Assert.Contains(_messaggi, Function(m) m.Contains(systemDB.VociLingua(12, "Password errata")))
+    _messaggi.Clear()
+    _risposta = "segreta123"
+    Assert.Equal(1, ApriArchivio(a, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile))
+  End Sub
+
+  <Fact>
+  Sub ManutenzioneEliminaRimossiEOrfani()
+    Dim a As DbArchivio = Apri(NuovoWsx("Manutenzione"))
+    Dim attiva As Integer = NuovaDitta(a, "Attiva")
+    NuovaDitta(a, "Rimossa", "N")
+    Dim nota As New Record_Ditte_Note
+    nota.Reset(True)
+    nota.codDitta = 99
+    nota.testo = "di una ditta che non c'è"
+    nota.attivo = "S"
+    Assert.True(a.Table_DitteNote_Insert(nota) > 0)
+    nota.codDitta = attiva
+    Assert.True(a.Table_DitteNote_Insert(nota) > 0)
+    Assert.Equal(1, a.EliminaOrfani(True))
+    Assert.Equal({attiva}, a.GetElencoCodici("ElencoRec_ditte_note", 0).Select(Function(c) a.Table_DitteNote_Get(c, True).codDitta))
+    Assert.Equal(1, a.EliminaDisattivati(True))
+    Assert.Equal({"Attiva"}, Ditte(a))
+  End Sub
+
+  <Fact>
+  Sub ImportaDaExcelDitteELavoratori()
+    Dim mdb As String = NuovoMdb("Dati.mdb",
+      "CREATE TABLE Ditte (Codice INTEGER, RagSoc TEXT, CF TEXT, PI TEXT, Indirizzo TEXT, Comune TEXT, Provincia TEXT, CAP TEXT, Telefono TEXT)",
+      "INSERT INTO Ditte (Codice, RagSoc, Comune) VALUES (7, 'Officine Gialli', 'Bologna')",
+      "CREATE TABLE Lavoratori (Ditta INTEGER, CF TEXT, Nome TEXT, Sesso TEXT, DataNascita DATETIME, ComuneNascita TEXT, Mansione TEXT, DataAssunzione DATETIME)",
+      "INSERT INTO Lavoratori VALUES (7, 'BNCLRA80A41A944X', 'Bianco Laura', 'f', '1980-01-01', 'Bologna', 'Tornitrice', '2019-05-02')",
+      "INSERT INTO Lavoratori VALUES (7, Null, 'Senza data', 'M', Null, Null, Null, Null)")
+    Dim a As DbArchivio = Apri(NuovoWsx("DaExcel"))
+    Dim nr As Integer
+    Assert.True(a.ImportaArchivioExcel(mdb, nr))
+    Assert.Equal(1, nr)
+    Assert.Equal({"Officine Gialli"}, Ditte(a))
+    Dim lav As Record_Lav = a.Table_Lav_Get(a.GetElencoCodici("ElencoRec_lav", 0).Single, True)
+    Assert.Equal("Bianco Laura", lav.nome)
+    Assert.Equal("F", lav.sesso)
+    Assert.Equal(a.GetElencoCodici("ElencoRec_ditte", 0).Single, lav.codDitta)
+  End Sub
+
+  <Fact>
+  Sub EsportazioniLeonardoEStatisticaContengonoILavoratori()
+    Dim a As DbArchivio = Apri(NuovoWsx("Esporta"))
+    Dim lav As Integer = NuovoLavoratore(a, "Viola Carla", NuovaDitta(a, "Azzurri srl"))
+    Dim colonne As String = String.Join(", ", Enumerable.Range(1, 150).Select(Function(i) "C" & i & " TEXT"))
+    Dim leo As String = NuovoMdb("ExportLeo.mdb", "CREATE TABLE Leonardo (" & colonne & ")")
+    Dim db As New Database
+    ApriFileAccess(db, leo, "mdb")
+    Assert.True(a.EsportaDatiLeo(db))
+    db.Chiudi()
+    Assert.Equal({"Viola Carla"}, Valori(leo, "SELECT C4 FROM Leonardo"))
+
+    Dim stat As String = Path.Combine(_cartella, "Statistica.mdb")
+    File.Copy(Path.Combine(DirApp, "Prt_ST.wsx"), stat)
+    Assert.Equal(110S, ApriFileAccess(db, stat, "mdb_ExpStat"))
+    Assert.True(a.EsportaDatiStat(db, New List(Of Integer) From {lav}, False, False, False, #1/1/1900#, #1/1/1900#))
+    db.Chiudi()
+    Assert.Equal({"Viola Carla"}, Valori(stat, "SELECT Nome FROM DatiPersonali"))
+    Assert.Equal({"Saldatrice"}, Valori(stat, "SELECT Mansione FROM AnamnesiLavorativa"))
+    Assert.Equal({"Azzurri srl"}, Valori(stat, "SELECT Ditta FROM Ditte"))
+  End Sub
+
+  <Fact>
+  Sub LibreriaPRDaArchivio()
+    Dim a As DbArchivio = Apri(NuovoWsx("PR"))
+    Dim mans As New Record_Ditte_Mansioni
+    mans.Reset(True)
+    mans.codDitta = NuovaDitta(a, "Fonderia Ocra")
+    mans.mansione = "Fonditore"
+    mans.attivo = "S"
+    Dim rischio As New Record_Rischi
+    rischio.Reset(True)
+    rischio.rischio = "Calore"
+    mans.elencoRischi.Add(rischio)
+    Assert.True(a.Table_DitteMansioni_Insert(mans) > 0)
+    Dim listaLib As New List(Of Record_PR_Lib)
+    Dim listaLink As New List(Of Record_PR_Link)
+    Assert.Equal(1, a.EstrapolaPR_DaArchivio(listaLib, listaLink))
+    Assert.Equal({"L", "M", "R"}, listaLib.Select(Function(r) r.tipo))
+    Assert.Equal(2, listaLink.Count)
+    Assert.True(systemDB.PR_Importa(listaLib, listaLink) > 0)
+  End Sub
+
+  <Fact>
+  Sub ImportaArchivio2xInUnNuovoArchivio()
+    Dim colDitte As String = "Codice INTEGER, Livello INTEGER, CodPadre INTEGER, Visite_Period INTEGER, " & String.Join(", ",
+      Split("Ateco CC Cap_Ditta Cap_Stabil CodComStab Cod_Fiscal CodcomDitt Com_Ditta Com_Stabil Commenti Data_Mod DatoreLav Denominaz Fax_Ditta Fax_Stabil Istat Labor_Rif Med_CF Med_Email Med_Ind Med_Tel Medico Part_Iva Prv_Ditta Prv_Stabil Settore Tel_Ditta Tel_Stabil Tipo_Prod Usl Via_Ditta Via_Stabil Visite_Compl Visite_Inizio").Select(Function(c) c & " TEXT"))
+    Dim colAnagr As String = "Codice INTEGER, CodPaz INTEGER, Data_Nasc DATETIME, " & String.Join(", ",
+      Split("CAP CC Cod_Fiscal Com_Nasc Com_Resid Data_1avis Data_Mod Indirizzo Matricola Medico_Ind Medico_Nome Medico_Tel Nome Prov_Nasc Prov_Resid Recapito Sesso Telefono").Select(Function(c) c & " TEXT"))
+    Dim comandi As New List(Of String) From {
+      "CREATE TABLE Parametri (Codice TEXT, Valore TEXT)", "INSERT INTO Parametri VALUES ('VERSIONE', '80')",
+      "CREATE TABLE CliDitte (" & colDitte & ")", "INSERT INTO CliDitte (Codice, Livello, Denominaz, CC) VALUES (5, 1, 'Vecchia Ditta', 'S')",
+      "CREATE TABLE CliAnagr (" & colAnagr & ")", "INSERT INTO CliAnagr (Codice, CodPaz, Nome, Sesso, Data_Nasc, CC) VALUES (3, 9, 'Grigi Ugo', 'M', '1970-06-01', 'S')",
+      "CREATE TABLE Pazienti (Codice INTEGER, MaxAnagr INTEGER, CC TEXT)", "INSERT INTO Pazienti VALUES (9, 3, 'S')",
+      "CREATE TABLE CliNote (CodPaz INTEGER)", "CREATE TABLE DocTestata (ID INTEGER)", "CREATE TABLE SelezioneCriteri (Codice INTEGER, Riga INTEGER)"}
+    For Each tabella In Split("CliCiclo DitteFile DitteGruppi CliSorve DitteVisite CliFile CliFoto CliAnFam CliAnFis CliAnLav CliAnRem CliEsami CliInfMp CliVacc Visite File Tariffe")
+      comandi.Add("CREATE TABLE " & tabella & " (Codice INTEGER)")
+    Next
+    Dim was As String = NuovoMdb("Vecchio.was", comandi.ToArray)
+    Dim a As DbArchivio = Apri(NuovoWsx("Importato"))
+    Dim nr As Integer
+    Assert.True(a.ImportaArchivioSytebex_2x(was, nr))
+    Assert.Equal({"Vecchia Ditta"}, Ditte(a))
+    Assert.Equal("Grigi Ugo", a.Table_Lav_Get(a.GetElencoCodici("ElencoRec_lav", 0).Single, True).nome)
   End Sub
 
 End Class

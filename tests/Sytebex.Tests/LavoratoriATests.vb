@@ -9,14 +9,13 @@ Imports Sytebex
 Public Class LavoratoriATests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavA-" & Guid.NewGuid.ToString("N") & ".wsx")
+  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavA-" & Guid.NewGuid.ToString("N"))
   Private ReadOnly _lav As Integer
 
   Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New DbSistema()
-      systemDB.Apri()
-    End If
+    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Sistema.mdb"), _file & ".mdb")
+    systemDB = New DbSistema()
+    Assert.True(systemDB.Apri(_file & ".mdb"))
     actUser.Reset()
     actUser.Tipo = 0
     actUser.CF = "TESTLAVA"
@@ -32,8 +31,11 @@ Public Class LavoratoriATests
 
   Sub Dispose() Implements IDisposable.Dispose
     archivioDB.ChiudiDB(False)
+    systemDB.Chiudi()
+    systemDB = Nothing
     Try
       File.Delete(_file)
+      File.Delete(_file & ".mdb")
     Catch ex As Exception
     End Try
   End Sub
@@ -57,6 +59,10 @@ Public Class LavoratoriATests
       Dim r As DataRow = Elenco("ElencoAnagraficaLavoratore", f.codiceLavoratore).Rows(0)
       Assert.Equal(f.codice, CInt(r("Codice")))
       Assert.Equal("S", r("Attivo"))
+      ' dopo il salvataggio si apre la scheda del nuovo lavoratore
+      Dim schede = Global.Sytebex.My.MyProject.Forms.MainMenu.MdiChildren.OfType(Of Lavoratore).Where(Function(l) l.codiceLavoratore = f.codiceLavoratore).ToList()
+      Assert.NotEmpty(schede)
+      schede.ForEach(Sub(l) l.Dispose())
     End Using
   End Sub
 

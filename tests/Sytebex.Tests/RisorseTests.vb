@@ -1,23 +1,51 @@
+Imports Sytebex
+Imports Sytebex.FunzioniLoc
+Imports System.Windows.Forms
+
 ''' <summary>
-''' Risorse del programma (.resx dei form e My.Resources): ogni form si crea con le sue immagini e icone, i semafori si caricano.
-''' Serve un display (DISPLAY, Xvfb).
+''' Risorse del programma (issue 12: .resx dei form e My.Resources): ogni form si crea con le sue immagini e icone,
+''' i quattro semafori si caricano. Serve un display (DISPLAY, Xvfb).
 ''' </summary>
+<Collection("Programma")>
 Public Class RisorseTests
+
+  Private ReadOnly _errori As New List(Of String)
+  Private _formCorrente As String = ""
+  Private WithEvents _timer As New Timer With {.Interval = 50}
+
+  ' Un messaggio modale (ExceptionMessage) mentre un form si crea è un errore: lo annota e lo chiude
+  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+      _errori.Add(_formCorrente & ": messaggio durante la creazione")
+      f.DialogResult = DialogResult.OK
+    Next
+  End Sub
 
   <Fact>
   Sub OgniFormSiCrea()
-    Dim tipoForm As Type = Type.GetType("System.Windows.Forms.Form, System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089", True)
-    Dim forms = GetType(Global.Sytebex.My.Resources.Resources).Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(tipoForm)).ToList()
-    Dim errori As New List(Of String)
+    ' come all'avvio del programma: systemDB aperto (i form lo leggono già in InitializeComponent, es. ColoraForm)
+    Dim cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-ris-" & Guid.NewGuid.ToString("N"))
+    Directory.CreateDirectory(cartella)
+    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Sistema.mdb"), Path.Combine(cartella, "Sistema.mdb"))
+    Dim sistemaPrima As GestioneDB.DbSistema = systemDB
+    systemDB = New GestioneDB.DbSistema
+    Assert.True(systemDB.Apri(Path.Combine(cartella, "Sistema.mdb")))
+    _timer.Start()
+    Dim forms = GetType(MainMenu).Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(Form))).ToList
     For Each t In forms
+      _formCorrente = t.Name
       Try
-        CType(Activator.CreateInstance(t), IDisposable).Dispose()
+        CType(Activator.CreateInstance(t), Form).Dispose()
       Catch ex As Exception
-        errori.Add(t.Name & ": " & ex.GetBaseException().Message)
+        _errori.Add(t.Name & ": " & ex.GetBaseException().Message)
       End Try
     Next
-    Assert.NotEmpty(forms)
-    Assert.Empty(errori)
+    _timer.Dispose()
+    systemDB.Chiudi()
+    systemDB = sistemaPrima
+    Directory.Delete(cartella, True)
+    Assert.True(forms.Count > 16)
+    Assert.Empty(_errori)
   End Sub
 
   <Fact>

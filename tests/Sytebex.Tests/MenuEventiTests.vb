@@ -1,0 +1,175 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Sytebex
+Imports Sytebex.FunzioniLoc
+
+''' <summary>
+''' La partenza del programma (My.Application), il menu di MainMenu aperto da un utente che entra dal suo Login,
+''' e gli eventi uniti in DL_Rischio, Lavoratore, SelezioneLavoratori, L_Visita e L_AnamLav.
+''' Serve un display (Xvfb); i modelli Sistema.mdb e Prt.wsx sono fatti dalla build accanto ai test.
+''' </summary>
+<Collection("Programma")>
+Public Class MenuEventiTests
+  Implements IDisposable
+
+  Private Shared ReadOnly DirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
+  Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-menu-" & Guid.NewGuid.ToString("N"))
+  Private WithEvents _timer As New Timer With {.Interval = 50}
+  '''<summary>Finestre modali chiuse dal timer (messaggi inattesi)</summary>
+  Private ReadOnly _modali As New List(Of String)
+  Private _main As MainMenu
+
+  Sub New()
+    Directory.CreateDirectory(_cartella)
+    File.Copy(Path.Combine(DirApp, "Sistema.mdb"), Path.Combine(_cartella, "Sistema.mdb"))
+    systemDB = New GestioneDB.DbSistema
+    Assert.True(systemDB.Apri(Path.Combine(_cartella, "Sistema.mdb")))
+    actUser.Reset()
+    actUser.CF = "MDCMRA70A01H501X"
+    _timer.Start()
+  End Sub
+
+  Sub Dispose() Implements IDisposable.Dispose
+    _timer.Dispose()
+    If _main IsNot Nothing Then Global.Sytebex.My.MyProject.Forms.MainMenu = Nothing
+    archivioDB.ChiudiDB(True)
+    systemDB.Chiudi()
+    Try
+      Directory.Delete(_cartella, True)
+    Catch ex As Exception
+    End Try
+  End Sub
+
+  ' Risponde al Login con l'utente "medico" e chiude con OK ogni altra finestra modale
+  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+      If TypeOf f Is Login Then
+        CType(f, Login).TextBoxUserID.Text = "medico"
+        CType(f, Login).TextBoxPwd.Text = "Medico1"
+        CType(f, Login).ButtonOK.PerformClick()
+      ElseIf f.Modal Then
+        _modali.Add(f.Text & " " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+        f.DialogResult = DialogResult.OK
+      End If
+    Next
+  End Sub
+
+  ''' <summary>MainMenu mostrato come alla partenza: Load, Login dell'utente "medico" (non amministratore)</summary>
+  Private Sub AvviaMainMenu()
+    Dim u As New Utente
+    u.Reset()
+    u.UserID = "medico" : u.Cognome = "Medico" : u.Nome = "Mario" : u.CF = "MDCMRA70A01H501X" : u.Tipo = 1
+    Assert.True(systemDB.UserInsert(u) > 0)
+    Assert.Equal(1, systemDB.UserSetPwd("medico", "Medico1", False))
+    ' l'istanza predefinita, come alla partenza (il codice usa MainMenu.ProgressBar_… e MainMenu.MdiChildren)
+    _main = Global.Sytebex.My.MyProject.Forms.MainMenu
+    _main.Show()
+    Application.DoEvents()
+    Assert.True(actUser.IsLoggato)
+  End Sub
+
+  Private Function NuovoWsx() As String
+    Dim nomeFile As String = Path.Combine(_cartella, "Prova.wsx")
+    File.Copy(Path.Combine(DirApp, "Prt.wsx"), nomeFile)
+    Return nomeFile
+  End Function
+
+  Private Sub ApriArchivioNuovo()
+    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, NuovoWsx()))
+  End Sub
+
+  Private Shared Sub Chiama(oggetto As Object, metodo As String, ParamArray argomenti() As Object)
+    oggetto.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oggetto, argomenti)
+  End Sub
+
+  <Fact>
+  Sub LaPartenzaApreIlDatabaseDiSistemaPrimaDiMainMenu()
+    systemDB.Chiudi()
+    systemDB = Nothing
+    Dim app As New Global.Sytebex.My.MyApplication
+    Chiama(app, "OnCreateMainForm")
+    Assert.NotNull(systemDB)
+    Assert.IsType(Of MainMenu)(GetType(Global.Sytebex.My.MyApplication).GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(app))
+    ' i parametri del Sistema.mdb nuovo accanto al programma si leggono come MainMenu_Load li usa
+    Assert.Equal("1", systemDB(GestioneDB.DbSistema.ParamType.LocLingua))
+  End Sub
+
+  <Fact>
+  Sub IlMenuRaggiungeISuoiComandi()
+    AvviaMainMenu()
+    ' Sistema > Visualizza > Toolbar
+    _main.mnuSistema_Visualizza_Toolbar.PerformClick()
+    Assert.False(_main.ToolStrip.Visible)
+    ' Sistema > Opzioni: il parametro dell'opzione cambia
+    Dim prima As String = systemDB(GestioneDB.DbSistema.ParamType.LocTest)
+    _main.mnuSistema_Opzioni_Test.PerformClick()
+    Assert.NotEqual(prima, systemDB(GestioneDB.DbSistema.ParamType.LocTest))
+    ' Anagrafiche > Aziende apre l'elenco delle aziende, Finestra > Chiudi tutto lo chiude
+    Chiama(_main, "ApriArchivioDati", DataAccess.Database.DbType.MsAccess, 0, 0, NuovoWsx())
+    _main.mnuAnagrafiche_Ditte.PerformClick()
+    Assert.Contains(_main.MdiChildren, Function(f) f.Name = "ElencoDitte")
+    _main.mnuFinestra_Chiudi.PerformClick()
+    Assert.Empty(_main.MdiChildren)
+    ' Archivio > Chiudi
+    _main.mnuArchivio_Chiudi.PerformClick()
+    Assert.False(archivioDB.IsConnesso)
+    Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
+  End Sub
+
+  <Fact>
+  Sub CampiNumericiDiDL_Rischio()
+    Using f As New DL_Rischio
+      Dim lettera As New KeyPressEventArgs("a"c)
+      Chiama(f, "MaskedTextBoxNumerico_KeyPress", f.MaskedTextBoxQtaAnno_3, lettera)
+      Assert.NotEqual("a"c, lettera.KeyChar)
+      Dim cifra As New KeyPressEventArgs("7"c)
+      Chiama(f, "MaskedTextBoxNumerico_KeyPress", f.MaskedTextBoxMisura, cifra)
+      Assert.Equal("7"c, cifra.KeyChar)
+
+      f.MaskedTextBoxQtaAnno_12.Text = "abc"
+      Dim annulla As New System.ComponentModel.CancelEventArgs
+      Chiama(f, "MaskedTextBoxNumerico_Validating", f.MaskedTextBoxQtaAnno_12, annulla)
+      Assert.True(annulla.Cancel)
+      Assert.Equal("", f.MaskedTextBoxQtaAnno_12.Text)
+    End Using
+  End Sub
+
+  <Fact>
+  Sub IlDoppioClickSulSemaforoCambiaEConservaIlColore()
+    ApriArchivioNuovo()
+    actUser.Tipo = 1
+    Dim rec As New Record_Lav_Anagrafica
+    rec.Reset(True)
+    rec.nome = "VERDI LUCA" : rec.sesso = "M" : rec.n_data = #5/6/1975# : rec.attivo = "S"
+    Dim codLav As Integer = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
+    Using f As New Lavoratore With {.codiceLavoratore = codLav}
+      f.Show()
+      Dim prima As String = archivioDB.Table_Lav_Get(codLav, False).semaforo(6)
+      Chiama(f, "PictureBoxSemaforo_DoubleClick", f.PictureBox_SN_02, EventArgs.Empty)
+      Assert.NotEqual(prima, archivioDB.Table_Lav_Get(codLav, False).semaforo(6))
+    End Using
+    Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
+  End Sub
+
+  <Fact>
+  Sub LaSelezioneSalvaEAzzeraICriteri()
+    ApriArchivioNuovo()
+    Using f As New SelezioneLavoratori
+      f.Show()
+      f.TextBox_9_tipo.Text = "PREVENTIVA"
+      f.SalvaEsciToolStripButton.PerformClick()
+      Assert.True(f._nuoviCriteri)
+      Assert.Contains(f._extElencoSelezioneCriteri, Function(c) c.riga = TipoCriterioSel.visite_tipo AndAlso c.valore = "PREVENTIVA")
+    End Using
+    Using f As New SelezioneLavoratori
+      f.Show()
+      f.TextBox_9_tipo.Text = "PREVENTIVA"
+      f.ResetToolStripButton.PerformClick()
+      Assert.Equal("", f.TextBox_9_tipo.Text)
+      f.AnnullaEsciToolStripButton.PerformClick()
+      Assert.False(f.Visible)
+    End Using
+    Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
+  End Sub
+
+End Class
