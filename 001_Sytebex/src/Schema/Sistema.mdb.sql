@@ -232,3 +232,7 @@ INSERT INTO PR_Link VALUES (21,3,0);
 INSERT INTO PR_Link VALUES (21,5,0);
 INSERT INTO PR_Link VALUES (22,5,0);
 INSERT INTO PR_Link VALUES (22,4,0);
+-- tipi di esame con il dettaglio (L_EsameZoom): 1 udito, 2 spirometria, 3 chimico clinico
+INSERT INTO TipoZoom VALUES ('Udito',1);
+INSERT INTO TipoZoom VALUES ('Spirometria',2);
+INSERT INTO TipoZoom VALUES ('Chimico clinico',3);
