@@ -192,20 +192,33 @@ Public Class ArchiviTests
   End Sub
 
   <Fact>
-  Sub UnioneCopiaLeDitteScelteEiLoroLavoratori()
-    Dim destinazione As DbArchivio = Apri(NuovoWsx("Destinazione"))
-    NuovaDitta(destinazione, "Rossi srl")
+  Sub UnioneDiUnAltroArchivioNellArchivioCorrente()
+    Dim corrente As DbArchivio = Apri(NuovoWsx("Corrente"))
+    NuovaDitta(corrente, "Rossi srl")
     Dim origine As DbArchivio = Apri(NuovoWsx("Origine"))
-    Dim scelta As Integer = NuovaDitta(origine, "Bianchi spa")
-    NuovaDitta(origine, "Verdi snc")
-    Dim lav As Integer = NuovoLavoratore(origine, "Neri Anna", scelta)
+    NuovoLavoratore(origine, "Neri Anna", NuovaDitta(origine, "Bianchi spa"))
     Dim nr As Integer
-    Assert.True(destinazione.ImportaDati(origine, New List(Of Integer) From {scelta}, New List(Of Integer) From {lav}, nr))
+    Assert.True(corrente.ImportaDati(origine, origine.GetElencoCodici("ElencoRec_ditte", 0), origine.GetElencoCodici("ElencoRec_lav", 0), nr))
     Assert.Equal(0, nr)
-    Assert.Equal({"Rossi srl", "Bianchi spa"}, Ditte(destinazione))
-    Dim nuovoLav As Integer = destinazione.GetElencoCodici("ElencoRec_lav", 0).Single
-    Assert.Equal("Neri Anna", destinazione.Table_Lav_Get(nuovoLav, True).nome)
-    Assert.Equal(2, destinazione.Table_Lav_Get(nuovoLav, True).codDitta)
+    Assert.Equal({"Rossi srl", "Bianchi spa"}, Ditte(corrente))
+    Dim lav As Record_Lav = corrente.Table_Lav_Get(corrente.GetElencoCodici("ElencoRec_lav", 0).Single, True)
+    Assert.Equal("Neri Anna", lav.nome)
+    Assert.Equal(2, lav.codDitta)
+  End Sub
+
+  <Fact>
+  Sub EsportaInUnNuovoArchivioSoloLeDitteScelte()
+    Dim corrente As DbArchivio = Apri(NuovoWsx("Corrente"))
+    NuovaDitta(corrente, "Verdi snc")
+    Dim scelta As Integer = NuovaDitta(corrente, "Bianchi spa")
+    Dim lav As Integer = NuovoLavoratore(corrente, "Neri Anna", scelta)
+    Dim nuovo As DbArchivio = Apri(NuovoWsx("Esportato"))
+    Dim nr As Integer
+    Assert.True(nuovo.ImportaDati(corrente, New List(Of Integer) From {scelta}, New List(Of Integer) From {lav}, nr))
+    Assert.Equal({"Bianchi spa"}, Ditte(nuovo))
+    Dim lavNuovo As Record_Lav = nuovo.Table_Lav_Get(nuovo.GetElencoCodici("ElencoRec_lav", 0).Single, True)
+    Assert.Equal("Neri Anna", lavNuovo.nome)
+    Assert.Equal(1, lavNuovo.codDitta)
   End Sub
 
   <Fact>

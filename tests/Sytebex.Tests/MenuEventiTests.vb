@@ -134,14 +134,40 @@ Public Class MenuEventiTests
     End Using
   End Sub
 
-  <Fact>
-  Sub IlDoppioClickSulSemaforoCambiaEConservaIlColore()
+  Private Function NuovoLavoratore() As Integer
     ApriArchivioNuovo()
     actUser.Tipo = 1
     Dim rec As New Record_Lav_Anagrafica
     rec.Reset(True)
     rec.nome = "VERDI LUCA" : rec.sesso = "M" : rec.n_data = #5/6/1975# : rec.attivo = "S"
-    Dim codLav As Integer = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
+    Return archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
+  End Function
+
+  <Fact>
+  Sub VisitaEAnamnesiLavorativaMostranoIlRecordAllApertura()
+    Dim codLav As Integer = NuovoLavoratore()
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = codLav : visita.data = #3/2/2024# : visita.tipo = "PERIODICA" : visita.tipoRischio = 1 : visita.attivo = "S"
+    Dim codVisita As Integer = archivioDB.Table_LavVisite_Insert(visita, True)
+    Using f As New L_Visita With {.codice = codVisita, .codiceLavoratore = codLav}
+      f.Show()
+      Assert.Equal("PERIODICA", f.TextBoxTipo.Text)
+    End Using
+    Dim lavoro As New Record_Lav_AnamLav
+    lavoro.Reset(True)
+    lavoro.codLav = codLav : lavoro.inizio = #1/9/2020# : lavoro.descrDitta = "OFFICINA" : lavoro.mansione = "SALDATORE" : lavoro.attivo = "S"
+    Dim codLavoro As Integer = archivioDB.Table_LavAnamLav_Insert(lavoro, True)
+    Using f As New L_AnamLav With {.codice = codLavoro, .codiceLavoratore = codLav}
+      f.Show()
+      Assert.Equal("SALDATORE", f.ComboBoxMansione.Text)
+    End Using
+    Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
+  End Sub
+
+  <Fact>
+  Sub IlDoppioClickSulSemaforoCambiaEConservaIlColore()
+    Dim codLav As Integer = NuovoLavoratore()
     Using f As New Lavoratore With {.codiceLavoratore = codLav}
       f.Show()
       Dim prima As String = archivioDB.Table_Lav_Get(codLav, False).semaforo(6)
