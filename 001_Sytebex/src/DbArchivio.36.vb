@@ -1,18 +1,4 @@
-''' <summary>
-''' Esito di un esame della visita (campo stato): 0 non effettuato, 1 nella norma, 2 alterato
-''' </summary>
-Public Enum StatoEsame As Short
-    NonFatto = 0
-    Compatibile = 1
-    Alterato = 2
-End Enum
-
 Partial Public Class DbArchivio
-
-    ''' <summary>
-    ''' Data "non impostata" dei record (come #1/1/1900# nei Reset)
-    ''' </summary>
-    Friend Const DataNulla As Date = #1/1/1900#
 
 #Region " Importazione dati da Excel"
 
@@ -91,7 +77,7 @@ Partial Public Class DbArchivio
                 If Not ris.Campi("Ditta").IsNull AndAlso IsNumeric(ris.Campi("Ditta").Valore) Then
                     elencoDitte.TryGetValue(CInt(ris.Campi("Ditta").Valore), codDitta)
                 End If
-                If recAna.nome = "@@@@@" Or (recAna.sesso <> "M" And recAna.sesso <> "F") Or recAna.n_data = DataNulla _
+                If recAna.nome = "@@@@@" Or (recAna.sesso <> "M" And recAna.sesso <> "F") Or recAna.n_data = defaultDate _
                    Or (Not ris.Campi("Ditta").IsNull And codDitta = 0) Then
                     recordNonImportati += 1
                 Else
@@ -108,7 +94,7 @@ Partial Public Class DbArchivio
                         recLav.codLav = Table_LavAnagrafica_Get(codAna, False).codLav
                         recLav.codDitta = codDitta
                         recLav.mansione = TestoExcel(ris, "Mansione")
-                        recLav.inizio = If(recAna.dataAssunzione <> DataNulla, recAna.dataAssunzione, Today)
+                        recLav.inizio = If(recAna.dataAssunzione <> defaultDate, recAna.dataAssunzione, Today)
                         recLav.attivo = "S"
                         recLav.mod_data = Now
                         recLav.mod_user = actUser.CF

@@ -1,5 +1,5 @@
 -- Sistema.mdb: the Sytebex system database (local file) as SQLite, at SysVersionLoc 121; read by DbSistema.
--- Translation and lookup tables ship empty: a missing translation shows the caller's default text.
+-- Translation and lookup tables ship empty (a missing translation shows the caller's default text), except the lists at the end that the code reads by position.
 CREATE TABLE [Parametri] (
   [Codice] INTEGER NOT NULL,
   [Valore] TEXT COLLATE NOCASE,
@@ -236,3 +236,110 @@ INSERT INTO PR_Link VALUES (22,4,0);
 INSERT INTO TipoZoom VALUES ('Udito',1);
 INSERT INTO TipoZoom VALUES ('Spirometria',2);
 INSERT INTO TipoZoom VALUES ('Chimico clinico',3);
+-- lists the program reads by position (VociLinguaElenco; index -1 = MAX(Indice)); Italian only, other languages Null
+-- superalcolici: position 1..4 = M, F, N, S (L_Visita.5.vb, DBArchivio.20.vb, FunzioniStampa.16.vb)
+INSERT INTO VociLinguaElenco VALUES ('Superalcol',1,'Moderato',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Superalcol',2,'Forte',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Superalcol',3,'Non beve superalcolici',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Superalcol',4,'Saltuario',Null,Null,Null,Null);
+-- fumo: 1..4 = S, N, E, X (L_Visita.5.vb, DbArchivio.16.vb, FunzioniStampa.16.vb)
+INSERT INTO VociLinguaElenco VALUES ('Fumo',1,'Fuma',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Fumo',2,'Non fuma',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Fumo',3,'Ex fumatore/trice',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('Fumo',4,'Fuma sigaretta elettronica',Null,Null,Null,Null);
+-- esito esame: StatoEsame 0..2
+INSERT INTO VociLinguaElenco VALUES ('EsitoEsame',0,'Non fatto',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('EsitoEsame',1,'Compatibile',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('EsitoEsame',2,'Alterato',Null,Null,Null,Null);
+-- tipo di esposizione 0..5 (L_Giudizio.Designer.vb)
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',0,'Esposizione alle radiazioni ionizzanti cat. A',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',1,'Esposizione alle radiazioni ionizzanti cat. B',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',2,'Esp. alle radiazioni ionizzanti cat. A e altri fattori di rischio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',3,'Esp. alle radiazioni ionizzanti cat. B e altri fattori di rischio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',4,'Esp. ai fattori di rischio 81/2008',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoRischio',5,'Assenza di rischi professionali',Null,Null,Null,Null);
+-- giudizio alla mansione 1..5 (DbArchivio.37.vb, FunzioniLoc.importazioneConfrontoVoce G_mans)
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizio',1,'Idoneo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizio',2,'Idoneo con prescrizioni/limitazioni temporanee',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizio',3,'Idoneo con prescrizioni/limitazioni permanenti',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizio',4,'Temporaneamente non idoneo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizio',5,'Non idoneo',Null,Null,Null,Null);
+-- giudizio RI 1..5 (FunzioniLoc.importazioneConfrontoVoce G_ri)
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizioRI',1,'Idoneo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizioRI',2,'Non idoneo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizioRI',3,'Idoneo con le seguenti condizioni',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizioRI',4,'Temporaneamente non idoneo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoGiudizioRI',5,'Sorv. med. dopo la cessazione dell''esposizione',Null,Null,Null,Null);
+-- Audit-C domanda 1: positions 1..5, shown as the score 0..4 of the legend (L_VisitaEsame.11.vb)
+INSERT INTO VociLinguaElenco VALUES ('AuditC_1',1,'0',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_1',2,'1',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_1',3,'2',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_1',4,'3',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_1',5,'4',Null,Null,Null,Null);
+-- Audit-C domanda 2: positions 1..5, shown as the score 0..4 of the legend (L_VisitaEsame.11.vb)
+INSERT INTO VociLinguaElenco VALUES ('AuditC_2',1,'0',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_2',2,'1',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_2',3,'2',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_2',4,'3',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_2',5,'4',Null,Null,Null,Null);
+-- Audit-C domanda 3: positions 1..5, shown as the score 0..4 of the legend (L_VisitaEsame.11.vb)
+INSERT INTO VociLinguaElenco VALUES ('AuditC_3',1,'0',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_3',2,'1',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_3',3,'2',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_3',4,'3',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('AuditC_3',5,'4',Null,Null,Null,Null);
+-- tipo utente 1..3 (FunzioniGen.TipoUtente)
+INSERT INTO VociLinguaElenco VALUES ('TipoUtente',1,'Amministratore',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoUtente',2,'Amministratore light',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('TipoUtente',3,'Utente standard',Null,Null,Null,Null);
+-- tipo database: 2 = DataAccess.Database.DbType.SqlServer
+INSERT INTO VociLinguaElenco VALUES ('TipoDB',2,'SQL Server',Null,Null,Null,Null);
+-- livelli ditte 1..5 (ElencoDitte, DbArchivio.6.vb)
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',1,'Comparto',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',2,'Area',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',3,'Azienda',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',4,'Reparto',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',5,'5',Null,Null,Null,Null);
+-- mesi 1..12
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',1,'Gennaio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',2,'Febbraio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',3,'Marzo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',4,'Aprile',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',5,'Maggio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',6,'Giugno',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',7,'Luglio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',8,'Agosto',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',9,'Settembre',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',10,'Ottobre',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',11,'Novembre',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeMese',12,'Dicembre',Null,Null,Null,Null);
+-- intestazioni delle stampe, by header code (FunzioniStampa.3.vb GetIntestazione)
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',1,'Certificato di idoneità',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',2,'Libretto sanitario',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',3,'Documento sanitario personale',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',4,'Visita',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',5,'Sopralluogo',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',6,'Relazione',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',7,'Programmazione',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',8,'Registro degli esposti',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',9,'Questionario',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',10,'Cartella sanitaria e di rischio',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',11,'Esame',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',12,'Elenco',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NomeStampa',13,'Vaccinazione',Null,Null,Null,Null);
+-- capitoli della relazione 0..8 (FunzioniStampa.7.vb, funzioniStampa.10.vb)
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',0,'Relazione annuale sugli accertamenti sanitari periodici',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',1,'Introduzione',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',2,'Dati generali sull''azienda',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',3,'Prestazioni effettuate nel periodo considerato',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',4,'Dati biostatistici',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',5,'Allegato ''A''',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',6,'Allegato ''B''',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',7,'Elenchi lavoratori',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',8,'Sommario',Null,Null,Null,Null);
+-- testi di default dell'anamnesi, GetDefaultNDN("ANAM", 1..5) (FunzioniStampa.14.vb-18.vb)
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',1,'1',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',2,'Infortuni, malattie professionali, invalidità',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',3,'Anamnesi fisiologica',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',4,'Anamnesi patologica',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',5,'Anamnesi familiare',Null,Null,Null,Null);
