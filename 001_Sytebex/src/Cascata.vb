@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Popup list for one lookup type. The caller sets tipo, stringaInit, codicePadre and
-''' stringaIncrementale before showing it. The form only hides itself, and the result stays in
+''' stringaIncrementale before showing it. The form closes itself (shown modally, it is not disposed), and the result stays in
 ''' risposta, where esito is set to 0 only when an entry is chosen.
 ''' </summary>
 Friend Class Cascata
@@ -170,12 +170,12 @@ Friend Class Cascata
 
         Try
             If ListBox1.Items.Count = 0 Then
-                Me.Hide()
+                Me.Close()
 
             Else
                 Select Case e.KeyCode
                     Case Keys.Left, Keys.Escape
-                        Me.Hide()
+                        Me.Close()
 
                     ' For flat types, Right and Enter both choose. For nested types only Right
                     ' descends, and Enter chooses the entry itself even if it has sub-levels.
@@ -189,7 +189,7 @@ Friend Class Cascata
                                 risposta.codice1 = CType(ListBox1.SelectedItem, DataRowView)("C2").ToString
                                 risposta.codice2 = CType(ListBox1.SelectedItem, DataRowView)("C3").ToString
                                 risposta.esito = 0
-                                Me.Hide()
+                                Me.Close()
 
 
                             Case TipoCascata.L
@@ -211,13 +211,13 @@ Friend Class Cascata
                                         ' codice2 is left as it was after reset for type L.
                                         risposta.codice1 = res2.codice1
                                         risposta.esito = 0
-                                        Me.Hide()
+                                        Me.Close()
                                     End If
                                 Else
                                     risposta.testo = CType(ListBox1.SelectedItem, DataRowView)("C1").ToString
                                     risposta.codice1 = CType(ListBox1.SelectedItem, DataRowView)("C2").ToString
                                     risposta.esito = 0
-                                    Me.Hide()
+                                    Me.Close()
                                 End If
 
                             Case TipoCascata.R, TipoCascata.DR, TipoCascata.PR, TipoCascata.LM
@@ -235,7 +235,7 @@ Friend Class Cascata
                                         risposta.codice1 = res2.codice1
                                         risposta.codice2 = res2.codice2
                                         risposta.esito = 0
-                                        Me.Hide()
+                                        Me.Close()
                                     End If
                                 Else
                                     risposta.testo = CType(ListBox1.SelectedItem, DataRowView)("C1").ToString
@@ -244,7 +244,7 @@ Friend Class Cascata
                                     ' flat types use C3.
                                     risposta.codice2 = CType(ListBox1.SelectedItem, DataRowView)("C5").ToString
                                     risposta.esito = 0
-                                    Me.Hide()
+                                    Me.Close()
                                 End If
                         End Select
 
@@ -262,7 +262,7 @@ Friend Class Cascata
             ' filled result.
             ExceptionMessage(ex)
             risposta.reset()
-            Me.Hide()
+            Me.Close()
 
         End Try
 

@@ -181,7 +181,7 @@ Partial Module FunzioniStampa
                 ElseIf tipoCodici = "D" Then
                     ' "D" codes are expanded into workers; any other tipoCodici leaves the list
                     ' empty, so nothing is printed.
-                    listStampa = archivioDB.GetElencoCodici("ElencoLavoratoriDitta", elencoCodici, #12/30/1899#, #12/30/1899#, "", True)
+                    listStampa = archivioDB.GetElencoCodici("ElencoLavoratoriDitta", elencoCodici, #1/1/1900#, #1/1/1900#, "", True)
                 End If
 
                 'relazione sorveglianza sanitaria
@@ -196,7 +196,7 @@ Partial Module FunzioniStampa
                 If tipoCodici = "L" Then
                     For Each ID As Integer In elencoCodici
                         'codice ultima visita sanitaria
-                        visiteID = archivioDB.GetAttributo("L_codUltimaVisita", ID, #12/30/1899#, #12/30/1899#, "", 0)
+                        visiteID = archivioDB.GetAttributo("L_codUltimaVisita", ID, #1/1/1900#, #1/1/1900#, "", 0)
                         ' Workers with no numeric last-visit code are skipped, and a visit shared
                         ' by several workers is printed only once.
                         If IsNumeric(visiteID) Then
@@ -207,10 +207,10 @@ Partial Module FunzioniStampa
                         End If
                     Next
                 ElseIf tipoCodici = "D" Then
-                    elencoCodicibckp = archivioDB.GetElencoCodici("ElencoLavoratoriDitta", elencoCodici, #12/30/1899#, #12/30/1899#, "", True)
+                    elencoCodicibckp = archivioDB.GetElencoCodici("ElencoLavoratoriDitta", elencoCodici, #1/1/1900#, #1/1/1900#, "", True)
                     For Each ID As Integer In elencoCodicibckp
                         'codice ultima visita sanitaria
-                        visiteID = archivioDB.GetAttributo("L_codUltimaVisita", ID, #12/30/1899#, #12/30/1899#, "", 0)
+                        visiteID = archivioDB.GetAttributo("L_codUltimaVisita", ID, #1/1/1900#, #1/1/1900#, "", 0)
                         If IsNumeric(visiteID) Then
                             sottoStampa = CInt(visiteID)
                             If Not listStampa.Contains(sottoStampa) Then

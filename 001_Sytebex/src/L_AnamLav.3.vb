@@ -21,8 +21,8 @@ Partial Public Class L_AnamLav
     Private _modificato As Boolean
     Private _recordAttivo As Boolean
 
-    Private _elencoRischi As List(Of Record_Rischi)
-    Private _codiceEsame() As String   ' array di 12 elementi che contiene l'ID dell' Esame attribuito alla ennesima controparte della riga protocollo
+    Private _elencoRischi As New List(Of Record_Rischi)
+    Private _codiceEsame(11) As String   ' array di 12 elementi che contiene l'ID dell' Esame attribuito alla ennesima controparte della riga protocollo
 
     Friend WithEvents DateTimePickerDataInizio As System.Windows.Forms.DateTimePicker
     Friend WithEvents MaskedTextBoxDataFine As System.Windows.Forms.MaskedTextBox

@@ -10,7 +10,7 @@ Public Class PwdChange
 
     Private ReadOnly Property PropriaPwd As Boolean
         Get
-            Return userID = actUser.UserID
+            Return tipoPwd = PwdType.Utente AndAlso userID = actUser.UserID
         End Get
     End Property
 
@@ -22,8 +22,8 @@ Public Class PwdChange
             LabelPwdNuova.Text = systemDB.get_VociLingua(9999, LabelPwdNuova.Text)
             LabelPwdConferma.Text = systemDB.get_VociLingua(9999, LabelPwdConferma.Text)
             ButtonAnnulla.Text = systemDB.get_VociLingua(2031, ButtonAnnulla.Text)
-            LabelPwdAttuale.Visible = PropriaPwd
-            TextBoxPwdAttuale.Visible = PropriaPwd
+            LabelPwdAttuale.Visible = PropriaPwd Or tipoPwd = PwdType.Archivio
+            TextBoxPwdAttuale.Visible = PropriaPwd Or tipoPwd = PwdType.Archivio
         Catch ex As Exception
             ExceptionMessage(ex)
         End Try
@@ -37,7 +37,7 @@ Public Class PwdChange
                 TextBoxPwdAttuale.Focus()
                 Exit Sub
             End If
-            If TextBoxPwdNuova.Text = "" Then
+            If TextBoxPwdNuova.Text = "" And tipoPwd = PwdType.Utente Then
                 Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2025, "Campo obbligatorio"))
                 TextBoxPwdNuova.Focus()
                 Exit Sub
@@ -52,7 +52,13 @@ Public Class PwdChange
                 TextBoxPwdNuova.Focus()
                 Exit Sub
             End If
-            If systemDB.UserSetPwd(userID, TextBoxPwdNuova.Text, Not PropriaPwd) > 0 Then
+            If tipoPwd = PwdType.Archivio Then
+                ' Password dell'archivio corrente (userID = CF del proprietario; vuota = nessuna): i controlli sono di CambiaPwdArchivio
+                If archivioDB.CambiaPwdArchivio(userID, TextBoxPwdAttuale.Text, TextBoxPwdNuova.Text) <= 0 Then Exit Sub
+                Messaggio(TipoMsg.Info, systemDB.get_VociLingua(9999, "Modifica effettuata"))
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.Close()
+            ElseIf systemDB.UserSetPwd(userID, TextBoxPwdNuova.Text, Not PropriaPwd) > 0 Then
                 If PropriaPwd Then actUser.MustChangePwd = False
                 Messaggio(TipoMsg.Info, systemDB.get_VociLingua(9999, "Modifica effettuata"))
                 Me.DialogResult = Windows.Forms.DialogResult.OK

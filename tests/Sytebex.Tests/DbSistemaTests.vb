@@ -100,15 +100,15 @@ Public Class DbSistemaTests
     Dim db As New Database
     Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
     db.EseguiComando("INSERT INTO VociLingua VALUES (2001, 'Chiudere?', 'Close?', Null, Null, Null)")
-    db.EseguiComando("INSERT INTO VociLinguaElenco VALUES ('TipoUtente', 1, 'Medico', 'Doctor', Null, Null, Null)")
+    db.EseguiComando("INSERT INTO VociLinguaElenco VALUES ('TipoUtente', 4, 'Medico', 'Doctor', Null, Null, Null)")
     db.Chiudi()
     Riapri()
     Assert.Equal("Chiudere?", _sys.VociLingua(2001, "x"))
     _sys.LinguaCorrenteIndice = 2
     Assert.Equal("Close?", _sys.get_VociLingua(2001, "x"))
     Assert.Equal("Close?", _sys(2001, "x"))
-    Assert.Equal("Doctor", _sys.get_VociLinguaElenco("TIPOUTENTE", 1))
-    Assert.Equal("1", _sys.VociLinguaElenco("TipoUtente", -1))
+    Assert.Equal("Doctor", _sys.get_VociLinguaElenco("TIPOUTENTE", 4))
+    Assert.Equal("4", _sys.VociLinguaElenco("TipoUtente", -1))
     _sys.LinguaCorrenteIndice = 4
     Assert.Equal("Default", _sys.VociLingua(2001, "Default"))
     Assert.Equal("Altro", _sys.VociLingua(2002, "Altro"))
