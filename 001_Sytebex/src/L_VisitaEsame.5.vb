@@ -33,6 +33,7 @@ Partial Public Class L_VisitaEsame
             If actEsame.codEsame <> 21 Then Me.TabControl1.TabPages.Remove(Me.TabPage21)
             If actEsame.codEsame <> 22 Then Me.TabControl1.TabPages.Remove(Me.TabPage22)
             If actEsame.codEsame <> 23 Then Me.TabControl1.TabPages.Remove(Me.TabPage23)
+            Me.TabControl1.SelectedIndex = -1 : Me.TabControl1.SelectedIndex = 0 ' the page left is shown only when selected anew (Mono)
 
         Catch ex As Exception
             ' Pages removed before the failing line stay removed, so the form can show a partial

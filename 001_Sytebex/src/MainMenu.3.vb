@@ -227,7 +227,7 @@ Partial Public Class MainMenu
         If archivioDB.IsConnesso Then
             e.Cancel = True
         Else
-            ProgressBar_Attiva(100000, 1, False, "", False)
+            ProgressBar_Attiva(100000, 1000, False, "", False)
             While StatusBar_ProgressBar.Value <= 100000
                 ProgressBar_Incrementa()
             End While
