@@ -108,8 +108,6 @@ Partial Public Class Ditta
             ' other levels the list is used as it already stands.
             If livello = 1 Then RiempiComboPadre()
             Me.ComboBoxPadre.SelectedValue = codPadre
-            ' Codes read from a SQLite archive are Long: an Integer value matches no item there.
-            If Me.ComboBoxPadre.SelectedIndex < 0 Then Me.ComboBoxPadre.SelectedValue = CLng(codPadre)
 
             Me.TextBoxS_Indirizzo.Text = recDB.s_indirizzo
             Me.TextBoxS_Comune.Text = recDB.s_comune

@@ -113,8 +113,6 @@ Public Class Tariffa
       ComboBoxPrestazione.SelectedIndex = Array.IndexOf(_prestazioni, rec.prestazione)
       TextBoxTipo.Text = rec.tipo
       ComboBoxDitta.SelectedValue = rec.codDitta
-      ' Codes read from a SQLite archive are Long: an Integer value matches no item there.
-      If ComboBoxDitta.SelectedIndex < 0 Then ComboBoxDitta.SelectedValue = CLng(rec.codDitta)
       MaskedTextBoxAnno.Text = rec.anno.ToString
       TextBoxTariffa.Text = rec.tariffa.ToString("0.00")
     Catch ex As Exception

@@ -202,14 +202,34 @@ Public MustInherit Class AdattatoreSqlite
   End Sub
 
   Function Fill(ds As DataSet) As Integer
+    Dim n As Integer
     If _comando IsNot Nothing Then
       Using da As New SqliteDataAdapter(_comando.Prepara(Dialetto.Traduci(_comando.CommandText)))
-        Return da.Fill(ds)
+        n = da.Fill(ds)
+      End Using
+    Else
+      Using da As New SqliteDataAdapter(Dialetto.Traduci(_sql), _conn._conn)
+        n = da.Fill(ds)
       End Using
     End If
-    Using da As New SqliteDataAdapter(Dialetto.Traduci(_sql), _conn._conn)
-      Return da.Fill(ds)
-    End Using
+    ' Gli interi di SQLite (Int64) diventano Int32, i codici Integer del programma: così le liste
+    ' legate ai codici trovano il valore che i form impostano (SelectedValue = codice)
+    Dim tabelle As New List(Of DataTable)
+    For Each t As DataTable In ds.Tables
+      Dim t32 As DataTable = t.Clone
+      For Each c As DataColumn In t32.Columns
+        If c.DataType Is GetType(Long) Then c.DataType = GetType(Integer)
+      Next
+      For Each r As DataRow In t.Rows
+        t32.LoadDataRow(r.ItemArray, True)
+      Next
+      tabelle.Add(t32)
+    Next
+    ds.Tables.Clear()
+    For Each t As DataTable In tabelle
+      ds.Tables.Add(t)
+    Next
+    Return n
   End Function
 
 End Class

@@ -1102,3 +1102,19 @@ CREATE INDEX [ix_a_SelezioneCriteri] ON [a_SelezioneCriteri] (Archivio, Codice, 
 CREATE INDEX [ix_a_StampaDet] ON [a_StampaDet] (Archivio, Testata, Riga);
 INSERT INTO a_Parametri VALUES (1,'119');
 INSERT INTO a_Archivi VALUES (0,'Archivio',Null,'S',Null,Null);
+-- testi predefiniti dell'archivio (Archivio 0, copiati da NuovoArchivio): le intestazioni delle stampe 1..13 (elenco NomeStampa) e i testi della relazione
+INSERT INTO a_File VALUES (0,'1','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'2','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'3','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'4','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'5','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'6','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'7','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'8','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'9','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'10','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'11','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'12','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'13','INT',1,'','*','*');
+INSERT INTO a_File VALUES (0,'RELAZIONE','TXT',0,'','*','*');
+INSERT INTO a_File VALUES (0,'COMMENTO','TXT',0,'','*','*');

@@ -1,0 +1,61 @@
+Imports System.Windows.Forms
+Imports Sytebex
+
+''' <summary>
+''' Difetti trovati usando il programma: la scheda del reparto mostra l'azienda padre letta dall'archivio (codici Long in
+''' SQLite) e una Cascata chiusa lascia di nuovo attiva la finestra che l'ha aperta. Serve un display (Xvfb).
+''' </summary>
+<Collection("Programma")>
+Public Class DitteQaTests
+  Implements IDisposable
+
+  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-dqa-" & Guid.NewGuid.ToString("N") & ".wsx")
+
+  Sub New()
+    If systemDB Is Nothing Then
+      systemDB = New DbSistema()
+      systemDB.Apri()
+    End If
+    actUser.Reset()
+    actUser.CF = "TESTDQA"
+    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
+    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
+  End Sub
+
+  Sub Dispose() Implements IDisposable.Dispose
+    archivioDB.ChiudiDB(False)
+    File.Delete(_file)
+  End Sub
+
+  <Fact>
+  Sub RepartoMostraLAziendaPadre()
+    Dim rec As New Record_Ditte
+    rec.Reset(True)
+    rec.ragSoc = "ACME QA" : rec.livello = 3 : rec.attivo = "S"
+    Dim azienda As Integer = archivioDB.Table_Ditte_Insert(rec, True)
+    rec.ragSoc = "REPARTO QA" : rec.livello = 4 : rec.codPadre = azienda
+    Using f As New Ditta With {.codiceDitta = archivioDB.Table_Ditte_Insert(rec, True)}
+      f.Show()
+      f.Aggiorna()
+      Assert.Equal(azienda, CInt(f.ComboBoxPadre.SelectedValue))
+    End Using
+  End Sub
+
+  <Fact>
+  Sub CascataChiusaRiattivaLaFinestra()
+    Using owner As New Form, t As New Timer With {.Interval = 100}
+      owner.Show()
+      AddHandler t.Tick, Sub()
+                           For Each c As Cascata In Application.OpenForms.OfType(Of Cascata).ToList
+                             t.Stop()
+                             c.GetType().GetMethod("ListBox1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                               .Invoke(c, {c, New KeyEventArgs(Keys.Escape)})
+                           Next
+                         End Sub
+      t.Start()
+      Assert.Equal(-1, goCascata(FunzioniLoc.TipoCascata.XLII, "", "").esito)
+      Assert.True(owner.Enabled)
+    End Using
+  End Sub
+
+End Class
