@@ -216,6 +216,7 @@ Partial Public Class L_EsameZoom
     ''' </summary>
     Private Sub visualizzaTabPage()
         Try
+            Me.TabControl1.Handle.ToString() : Me.TabControl1.SelectedIndex = Me.actZoom.tipoZoom - 1 ' the page kept is selected first, or Mono leaves it hidden
             If Me.actZoom.tipoZoom <> 1 Then
                 Me.TabControl1.TabPages.Remove(Me.TabPage1)
             End If
@@ -231,7 +232,6 @@ Partial Public Class L_EsameZoom
             If Me.actZoom.tipoZoom <> 4 Then
                 Me.TabControl1.TabPages.Remove(Me.TabPage4)
             End If
-            Me.TabControl1.SelectedIndex = -1 : Me.TabControl1.SelectedIndex = 0 ' the page left is shown only when selected anew (Mono)
         Catch ex As Exception
             ' A failure part way through skips the remaining Remove calls, so more than one tab
             ' can stay visible.

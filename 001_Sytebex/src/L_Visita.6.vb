@@ -217,7 +217,9 @@ Partial Public Class L_Visita
 
             ' Binding creates the grid columns from the table columns, so the header and
             ' visibility settings below must come after it.
+            DataGridEsami.Handle.ToString() ' under Mono a grid bound before its handle exists is bound again later, losing its column settings
             DataGridEsami.DataSource = Tabella1
+            DataGridQuestionari.Handle.ToString()
             DataGridQuestionari.DataSource = Tabella2
 
 

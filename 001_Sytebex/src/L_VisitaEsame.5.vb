@@ -10,6 +10,7 @@ Partial Public Class L_VisitaEsame
         Try
             ' TabPageN stands for exam code N. A new exam type needs a page and a matching line
             ' here, or its page is always removed.
+            Me.TabControl1.Handle.ToString() : Me.TabControl1.SelectedIndex = actEsame.codEsame - 1 ' the page kept is selected first, or Mono leaves it hidden
             If actEsame.codEsame <> 1 Then Me.TabControl1.TabPages.Remove(Me.TabPage1)
             If actEsame.codEsame <> 2 Then Me.TabControl1.TabPages.Remove(Me.TabPage2)
             If actEsame.codEsame <> 3 Then Me.TabControl1.TabPages.Remove(Me.TabPage3)
@@ -33,7 +34,6 @@ Partial Public Class L_VisitaEsame
             If actEsame.codEsame <> 21 Then Me.TabControl1.TabPages.Remove(Me.TabPage21)
             If actEsame.codEsame <> 22 Then Me.TabControl1.TabPages.Remove(Me.TabPage22)
             If actEsame.codEsame <> 23 Then Me.TabControl1.TabPages.Remove(Me.TabPage23)
-            Me.TabControl1.SelectedIndex = -1 : Me.TabControl1.SelectedIndex = 0 ' the page left is shown only when selected anew (Mono)
 
         Catch ex As Exception
             ' Pages removed before the failing line stay removed, so the form can show a partial

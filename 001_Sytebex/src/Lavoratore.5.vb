@@ -72,6 +72,7 @@ Partial Public Class Lavoratore
 
             ' Columns are formatted after binding because the columns named below are those of the
             ' bound view.
+            _dataGridElenco(indice).Handle.ToString() ' under Mono a grid bound before its handle exists is bound again later, losing its column settings
             _dataGridElenco(indice).DataSource = dv
 
             ' The loop starts at 1, so column 0 keeps whatever ReadOnly and AutoSizeMode it

@@ -178,6 +178,7 @@ Partial Public Class Lavoratore
             Next
             _elencoRischi = tbRischi
             If (Not _elencoRischi Is Nothing) Then
+                DataGridViewRischi.Handle.ToString() ' under Mono a grid bound before its handle exists is bound again later, losing its column settings
                 DataGridViewRischi.DataSource = _elencoRischi
                 DataGridViewRischi.Columns("Rischio").HeaderText = systemDB.get_VociLingua(9999, "Rischio")
             End If
@@ -195,6 +196,7 @@ Partial Public Class Lavoratore
             Next
             _elencoProtocollo = tbProtocollo
             If (Not _elencoProtocollo Is Nothing) Then
+                DataGridViewProtocollo.Handle.ToString()
                 DataGridViewProtocollo.DataSource = _elencoProtocollo
                 DataGridViewProtocollo.Columns("Prestazione").HeaderText = systemDB.get_VociLingua(9999, "Prestazione")
                 DataGridViewProtocollo.Columns("Periodo").HeaderText = systemDB.get_VociLingua(9999, "Periodo (in mesi)")
@@ -209,6 +211,7 @@ Partial Public Class Lavoratore
                     Dim myView As New DataView
                     Dim semaforoProgr As Image = My.Resources.neutro
                     myView = myTable.DefaultView
+                    DataGridViewProgrammazione.Handle.ToString()
                     DataGridViewProgrammazione.DataSource = myView
 
                     ' Each of these column names must exist in the returned table. A missing one

@@ -37,7 +37,7 @@ Partial Public Class Lavoratore
     ''' </summary>
     Private Sub DataGridViewProgrammazione_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridViewProgrammazione.CellFormatting
         Try
-            If e.RowIndex >= 0 Then
+            If e.RowIndex >= 0 AndAlso Me.DataGridViewProgrammazione.Columns.Contains("TipoScadenza") Then ' not while the grid is re-bound
                 Dim Riga As DataGridViewRow = Me.DataGridViewProgrammazione.Rows(e.RowIndex)
                 If Riga.Cells("TipoScadenza").Value.ToString = "past" Then
                     If Riga.Cells("TipoAccertamento").Value.ToString = "VI" Then
