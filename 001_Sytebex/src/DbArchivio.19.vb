@@ -532,7 +532,7 @@ Partial Public Class DbArchivio
                     Next
                     ' descrMans and compet are shared by every section below and are filled by
                     ' GetDittaMansione_Lav for each record before use.
-                    GetDittaMansione_Lav(countLav, dataMin, codDitta, descrMans, compet)
+                    GetDittaMansione_Lav(countLav, dataMin, codDitta, compet, descrMans)
                     tariffaPrest = GetTariffaPrestazione("VA", recVacc.tipo, Year(recVacc.data(0)), codDitta)
 
                     Query = "INSERT INTO Vaccinazioni VALUES ("
@@ -591,7 +591,7 @@ Partial Public Class DbArchivio
                     Dim codDitta As Integer = 0
                     Dim tipoInval As String = ""
                     recInfortuni = Table_LavInfortuni_Get(cod, True)
-                    GetDittaMansione_Lav(countLav, recInfortuni.data, codDitta, descrMans, compet)
+                    GetDittaMansione_Lav(countLav, recInfortuni.data, codDitta, compet, descrMans)
 
                     ' The two damage types are joined with one space. If only one is present it is
                     ' used alone, and if neither is present Null is written.
@@ -657,7 +657,7 @@ Partial Public Class DbArchivio
                     Dim codDitta As Integer = 0
                     Dim tariffaPrest As Single = 0
                     recEsami = Table_LavEsami_Get(cod, True)
-                    GetDittaMansione_Lav(countLav, recEsami.data, codDitta, descrMans, compet)
+                    GetDittaMansione_Lav(countLav, recEsami.data, codDitta, compet, descrMans)
                     tariffaPrest = GetTariffaPrestazione("E", recEsami.tipo, Year(recEsami.data), codDitta)
 
                     Query = "INSERT INTO EsamiStrumentali VALUES ("
@@ -748,7 +748,7 @@ Partial Public Class DbArchivio
                     Dim giudizioRi As String = "@@@@@"
                     Dim codDitta As Integer = 0
                     recGiud = Table_LavGiudizi_Get(cod, True)
-                    GetDittaMansione_Lav(countLav, recGiud.data, codDitta, descrMans, compet)
+                    GetDittaMansione_Lav(countLav, recGiud.data, codDitta, compet, descrMans)
                     ' A coded judgement wins over free text: the list entry for the code is used
                     ' when the code is above 0. Otherwise the free text is used if it is not
                     ' empty. If neither is set, "@@@@@" stays in place and Null is written.
@@ -875,7 +875,7 @@ Partial Public Class DbArchivio
                     Dim nome As String = ""
                     Dim Motivo As String = ""
                     recVisita = Table_LavVisite_Get(cod, True)
-                    GetDittaMansione_Lav(countLav, recVisita.data, codDitta, descrMans, compet)
+                    GetDittaMansione_Lav(countLav, recVisita.data, codDitta, compet, descrMans)
                     tariffaPrest = GetTariffaPrestazione("VI", "", Year(recVisita.data), codDitta)
 
                     ' Motiviumani holds 21 reasons, and "" means an empty slot. rp holds 22
