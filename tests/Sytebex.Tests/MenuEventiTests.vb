@@ -156,11 +156,17 @@ Public Class MenuEventiTests
     End Using
     Dim lavoro As New Record_Lav_AnamLav
     lavoro.Reset(True)
-    lavoro.codLav = codLav : lavoro.inizio = #1/9/2020# : lavoro.descrDitta = "OFFICINA" : lavoro.mansione = "SALDATORE" : lavoro.attivo = "S"
+    Dim ditta As New Record_Ditte
+    ditta.Reset(True)
+    ditta.ragSoc = "OFFICINA" : ditta.livello = 3 : ditta.attivo = "S"
+    Dim codDitta As Integer = archivioDB.Table_Ditte_Insert(ditta)
+    lavoro.codLav = codLav : lavoro.inizio = #1/9/2020# : lavoro.codDitta = codDitta : lavoro.mansione = "SALDATORE" : lavoro.attivo = "S"
     Dim codLavoro As Integer = archivioDB.Table_LavAnamLav_Insert(lavoro, True)
     Using f As New L_AnamLav With {.codice = codLavoro, .codiceLavoratore = codLav}
       f.Show()
       Assert.Equal("SALDATORE", f.ComboBoxMansione.Text)
+      ' la ditta del record è scelta nella lista (i codici letti dall'archivio sono Integer come nel form)
+      Assert.Equal(codDitta, CInt(f.ComboBoxDitta.SelectedValue))
     End Using
     Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
   End Sub
