@@ -1,5 +1,5 @@
 ''' <summary>
-''' DbSistema (database di sistema) su un Sistema.mdb nuovo, fatto con sqlite3 da Schema/Sistema.mdb.sql
+''' DbSistema (database di sistema) su una copia del Sistema.mdb nuovo che la build fa da Schema/Sistema.mdb.sql
 ''' </summary>
 Public Class DbSistemaTests
   Implements IDisposable
@@ -10,16 +10,7 @@ Public Class DbSistemaTests
 
   Sub New()
     Directory.CreateDirectory(_cartella)
-    Dim cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-    While Not File.Exists(Path.Combine(cartella.FullName, "001_Sytebex", "src", "Schema", "Sistema.mdb.sql"))
-      cartella = cartella.Parent
-    End While
-    Dim p As New System.Diagnostics.Process
-    p.StartInfo = New System.Diagnostics.ProcessStartInfo("sqlite3", """" & _file & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
-    p.Start()
-    p.StandardInput.Write(File.ReadAllText(Path.Combine(cartella.FullName, "001_Sytebex", "src", "Schema", "Sistema.mdb.sql")))
-    p.StandardInput.Close()
-    p.WaitForExit()
+    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Sistema.mdb"), _file)
     Assert.True(_sys.Apri(_file))
   End Sub
 
