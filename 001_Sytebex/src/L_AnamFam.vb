@@ -291,6 +291,17 @@ Public Class L_AnamFam
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Età decesso: only digits are typed, as in L_EsameZoom.
+    ''' </summary>
+    Private Sub TextBoxEtaDecesso_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxPadre_EtaDecesso.KeyPress, TextBoxMadre_EtaDecesso.KeyPress
+        Try
+            e.KeyChar = CChar(FunzioniGen.forzaInputNumerico(e, False))
+        Catch ex As Exception
+            ExceptionMessage(ex)
+        End Try
+    End Sub
+
     Private Sub Reset()
         CheckBoxEredopatie.Checked = False
         ComboBoxPadre_Patologia1.Text = ""

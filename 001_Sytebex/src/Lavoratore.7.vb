@@ -71,13 +71,15 @@ Partial Public Class Lavoratore
     ''' <summary>
     ''' A double click moves the light to the next colour (neutro, verde, arancione, rosso) and stores it.
     ''' SD_01..04 are semaforo(0..3), SN_01..11 semaforo(5..15), SN_13..16 semaforo(17..20).
+    ''' A double click on a grey description (Label_SD_01..04) edits it through InputEditSemaforo.
     ''' </summary>
     Private Sub PictureBoxSemaforo_DoubleClick(sender As Object, e As EventArgs) Handles PictureBox_SD_01.DoubleClick, _
             PictureBox_SD_02.DoubleClick, PictureBox_SD_03.DoubleClick, PictureBox_SD_04.DoubleClick, PictureBox_SN_01.DoubleClick, _
             PictureBox_SN_02.DoubleClick, PictureBox_SN_03.DoubleClick, PictureBox_SN_04.DoubleClick, PictureBox_SN_05.DoubleClick, _
             PictureBox_SN_06.DoubleClick, PictureBox_SN_07.DoubleClick, PictureBox_SN_08.DoubleClick, PictureBox_SN_09.DoubleClick, _
             PictureBox_SN_10.DoubleClick, PictureBox_SN_11.DoubleClick, PictureBox_SN_13.DoubleClick, PictureBox_SN_14.DoubleClick, _
-            PictureBox_SN_15.DoubleClick, PictureBox_SN_16.DoubleClick
+            PictureBox_SN_15.DoubleClick, PictureBox_SN_16.DoubleClick, Label_SD_01.DoubleClick, Label_SD_02.DoubleClick, _
+            Label_SD_03.DoubleClick, Label_SD_04.DoubleClick
         Try
             If actUser.Tipo > 2 Then
                 Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
@@ -86,6 +88,11 @@ Partial Public Class Lavoratore
             Dim nome As String = CType(sender, Control).Name
             Dim n As Integer = CInt(nome.Substring(nome.Length - 2))
             Dim i As Integer
+            If nome.StartsWith("Label_SD_") Then
+                InputEditSemaforo(codiceLavoratore, n)
+                Aggiorna(False)
+                Exit Sub
+            End If
             If nome.StartsWith("PictureBox_SD_") Then
                 i = n - 1
             ElseIf n <= 11 Then

@@ -4,7 +4,8 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Guasti trovati usando le schede del lavoratore come un utente (sotto Mono): una nuova anamnesi lavorativa si apre
 ''' senza errori, la scheda di un questionario mostra la sua pagina, le griglie della scheda Lavoratore tengono le
-''' colonne impostate. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
+''' colonne impostate, la descrizione grigia di un semaforo si modifica col doppio click, l'età di decesso dell'anamnesi
+''' familiare non accetta lettere. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
 ''' </summary>
 <Collection("Programma")>
 Public Class LavoratoriQaTests
@@ -41,9 +42,14 @@ Public Class LavoratoriQaTests
     End Try
   End Sub
 
-  ' Ogni messaggio modale (ExceptionMessage) è annotato e chiuso
+  ' InputDati (descrizione del semaforo): scrive il testo e conferma; ogni altro messaggio modale (ExceptionMessage) è annotato e chiuso
   Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+      If TypeOf f Is InputDati Then
+        CType(f, InputDati).TextBoxTesto.Text = "Pressione arteriosa"
+        CType(f, InputDati).ButtonOK.PerformClick()
+        Continue For
+      End If
       _messaggi.Add(f.Text)
       f.DialogResult = DialogResult.OK
     Next
@@ -86,6 +92,30 @@ Public Class LavoratoriQaTests
       Assert.Equal(1, f.DataGridElenco_8.RowCount)
       Assert.False(f.DataGridElenco_8.Columns("Codice").Visible)
       Assert.Empty(_messaggi)
+    End Using
+  End Sub
+
+  <Fact>
+  Sub LaDescrizioneGrigiaDelSemaforoSiModificaESiVede()
+    Using f As New Lavoratore With {.codiceLavoratore = _lav}
+      f.Show()
+      f.Aggiorna()
+      GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Label_SD_03, {EventArgs.Empty})
+      Assert.Equal("Pressione arteriosa", archivioDB.Table_Lav_Get(_lav, False).semaforoDescr(2))
+      Assert.Equal("Pressione arteriosa", f.Label_SD_03.Text)
+      Assert.Empty(_messaggi)
+    End Using
+  End Sub
+
+  <Fact>
+  Sub LEtaDiDecessoNonAccettaLettere()
+    Using f As New L_AnamFam With {.codiceLavoratore = _lav}
+      f.Show()
+      Dim lettera As New KeyPressEventArgs("x"c), cifra As New KeyPressEventArgs("7"c)
+      GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TextBoxPadre_EtaDecesso, {lettera})
+      GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TextBoxMadre_EtaDecesso, {cifra})
+      Assert.NotEqual("x"c, lettera.KeyChar)
+      Assert.Equal("7"c, cifra.KeyChar)
     End Using
   End Sub
 
