@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The list of the workers of the archive (Anagrafiche > Lavoratori), modelled on ElencoDitte:
 ''' search by name, open or add a worker, and narrow the list with the criteria chosen in
-''' SelezioneLavoratori, which can be kept in the archive as numbered sets.
+''' SelezioneLavoratori, which the add-on (CustPermesso("criteri_salva")) lets keep in the archive as numbered sets.
 ''' </summary>
 Partial Public Class ElencoLavoratori
     Inherits System.Windows.Forms.Form
@@ -15,6 +15,12 @@ Partial Public Class ElencoLavoratori
     Public Sub Aggiorna()
         Try
             LeggiLabel()
+            ' Saving, loading and deleting sets of criteria are an add-on item: hidden without it
+            Dim salvaCriteri As Boolean = VersioniCustom.CustPermesso("criteri_salva")
+            ToolStripSeparator2.Visible = salvaCriteri
+            ToolStripComboBoxCriteri.Visible = salvaCriteri
+            ToolStripButtonCriteriSalva.Visible = salvaCriteri
+            ToolStripButtonCriteriElimina.Visible = salvaCriteri
             RiempiCombo()
             MostraCriteri()
         Catch ex As Exception

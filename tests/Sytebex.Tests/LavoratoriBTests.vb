@@ -3,7 +3,7 @@ Imports Sytebex
 ''' <summary>
 ''' Schede del lavoratore L_Esame, L_Giudizio, L_Infortunio, L_Nota, L_Vaccinazione: il record salvato dalla scheda
 ''' (Salva) si legge nell'elenco della scheda Lavoratore. Selezione avanzata dell'elenco lavoratori
-''' (CheckLavoratoreRispettaCriteri). Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
+''' (CheckLavoratoreRispettaCriteri); senza l'add-on l'elenco non offre i criteri salvati. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
 ''' </summary>
 <Collection("Programma")>
 Public Class LavoratoriBTests
@@ -151,6 +151,16 @@ Public Class LavoratoriBTests
     ' L'elenco lavoratori cerca per nome
     Dim elenco As DataTable = archivioDB.GetDataTable("ElencoLavoratori", "NERI", 0, #1/1/1900#)
     Assert.Equal(altra, CInt(elenco.Rows.Cast(Of DataRow).Single()("Codice")))
+  End Sub
+
+  <Fact>
+  Sub SenzaAddOnLElencoLavoratoriNonSalvaICriteri()
+    Using f As New ElencoLavoratori
+      f.Show()
+      ' la ricerca e la selezione avanzata restano; salvare, caricare ed eliminare i criteri è dell'add-on
+      Assert.True(f.ButtonCerca.Visible And f.ToolStripButtonCriteri.Available)
+      Assert.False(f.ToolStripComboBoxCriteri.Available Or f.ToolStripButtonCriteriSalva.Available Or f.ToolStripButtonCriteriElimina.Available)
+    End Using
   End Sub
 
 End Class

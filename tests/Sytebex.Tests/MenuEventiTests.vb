@@ -92,6 +92,10 @@ Public Class MenuEventiTests
     Assert.IsType(Of MainMenu)(GetType(Global.Sytebex.My.MyApplication).GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(app))
     ' i parametri del Sistema.mdb nuovo accanto al programma si leggono come MainMenu_Load li usa
     Assert.Equal("1", systemDB(GestioneDB.DbSistema.ParamType.LocLingua))
+    ' senza validità dell'add-on memorizzata, la partenza la inizializza nel Sistema.mdb e l'add-on non è attivo
+    Assert.Equal("N", VersioniCustom.AddOnGetInfo("attivo"))
+    Assert.True(systemDB.Apri())
+    Assert.Equal("20220101", systemDB(GestioneDB.DbSistema.ParamType.SysEndPro))
   End Sub
 
   <Fact>

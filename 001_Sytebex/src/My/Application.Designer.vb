@@ -10,10 +10,12 @@ Namespace My
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
         End Sub
 
-        'Il database di sistema è aperto prima che MainMenu_Load lo usi
+        'Il database di sistema è aperto prima che MainMenu_Load lo usi; la versione standard
+        '(nessuna personalizzata) legge la validità dell'add-on memorizzata prima dei permessi del menu
         Protected Overrides Sub OnCreateMainForm()
             systemDB = New DbSistema
             systemDB.Apri()
+            VersioniCustom.CustVersione = ""
             Me.MainForm = Global.Sytebex.MainMenu
         End Sub
 
