@@ -119,7 +119,7 @@ Namespace Global.GestioneDB
         End Sub
 
         Private Function LeggiVersione(ByVal db As Database, ByVal codice As Integer) As Integer
-            Dim v As Object = db.QueryScalar("SELECT Valore FROM Parametri WHERE Codice = " & codice.ToString)
+            Dim v As Object = db.QueryScalar("SELECT Valore FROM Parametri WHERE Codice = @p0", codice)
             If v Is Nothing OrElse v Is DBNull.Value OrElse Not IsNumeric(v) Then Return 0
             Return CInt(v)
         End Function
@@ -185,16 +185,29 @@ Namespace Global.GestioneDB
             End Try
         End Function
 
-        ' Crea in un DB remoto vuoto le tabelle di sistema copiandole, con i dati, da Sistema.mdb
+        ' Tabelle del DB di sistema remoto, con le colonne nell'ordine di Sistema.mdb. Il DB remoto è sempre
+        ' SQL Server (l'unico tipo che ConnessioneEdit offre), quindi la DDL è quella di SQL Server di DbArchivio.
+        Private Shared ReadOnly DdlRemoto As New Dictionary(Of String, String) From {
+            {"Parametri", "CREATE TABLE [Parametri]( [Codice] [int] NOT NULL, [Valore] [nvarchar](255) NULL," &
+                " CONSTRAINT [Parametri$PrimaryKey] PRIMARY KEY ([Codice] ASC) )"},
+            {"Utenti", "CREATE TABLE [Utenti]( [UserID] [nvarchar](50) NOT NULL, [Pwd] [nvarchar](50) NULL," &
+                " [Cognome] [nvarchar](50) NULL, [Nome] [nvarchar](50) NULL, [CF] [nvarchar](16) NULL," &
+                " [Timbro1] [nvarchar](255) NULL, [Timbro2] [nvarchar](255) NULL, [Tipo] [int] NULL," &
+                " [MustChangePwd] [int] NULL, [Attivo] [nvarchar](1) NULL," &
+                " CONSTRAINT [Utenti$PrimaryKey] PRIMARY KEY ([UserID] ASC) )"},
+            {"PR_Lib", "CREATE TABLE [PR_Lib]( [Codice] [int] NOT NULL, [Tipo] [nvarchar](1) NULL," &
+                " [Descrizione_1] [nvarchar](255) NULL, [Descrizione_2] [nvarchar](255) NULL, [Descrizione_3] [nvarchar](255) NULL," &
+                " [Descrizione_4] [nvarchar](255) NULL, [Descrizione_5] [nvarchar](255) NULL," &
+                " CONSTRAINT [PR_Lib$PrimaryKey] PRIMARY KEY ([Codice] ASC) )"},
+            {"PR_Link", "CREATE TABLE [PR_Link]( [Codice_1] [int] NOT NULL, [Codice_2] [int] NOT NULL, [Periodo] [int] NULL," &
+                " CONSTRAINT [PR_Link$PrimaryKey] PRIMARY KEY ([Codice_1] ASC, [Codice_2] ASC) )"}}
+
+        ' Crea in un DB remoto vuoto le tabelle di sistema e vi copia i dati di Sistema.mdb
         Private Function CreaDbRemoto(ByVal dbRem As Database) As Integer
-            Dim tabelle() As String = {"Parametri", "Utenti", "PR_Lib", "PR_Link"}
             dbRem.TransBegin(False)
-            For Each tabella As String In tabelle
-                Dim ddl As Object = _dbLoc.QueryScalar("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = @p0", tabella)
-                If ddl Is Nothing OrElse dbRem.EseguiComando(ddl.ToString) < 0 Then
-                    dbRem.TransRollBack()
-                    Return 0
-                End If
+            For Each tabella As String In DdlRemoto.Keys
+                ' Su SQL Server una DDL riuscita dà -1 come un errore: una tabella mancante fa fallire gli INSERT
+                dbRem.EseguiComando(DdlRemoto(tabella))
                 Dim dt As DataTable = _dbLoc.GetDataTable("SELECT * FROM " & tabella)
                 For Each riga As DataRow In dt.Rows
                     If tabella = "Parametri" AndAlso CInt(riga(0)) < primoCodiceSys Then Continue For
@@ -323,12 +336,13 @@ Namespace Global.GestioneDB
             _voci = LeggiVoci(LinguaCorrenteIndice)
             _vociElenco.Clear()
             _maxElenco.Clear()
-            Dim cur As cursore = _dbLoc.Query("SELECT Elenco, Indice, Lingua_" & LinguaContenuti.ToString & " AS Testo FROM VociLinguaElenco")
+            Dim cur As cursore = _dbLoc.Query("SELECT Elenco, Indice, Lingua_1, Lingua_" & LinguaContenuti.ToString & " AS Testo FROM VociLinguaElenco")
             If cur Is Nothing Then Return
             While Not cur.Eof
                 Dim elenco As String = Testo(cur, "Elenco").ToUpper
                 Dim indice As Integer = CInt(cur("Indice").Valore)
-                _vociElenco(elenco & "|" & indice.ToString) = Testo(cur, "Testo")
+                ' Senza testo nella lingua scelta vale quello della prima lingua
+                _vociElenco(elenco & "|" & indice.ToString) = If(Testo(cur, "Testo") = "", Testo(cur, "Lingua_1"), Testo(cur, "Testo"))
                 If Not _maxElenco.ContainsKey(elenco) OrElse _maxElenco(elenco) < indice Then _maxElenco(elenco) = indice
                 cur.MoveNext()
             End While
@@ -378,7 +392,9 @@ Namespace Global.GestioneDB
 
         Public Function VociLinguaElenco(ByVal lingua As Short, ByVal elenco As String, ByVal indice As Integer) As String
             If lingua = LinguaContenuti Or indice = -1 Or lingua < 1 Or lingua > 5 Then Return VociLinguaElenco(elenco, indice)
-            Return ValoreTesto(_dbLoc, "SELECT Lingua_" & lingua.ToString & " FROM VociLinguaElenco WHERE Elenco = @p0 AND Indice = @p1", elenco, indice)
+            Dim valore As String = ValoreTesto(_dbLoc, "SELECT Lingua_" & lingua.ToString & " FROM VociLinguaElenco WHERE Elenco = @p0 AND Indice = @p1", elenco, indice)
+            If valore <> "" Then Return valore
+            Return ValoreTesto(_dbLoc, "SELECT Lingua_1 FROM VociLinguaElenco WHERE Elenco = @p0 AND Indice = @p1", elenco, indice)
         End Function
 
         Public Function get_VociLinguaElenco(ByVal elenco As String, ByVal indice As Integer) As String

@@ -1,3 +1,5 @@
+Imports System.Windows.Forms
+
 ''' <summary>
 ''' DbSistema (database di sistema) su una copia del Sistema.mdb nuovo che la build fa da Schema/Sistema.mdb.sql
 ''' </summary>
@@ -175,6 +177,83 @@ Public Class DbSistemaTests
     Assert.True(_sys.Table_PR_Lib_Delete(codMans, True) > 0)
     Assert.Empty(_sys.Table_PR_Lib_GetPR_Parenti(codDitta, "F"))
     Assert.Equal(0, _sys.Table_PR_Lib_Get(codMans, False).codice)
+  End Sub
+
+  ''' <summary>
+  ''' Esegue azione con systemDB = _sys, come nel programma; il timer passa a risposta le finestre aperte e
+  ''' chiude con OK le modali che risposta non gestisce. Serve un display (Xvfb)
+  ''' </summary>
+  Private Sub ConFinestre(azione As Action, Optional risposta As Func(Of Form, Boolean) = Nothing)
+    Dim prima As DbSistema = Sytebex.FunzioniLoc.systemDB
+    Dim timer As New Timer With {.Interval = 50}
+    AddHandler timer.Tick, Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                               If (risposta Is Nothing OrElse Not risposta(f)) AndAlso f.Modal Then f.DialogResult = DialogResult.OK
+                             Next
+                           End Sub
+    Sytebex.FunzioniLoc.systemDB = _sys
+    timer.Start()
+    Try
+      azione()
+    Finally
+      timer.Dispose()
+      Sytebex.FunzioniLoc.systemDB = prima
+    End Try
+  End Sub
+
+  <Fact>
+  Sub ListaSenzaTraduzioneMostraLaPrimaLingua()
+    _sys.LinguaCorrenteIndice = 2
+    Assert.Equal("Amministratore", _sys.get_VociLinguaElenco("TipoUtente", 1))
+    Assert.Equal("Comparto", _sys.VociLinguaElenco(3S, "LivelliDitte", 1))
+  End Sub
+
+  <Fact>
+  Sub AmministratoreSalvaIPropriDati()
+    ' Gestione utenti > sa: UtenteEdit non si ferma su un campo obbligatorio vuoto e bloccato
+    ConFinestre(Sub()
+                  Sytebex.FunzioniLoc.actUser = Login("sa", "")
+                  Using f As New Sytebex.UtenteEdit With {.userName = "sa"}
+                    f.Show()
+                    f.TextBoxTimbro1.Text = "Dott. Amministratore"
+                    f.mnuUtente_Salva.PerformClick()
+                  End Using
+                End Sub)
+    Assert.Equal("Dott. Amministratore", _sys.Table_Utenti_Get("sa").Timbro1)
+  End Sub
+
+  <Fact>
+  Sub DbSistemaRemotoCreatoSuConnessioneVuota()
+    Environment.SetEnvironmentVariable("SYTEBEX_SQLSERVER_DIR", _cartella)
+    _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa) = "S"
+    ' Sistema > Modifica DB sistema: connessione SQL Server al server "srv" (catalogo Sytebex_Sys, vuoto)
+    Dim risposto As Boolean = False
+    ConFinestre(Sub() Assert.True(_sys.CambiaRemDB() > 0),
+                Function(f As Form)
+                  If risposto OrElse Not TypeOf f Is Sytebex.ConnessioneEdit Then Return False
+                  risposto = True
+                  With CType(f, Sytebex.ConnessioneEdit)
+                    .TextBoxDataSource.Text = "srv" : .TextBoxUserID.Text = "sa" : .TextBoxPassword.Text = "Server1"
+                    .mnuConnessione_Salva.PerformClick()
+                  End With
+                  Return True
+                End Function)
+
+    Dim locale As New Database, remoto As New Database
+    Assert.True(locale.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
+    Assert.True(remoto.Apri(Database.DbType.SqlServer, "Initial Catalog=Sytebex_Sys;Data Source=srv"))
+    For Each tabella As String In {"Utenti", "PR_Lib", "PR_Link"}
+      Assert.Equal(CInt(locale.QueryScalar("SELECT COUNT(*) FROM " & tabella)), CInt(remoto.QueryScalar("SELECT COUNT(*) FROM " & tabella)))
+    Next
+    Assert.Equal(2, CInt(remoto.QueryScalar("SELECT COUNT(*) FROM Parametri")))
+    locale.Chiudi()
+    remoto.Chiudi()
+
+    ' al riavvio il programma usa il DB remoto: utenti e parametri Sys vengono da lì
+    Riapri()
+    Assert.Equal("RemSysDB", _sys.getRemDB_descr)
+    Assert.Equal("S", _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa))
+    Assert.True(Login("sa", "").IsAdmin)
   End Sub
 
 End Class

@@ -214,8 +214,8 @@ CREATE TABLE [RigheGen] (
 CREATE INDEX [ix_RigheGen] ON [RigheGen] (Testata, Riga);
 CREATE INDEX [ix_PR_Link_2] ON [PR_Link] (Codice_2);
 INSERT INTO Parametri VALUES (1,'121');
--- administrator (Tipo 0): login sa, empty password to be changed at the first login
-INSERT INTO Utenti VALUES ('sa','','Amministratore','','',Null,Null,0,1,'S');
+-- administrator (Tipo 0): login sa, empty password to be changed at the first login; name and tax code filled, as UtenteEdit requires them
+INSERT INTO Utenti VALUES ('sa','','Amministratore','Sistema','SA',Null,Null,0,1,'S');
 -- risk-profile category nodes: 1 root, 2 aziende/reparti (L), 3 mansioni (M), 5 rischi (R), 4 esami (E), 21 M+R, 22 R+E
 INSERT INTO PR_Lib VALUES (1,'T','PROFILI DI RISCHIO',Null,Null,Null,Null);
 INSERT INTO PR_Lib VALUES (2,'T','AZIENDE/REPARTI',Null,Null,Null,Null);
@@ -236,7 +236,7 @@ INSERT INTO PR_Link VALUES (22,4,0);
 INSERT INTO TipoZoom VALUES ('Udito',1);
 INSERT INTO TipoZoom VALUES ('Spirometria',2);
 INSERT INTO TipoZoom VALUES ('Chimico clinico',3);
--- lists the program reads by position (VociLinguaElenco; index -1 = MAX(Indice)); Italian only, other languages Null
+-- lists the program reads by position (VociLinguaElenco; index -1 = MAX(Indice)); Italian only, other languages Null (DbSistema shows the Italian text)
 -- superalcolici: position 1..4 = M, F, N, S (L_Visita.5.vb, DBArchivio.20.vb, FunzioniStampa.16.vb)
 INSERT INTO VociLinguaElenco VALUES ('Superalcol',1,'Moderato',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('Superalcol',2,'Forte',Null,Null,Null,Null);
@@ -294,12 +294,12 @@ INSERT INTO VociLinguaElenco VALUES ('TipoUtente',2,'Amministratore light',Null,
 INSERT INTO VociLinguaElenco VALUES ('TipoUtente',3,'Utente standard',Null,Null,Null,Null);
 -- tipo database: 2 = DataAccess.Database.DbType.SqlServer
 INSERT INTO VociLinguaElenco VALUES ('TipoDB',2,'SQL Server',Null,Null,Null,Null);
--- livelli ditte 1..5 (ElencoDitte, DbArchivio.6.vb)
+-- livelli ditte 1..5 (ElencoDitte, DbArchivio.6.vb); 5 lies under an Azienda or a Reparto (DbArchivio.14.vb CheckLivelli)
 INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',1,'Comparto',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',2,'Area',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',3,'Azienda',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',4,'Reparto',Null,Null,Null,Null);
-INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',5,'5',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('LivelliDitte',5,'Sottoreparto',Null,Null,Null,Null);
 -- mesi 1..12
 INSERT INTO VociLinguaElenco VALUES ('NomeMese',1,'Gennaio',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('NomeMese',2,'Febbraio',Null,Null,Null,Null);
@@ -338,7 +338,7 @@ INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',6,'Allegato ''B''',Null
 INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',7,'Elenchi lavoratori',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('CapitoliRelazione',8,'Sommario',Null,Null,Null,Null);
 -- testi di default dell'anamnesi, GetDefaultNDN("ANAM", 1..5) (FunzioniStampa.14.vb-18.vb)
-INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',1,'1',Null,Null,Null,Null);
+INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',1,'Anamnesi lavorativa',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',2,'Infortuni, malattie professionali, invalidità',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',3,'Anamnesi fisiologica',Null,Null,Null,Null);
 INSERT INTO VociLinguaElenco VALUES ('NDN_anamnesi',4,'Anamnesi patologica',Null,Null,Null,Null);
