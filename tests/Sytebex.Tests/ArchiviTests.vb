@@ -16,7 +16,13 @@ Public Class ArchiviTests
   ''' <summary>Testi dei messaggi mostrati (MsgBox, InputBox) durante il test</summary>
   Private ReadOnly _messaggi As New List(Of String)
   Private _risposta As String = ""
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  ' Risponde ai dialoghi modali (MsgBox, InputBox) con _risposta e ne annota il testo
+  Private ReadOnly _timer As New RispostaModali(_messaggi, Function(f)
+                                                              For Each t In RispostaModali.Controlli(Of TextBox)(f)
+                                                                t.Text = _risposta
+                                                              Next
+                                                              Return False
+                                                            End Function)
   ' Cartella dei modelli (quella dove lo stub SqlClient cerca Sytebex_File.db)
   Private Shared ReadOnly DirApp As String = AppDomain.CurrentDomain.BaseDirectory
 
@@ -49,27 +55,6 @@ Public Class ArchiviTests
     End Try
     ' nessun errore nascosto (ExceptionMessage) durante il test
     Assert.DoesNotContain(_messaggi, Function(m) m.Contains("ERRORE"))
-  End Sub
-
-  ' Risponde ai dialoghi modali (MsgBox, InputBox) con _risposta e ne annota il testo
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-      If Not f.Modal Then Continue For
-      Dim testi As New List(Of String)
-      Dim daVisitare As New Queue(Of Control)(f.Controls.Cast(Of Control))
-      Do While daVisitare.Count > 0
-        Dim c As Control = daVisitare.Dequeue()
-        If TypeOf c Is TextBox Then c.Text = _risposta Else If c.Text <> "" Then testi.Add(c.Text)
-        For Each figlio As Control In c.Controls
-          daVisitare.Enqueue(figlio)
-        Next
-      Loop
-      ' il testo di MsgBox (Mono lo disegna, non è in un controllo)
-      Dim testo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-      If testo IsNot Nothing Then testi.Add(CStr(testo.GetValue(f)))
-      _messaggi.Add(String.Join(" ", testi))
-      f.DialogResult = DialogResult.OK
-    Next
   End Sub
 
   ''' <summary>Nuovo archivio .wsx copiato dal modello Prt.wsx</summary>
@@ -282,6 +267,10 @@ Public Class ArchiviTests
   Sub EsportazioniLeonardoEStatisticaContengonoILavoratori()
     Dim a As DbArchivio = Apri(NuovoWsx("Esporta"))
     Dim lav As Integer = NuovoLavoratore(a, "Viola Carla", NuovaDitta(a, "Azzurri srl"))
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = lav : visita.data = #3/2/2024# : visita.tipo = "PERIODICA" : visita.attivo = "S"
+    Assert.True(a.Table_LavVisite_Insert(visita, True) > 0)
     Dim colonne As String = String.Join(", ", Enumerable.Range(1, 150).Select(Function(i) "C" & i & " TEXT"))
     Dim leo As String = NuovoMdb("ExportLeo.mdb", "CREATE TABLE Leonardo (" & colonne & ")")
     Dim db As New Database
@@ -296,7 +285,8 @@ Public Class ArchiviTests
     Assert.True(a.EsportaDatiStat(db, New List(Of Integer) From {lav}, False, False, False, #1/1/1900#, #1/1/1900#))
     db.Chiudi()
     Assert.Equal({"Viola Carla"}, Valori(stat, "SELECT Nome FROM DatiPersonali"))
-    Assert.Equal({"Saldatrice"}, Valori(stat, "SELECT Mansione FROM AnamnesiLavorativa"))
+    ' la mansione del periodo di lavoro alla data della visita, non la ditta
+    Assert.Equal({"Saldatrice"}, Valori(stat, "SELECT Mansione FROM Visite"))
     Assert.Equal({"Azzurri srl"}, Valori(stat, "SELECT Ditta FROM Ditte"))
   End Sub
 

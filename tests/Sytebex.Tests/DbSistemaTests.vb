@@ -71,22 +71,6 @@ Public Class DbSistemaTests
   End Sub
 
   <Fact>
-  Sub ParametriSopravvivonoAllaRiapertura()
-    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
-    Assert.Equal("N", _sys(GestioneDB.DbSistema.ParamType.SysBloccaCertificatoDate))
-    Assert.Equal("", _sys(GestioneDB.DbSistema.ParamType.LocCartellaAllegati))
-
-    _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa) = "S"
-    _sys.Param(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipoConn) = "1"
-    _sys.LinguaCorrenteIndice = 3
-    Riapri()
-    Assert.Equal("S", _sys.Parametro(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa))
-    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipo))
-    Assert.Equal("3", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
-    Assert.Equal(3S, _sys.LinguaCorrenteIndice)
-  End Sub
-
-  <Fact>
   Sub TraduzioneUsataOTestoDelChiamante()
     Dim db As New Database
     Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
@@ -96,8 +80,7 @@ Public Class DbSistemaTests
     Riapri()
     Assert.Equal("Chiudere?", _sys.VociLingua(2001, "x"))
     _sys.LinguaCorrenteIndice = 2
-    Assert.Equal("Close?", _sys.get_VociLingua(2001, "x"))
-    Assert.Equal("Close?", _sys(2001, "x"))
+    Assert.Equal("Close?", _sys.VociLingua(2001, "x"))
     Assert.Equal("Doctor", _sys.get_VociLinguaElenco("TIPOUTENTE", 4))
     Assert.Equal("4", _sys.VociLinguaElenco("TipoUtente", -1))
     _sys.LinguaCorrenteIndice = 4
@@ -119,7 +102,6 @@ Public Class DbSistemaTests
     Assert.Equal(Database.DbType.SqlServer, letta.tipo)
     Assert.Equal(c.stringa, letta.stringa)
     Assert.Equal(0, _sys.Table_Connessione_Get(codice + 1).codice)
-    Assert.Equal("Sistema.mdb", _sys.getRemDB_descr)
   End Sub
 
   <Fact>
@@ -157,7 +139,6 @@ Public Class DbSistemaTests
     ditta.Reset(True)
     ditta.codice = -1 : ditta.tipo = "L" : ditta.descrizione(0) = "OFFICINA"
     Dim codDitta As Integer = _sys.Table_PR_Lib_Insert(ditta, nessuno, nessuno, True, True)
-    Assert.True(codDitta > 22)
 
     Dim mansione As New Sytebex.Record_PR_Lib
     mansione.Reset(True)

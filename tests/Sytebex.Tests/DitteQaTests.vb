@@ -43,15 +43,13 @@ Public Class DitteQaTests
 
   <Fact>
   Sub CascataChiusaRiattivaLaFinestra()
-    Using owner As New Form, t As New Timer With {.Interval = 100}
+    Using owner As New Form, t As New RispostaModali(risposta:=Function(c)
+                                                            If TypeOf c IsNot Cascata Then Return False
+                                                            c.GetType().GetMethod("ListBox1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                                              .Invoke(c, {c, New KeyEventArgs(Keys.Escape)})
+                                                            Return True
+                                                          End Function)
       owner.Show()
-      AddHandler t.Tick, Sub()
-                           For Each c As Cascata In Application.OpenForms.OfType(Of Cascata).ToList
-                             t.Stop()
-                             c.GetType().GetMethod("ListBox1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                               .Invoke(c, {c, New KeyEventArgs(Keys.Escape)})
-                           Next
-                         End Sub
       t.Start()
       Assert.Equal(-1, goCascata(FunzioniLoc.TipoCascata.XLII, "", "").esito)
       Assert.True(owner.Enabled)

@@ -12,7 +12,7 @@ Public Class ExcelTests
   Implements IDisposable
 
   Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-xls-" & Guid.NewGuid.ToString("N"))
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  Private ReadOnly _timer As New RispostaModali(risposta:=AddressOf Rispondi)
   Private _nomeFile As String = ""
   Private ReadOnly _anno As Integer = Now.Year - 1
 
@@ -40,28 +40,17 @@ Public Class ExcelTests
   End Sub
 
   ' Dialogo file: scrive il nome e salva; InputDati: sceglie l'anno; altri (messaggi): OK
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-      If Not f.Modal Then Continue For
-      If TypeOf f Is InputDati Then
-        CType(f, InputDati).ComboBoxAnno.SelectedValue = _anno
-        CType(f, InputDati).ButtonOK.PerformClick()
-      ElseIf Controlli(Of Button)(f).Any(Function(b) b.Text = "Save") Then
-        Controlli(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = _nomeFile
-        Controlli(Of Button)(f).First(Function(b) b.Text = "Save").PerformClick()
-      Else
-        f.DialogResult = DialogResult.OK
-      End If
-    Next
-  End Sub
-
-  Private Shared Function Controlli(Of T As Control)(c As Control) As List(Of T)
-    Dim l As New List(Of T)
-    For Each x As Control In c.Controls
-      If TypeOf x Is T Then l.Add(CType(x, T))
-      l.AddRange(Controlli(Of T)(x))
-    Next
-    Return l
+  Private Function Rispondi(f As Form) As Boolean
+    If TypeOf f Is InputDati Then
+      CType(f, InputDati).ComboBoxAnno.SelectedValue = _anno
+      CType(f, InputDati).ButtonOK.PerformClick()
+    ElseIf RispostaModali.Controlli(Of Button)(f).Any(Function(b) b.Text = "Save") Then
+      RispostaModali.Controlli(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = _nomeFile
+      RispostaModali.Controlli(Of Button)(f).First(Function(b) b.Text = "Save").PerformClick()
+    Else
+      Return False
+    End If
+    Return True
   End Function
 
   Private Function Leggi(nomeFile As String) As ISheet

@@ -13,7 +13,8 @@ Public Class LavoratoriQaTests
   Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavQa-" & Guid.NewGuid.ToString("N") & ".wsx")
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  ' Ogni messaggio modale (ExceptionMessage) è annotato e chiuso
+  Private ReadOnly _timer As New RispostaModali(_messaggi)
 
   Sub New()
     If systemDB Is Nothing Then
@@ -39,14 +40,6 @@ Public Class LavoratoriQaTests
       File.Delete(_file)
     Catch ex As Exception
     End Try
-  End Sub
-
-  ' Ogni messaggio modale (ExceptionMessage) è annotato e chiuso
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-      _messaggi.Add(f.Text)
-      f.DialogResult = DialogResult.OK
-    Next
   End Sub
 
   <Fact>

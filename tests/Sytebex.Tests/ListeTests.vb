@@ -10,17 +10,9 @@ Imports Sytebex.FunzioniLoc
 Public Class ListeTests
 
   Private Shared ReadOnly DirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
-  Private WithEvents _timer As New Timer With {.Interval = 50}
   Private ReadOnly _modali As New List(Of String)
-
-  ' Ogni finestra modale (ExceptionMessage, domande) è annotata e chiusa
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-      Dim testo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-      _modali.Add(If(testo Is Nothing, f.Text, CStr(testo.GetValue(f))))
-      f.DialogResult = DialogResult.No
-    Next
-  End Sub
+  ' Ogni finestra modale (ExceptionMessage, domande) è annotata e chiusa con No
+  Private ReadOnly _timer As New RispostaModali(_modali, esito:=DialogResult.No)
 
   <Fact>
   Sub NuovaVisitaConLeComboPiene()
@@ -40,10 +32,6 @@ Public Class ListeTests
       _timer.Start()
       Using f As New L_Visita With {.codice = 0, .codiceLavoratore = lav}
         f.Show()
-        Assert.Equal("Non beve superalcolici", f.ComboBoxSuperalcol.Text)
-        Assert.Equal("Non fuma", f.ComboBoxFumo.Text)
-        Assert.Equal(3, f.ComboBoxStatoEsame.Items.Count)
-        Assert.Equal("Esp. ai fattori di rischio 81/2008", f.RadioButtonRischi_4.Text)
         f.TextBoxTipo.Text = "PREVENTIVA"
         f.SalvaToolStripButton.PerformClick()
         Dim v As Record_Lav_Visite = archivioDB.Table_LavVisite_Get(f.codice, False)

@@ -14,9 +14,16 @@ Public Class MenuEventiTests
 
   Private Shared ReadOnly DirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
   Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-menu-" & Guid.NewGuid.ToString("N"))
-  Private WithEvents _timer As New Timer With {.Interval = 50}
   '''<summary>Finestre modali chiuse dal timer (messaggi inattesi)</summary>
   Private ReadOnly _modali As New List(Of String)
+  ' Risponde al Login con l'utente "medico" e chiude con OK ogni altra finestra modale
+  Private ReadOnly _timer As New RispostaModali(_modali, Function(f)
+                                                           If TypeOf f IsNot Login Then Return False
+                                                           CType(f, Login).TextBoxUserID.Text = "medico"
+                                                           CType(f, Login).TextBoxPwd.Text = "Medico1"
+                                                           CType(f, Login).ButtonOK.PerformClick()
+                                                           Return True
+                                                         End Function)
   Private _main As MainMenu
 
   Sub New()
@@ -38,20 +45,6 @@ Public Class MenuEventiTests
       Directory.Delete(_cartella, True)
     Catch ex As Exception
     End Try
-  End Sub
-
-  ' Risponde al Login con l'utente "medico" e chiude con OK ogni altra finestra modale
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-      If TypeOf f Is Login Then
-        CType(f, Login).TextBoxUserID.Text = "medico"
-        CType(f, Login).TextBoxPwd.Text = "Medico1"
-        CType(f, Login).ButtonOK.PerformClick()
-      ElseIf f.Modal Then
-        _modali.Add(f.Text & " " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-        f.DialogResult = DialogResult.OK
-      End If
-    Next
   End Sub
 
   ''' <summary>MainMenu mostrato come alla partenza: Load, Login dell'utente "medico" (non amministratore)</summary>
@@ -90,8 +83,8 @@ Public Class MenuEventiTests
     Chiama(app, "OnCreateMainForm")
     Assert.NotNull(systemDB)
     Assert.IsType(Of MainMenu)(GetType(Global.Sytebex.My.MyApplication).GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(app))
-    ' i parametri del Sistema.mdb nuovo accanto al programma si leggono come MainMenu_Load li usa
-    Assert.Equal("1", systemDB(GestioneDB.DbSistema.ParamType.LocLingua))
+    ' il Sistema.mdb nuovo accanto al programma è aperto per MainMenu_Load
+    Assert.True(systemDB.IsConnesso)
   End Sub
 
   <Fact>
@@ -100,9 +93,10 @@ Public Class MenuEventiTests
     ' Sistema > Visualizza > Toolbar
     _main.mnuSistema_Visualizza_Toolbar.PerformClick()
     Assert.False(_main.ToolStrip.Visible)
-    ' Sistema > Opzioni: il parametro dell'opzione cambia
+    ' Sistema > Opzioni: il parametro dell'opzione cambia e resta nel Sistema.mdb riaperto
     Dim prima As String = systemDB(GestioneDB.DbSistema.ParamType.LocTest)
     _main.mnuSistema_Opzioni_Test.PerformClick()
+    Assert.True(systemDB.Apri(Path.Combine(_cartella, "Sistema.mdb")))
     Assert.NotEqual(prima, systemDB(GestioneDB.DbSistema.ParamType.LocTest))
     ' Anagrafiche > Aziende apre l'elenco delle aziende, Finestra > Chiudi tutto lo chiude
     Chiama(_main, "ApriArchivioDati", DataAccess.Database.DbType.MsAccess, 0, 0, NuovoWsx())

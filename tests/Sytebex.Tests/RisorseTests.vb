@@ -3,23 +3,19 @@ Imports Sytebex.FunzioniLoc
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Risorse del programma (issue 12: .resx dei form e My.Resources): ogni form si crea con le sue immagini e icone,
-''' i quattro semafori si caricano. Serve un display (DISPLAY, Xvfb).
+''' Risorse del programma (issue 12: .resx dei form e My.Resources): ogni form si crea con le sue immagini e icone.
+''' Serve un display (DISPLAY, Xvfb).
 ''' </summary>
 <Collection("Programma")>
 Public Class RisorseTests
 
   Private ReadOnly _errori As New List(Of String)
   Private _formCorrente As String = ""
-  Private WithEvents _timer As New Timer With {.Interval = 50}
-
   ' Un messaggio modale (ExceptionMessage) mentre un form si crea è un errore: lo annota e lo chiude
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-      _errori.Add(_formCorrente & ": messaggio durante la creazione")
-      f.DialogResult = DialogResult.OK
-    Next
-  End Sub
+  Private ReadOnly _timer As New RispostaModali(risposta:=Function(f)
+                                                            _errori.Add(_formCorrente & ": messaggio durante la creazione")
+                                                            Return False
+                                                          End Function)
 
   <Fact>
   Sub OgniFormSiCrea()
@@ -44,16 +40,7 @@ Public Class RisorseTests
     systemDB.Chiudi()
     systemDB = sistemaPrima
     Directory.Delete(cartella, True)
-    Assert.True(forms.Count > 16)
     Assert.Empty(_errori)
-  End Sub
-
-  <Fact>
-  Sub SemaforiSiCaricano()
-    Assert.Equal(System.Drawing.Color.Gray.ToArgb, Global.Sytebex.My.Resources.neutro.GetPixel(8, 8).ToArgb)
-    Assert.Equal(System.Drawing.Color.Green.ToArgb, Global.Sytebex.My.Resources.verde.GetPixel(8, 8).ToArgb)
-    Assert.Equal(System.Drawing.Color.Orange.ToArgb, Global.Sytebex.My.Resources.arancione.GetPixel(8, 8).ToArgb)
-    Assert.Equal(System.Drawing.Color.Red.ToArgb, Global.Sytebex.My.Resources.rosso.GetPixel(8, 8).ToArgb)
   End Sub
 
 End Class

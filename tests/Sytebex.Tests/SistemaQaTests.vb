@@ -12,7 +12,8 @@ Public Class SistemaQaTests
 
   Private Shared ReadOnly DirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
   Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-qa-" & Guid.NewGuid.ToString("N"))
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  ' chiude con OK i messaggi
+  Private ReadOnly _timer As New RispostaModali
 
   Sub New()
     Directory.CreateDirectory(_cartella)
@@ -33,13 +34,6 @@ Public Class SistemaQaTests
       Directory.Delete(_cartella, True)
     Catch ex As Exception
     End Try
-  End Sub
-
-  ' chiude con OK i messaggi
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-      If f.Modal Then f.DialogResult = DialogResult.OK
-    Next
   End Sub
 
   <Fact>
