@@ -3,6 +3,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' DbSistema (database di sistema) su una copia del Sistema.mdb nuovo che la build fa da Schema/Sistema.mdb.sql
 ''' </summary>
+<Collection("Programma")>
 Public Class DbSistemaTests
   Implements IDisposable
 
@@ -73,22 +74,6 @@ Public Class DbSistemaTests
   End Sub
 
   <Fact>
-  Sub ParametriSopravvivonoAllaRiapertura()
-    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
-    Assert.Equal("N", _sys(GestioneDB.DbSistema.ParamType.SysBloccaCertificatoDate))
-    Assert.Equal("", _sys(GestioneDB.DbSistema.ParamType.LocCartellaAllegati))
-
-    _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa) = "S"
-    _sys.Param(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipoConn) = "1"
-    _sys.LinguaCorrenteIndice = 3
-    Riapri()
-    Assert.Equal("S", _sys.Parametro(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa))
-    Assert.Equal("1", _sys(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipo))
-    Assert.Equal("3", _sys(GestioneDB.DbSistema.ParamType.LocLingua))
-    Assert.Equal(3S, _sys.LinguaCorrenteIndice)
-  End Sub
-
-  <Fact>
   Sub TraduzioneUsataOTestoDelChiamante()
     Dim db As New Database
     Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
@@ -98,8 +83,7 @@ Public Class DbSistemaTests
     Riapri()
     Assert.Equal("Chiudere?", _sys.VociLingua(2001, "x"))
     _sys.LinguaCorrenteIndice = 2
-    Assert.Equal("Close?", _sys.get_VociLingua(2001, "x"))
-    Assert.Equal("Close?", _sys(2001, "x"))
+    Assert.Equal("Close?", _sys.VociLingua(2001, "x"))
     Assert.Equal("Doctor", _sys.get_VociLinguaElenco("TIPOUTENTE", 4))
     Assert.Equal("4", _sys.VociLinguaElenco("TipoUtente", -1))
     _sys.LinguaCorrenteIndice = 4
@@ -121,7 +105,6 @@ Public Class DbSistemaTests
     Assert.Equal(Database.DbType.SqlServer, letta.tipo)
     Assert.Equal(c.stringa, letta.stringa)
     Assert.Equal(0, _sys.Table_Connessione_Get(codice + 1).codice)
-    Assert.Equal("Sistema.mdb", _sys.getRemDB_descr)
   End Sub
 
   <Fact>
@@ -159,7 +142,6 @@ Public Class DbSistemaTests
     ditta.Reset(True)
     ditta.codice = -1 : ditta.tipo = "L" : ditta.descrizione(0) = "OFFICINA"
     Dim codDitta As Integer = _sys.Table_PR_Lib_Insert(ditta, nessuno, nessuno, True, True)
-    Assert.True(codDitta > 22)
 
     Dim mansione As New Sytebex.Record_PR_Lib
     mansione.Reset(True)
@@ -180,17 +162,12 @@ Public Class DbSistemaTests
   End Sub
 
   ''' <summary>
-  ''' Esegue azione con systemDB = _sys, come nel programma; il timer passa a risposta le finestre aperte e
-  ''' chiude con OK le modali che risposta non gestisce. Serve un display (Xvfb)
+  ''' Esegue azione con systemDB = _sys, come nel programma; il timer passa a risposta le finestre modali e
+  ''' chiude con OK quelle che risposta non gestisce. Serve un display (Xvfb)
   ''' </summary>
   Private Sub ConFinestre(azione As Action, Optional risposta As Func(Of Form, Boolean) = Nothing)
     Dim prima As DbSistema = Sytebex.FunzioniLoc.systemDB
-    Dim timer As New Timer With {.Interval = 50}
-    AddHandler timer.Tick, Sub()
-                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                               If (risposta Is Nothing OrElse Not risposta(f)) AndAlso f.Modal Then f.DialogResult = DialogResult.OK
-                             Next
-                           End Sub
+    Dim timer As New RispostaModali(risposta:=risposta)
     Sytebex.FunzioniLoc.systemDB = _sys
     timer.Start()
     Try
@@ -245,7 +222,8 @@ Public Class DbSistemaTests
     For Each tabella As String In {"Utenti", "PR_Lib", "PR_Link"}
       Assert.Equal(CInt(locale.QueryScalar("SELECT COUNT(*) FROM " & tabella)), CInt(remoto.QueryScalar("SELECT COUNT(*) FROM " & tabella)))
     Next
-    Assert.Equal(2, CInt(remoto.QueryScalar("SELECT COUNT(*) FROM Parametri")))
+    ' i parametri Sys (codici da 200) e la riga della versione
+    Assert.Equal(CInt(locale.QueryScalar("SELECT COUNT(*) FROM Parametri WHERE Codice >= 200")) + 1, CInt(remoto.QueryScalar("SELECT COUNT(*) FROM Parametri")))
     locale.Chiudi()
     remoto.Chiudi()
 

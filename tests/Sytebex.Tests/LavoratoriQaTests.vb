@@ -14,7 +14,13 @@ Public Class LavoratoriQaTests
   Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavQa-" & Guid.NewGuid.ToString("N") & ".wsx")
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  ' InputDati (descrizione del semaforo): scrive il testo e conferma; ogni altro messaggio modale (ExceptionMessage) è annotato e chiuso
+  Private ReadOnly _timer As New RispostaModali(_messaggi, Function(f)
+                                                              If TypeOf f IsNot InputDati Then Return False
+                                                              CType(f, InputDati).TextBoxTesto.Text = "Pressione arteriosa"
+                                                              CType(f, InputDati).ButtonOK.PerformClick()
+                                                              Return True
+                                                            End Function)
 
   Sub New()
     If systemDB Is Nothing Then
@@ -40,19 +46,6 @@ Public Class LavoratoriQaTests
       File.Delete(_file)
     Catch ex As Exception
     End Try
-  End Sub
-
-  ' InputDati (descrizione del semaforo): scrive il testo e conferma; ogni altro messaggio modale (ExceptionMessage) è annotato e chiuso
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-      If TypeOf f Is InputDati Then
-        CType(f, InputDati).TextBoxTesto.Text = "Pressione arteriosa"
-        CType(f, InputDati).ButtonOK.PerformClick()
-        Continue For
-      End If
-      _messaggi.Add(f.Text)
-      f.DialogResult = DialogResult.OK
-    Next
   End Sub
 
   <Fact>
