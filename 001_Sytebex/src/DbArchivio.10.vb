@@ -87,7 +87,7 @@ Partial Public Class DbArchivio
 
                         ' For each worker, rows are emitted only if both the personal record and
                         ' the work-history record are found (esitoCiclo).
-                        tmpS = GetAttributo("L_maxAnagr", codLav, #12/30/1899#, #12/30/1899#, "", 0)
+                        tmpS = GetAttributo("L_maxAnagr", codLav, #1/1/1900#, #1/1/1900#, "", 0)
                         If IsNumeric(tmpS) Then
                             codAnamnesi = CInt(tmpS)
                             rLav = Table_LavAnagrafica_Get(codAnamnesi, False)
@@ -102,7 +102,7 @@ Partial Public Class DbArchivio
 
                         ' recupero dati ditta di occ
                         If esitoCiclo Then
-                            tmpS = GetAttributo("L_maxLav", codLav, #12/30/1899#, #12/30/1899#, "", 0)
+                            tmpS = GetAttributo("L_maxLav", codLav, #1/1/1900#, #1/1/1900#, "", 0)
                             If IsNumeric(tmpS) Then
                                 codAnamnesi = CInt(tmpS)
                                 rDttLav = Table_LavAnamLav_Get(codAnamnesi, False)
@@ -111,11 +111,11 @@ Partial Public Class DbArchivio
                                 ' The free-text company name is used instead, and Asl, notes and
                                 ' municipality stay empty.
                                 If Not codDitta = 0 Then
-                                    qNomeRischio = GetAttributo("D_nomeGerarchia", codDitta, #12/30/1899#, #12/30/1899#, "", 0)
+                                    qNomeRischio = GetAttributo("D_nomeGerarchia", codDitta, #1/1/1900#, #1/1/1900#, "", 0)
                                     ' The name comes from the company's own hierarchy, while ASL,
                                     ' notes and municipality come from the record returned for
                                     ' D_codAntenatoDitta.
-                                    tmpS = GetAttributo("D_codAntenatoDitta", codDitta, #12/30/1899#, #12/30/1899#, "", 0)
+                                    tmpS = GetAttributo("D_codAntenatoDitta", codDitta, #1/1/1900#, #1/1/1900#, "", 0)
                                     If IsNumeric(tmpS) Then
                                         codAnamnesi = CInt(tmpS)
                                         rDitta = Table_Ditte_Get(codAnamnesi, False)
@@ -230,7 +230,7 @@ Partial Public Class DbArchivio
                                 ' recupero dati ultima visita medica
                                 If Not maxIndice < 0 Then
 
-                                    tmpS = GetAttributo("L_dataUltimaVisita", codLav, #12/30/1899#, #12/30/1899#, "", 0)
+                                    tmpS = GetAttributo("L_dataUltimaVisita", codLav, #1/1/1900#, #1/1/1900#, "", 0)
                                     ' The visit date is kept as the text returned by GetAttributo
                                     ' and is parsed again with CDate when compared or written out.
                                     If IsDate(tmpS) Then
@@ -570,7 +570,7 @@ Partial Public Class DbArchivio
 
                         ' The company name is read once per company and repeated on each
                         ' attachment row.
-                        qNomeRischio = GetAttributo("D_nomeGerarchia", codDitta, #12/30/1899#, #12/30/1899#, "", 0)
+                        qNomeRischio = GetAttributo("D_nomeGerarchia", codDitta, #1/1/1900#, #1/1/1900#, "", 0)
 
                         strSQL = "SELECT Codice, Descrizione, [File]"
                         strSQL += " FROM a_Ditte_Allegati"
@@ -628,7 +628,7 @@ Partial Public Class DbArchivio
                         Dim qNomeLav As String = ""
 
 
-                        qNomeLav = GetAttributo("L_nome", codLav, #12/30/1899#, #12/30/1899#, "", 0)
+                        qNomeLav = GetAttributo("L_nome", codLav, #1/1/1900#, #1/1/1900#, "", 0)
 
                         strSQL = "SELECT Codice, Descrizione, [File]"
                         strSQL += " FROM a_Lav_Allegati"
@@ -811,8 +811,8 @@ Partial Public Class DbArchivio
                         dr("DittaReparto") = rec.dittaReparto
                         dr("Nome") = rec.nome
                         dr("Sesso") = rec.sesso
-                        ' A birth date equal to #12/30/1899# is left DBNull rather than shown.
-                        If Not rec.n_data = #12/30/1899# Then
+                        ' A birth date equal to #1/1/1900# is left DBNull rather than shown.
+                        If Not rec.n_data = #1/1/1900# Then
                             dr("DataNasc") = rec.n_data
                         End If
                         dr("Mansione") = rec.mansione

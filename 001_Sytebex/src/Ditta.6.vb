@@ -139,8 +139,8 @@ Partial Public Class Ditta
             Me.TextBoxMed_Telefono.Text = recDB.med_telefono
             Me.TextBoxMed_Email.Text = recDB.med_email
             Me.TextBoxMed_CF.Text = recDB.med_cf
-            ' A default Date is the "no date" marker, and the mask is left empty for it.
-            If recDB.med_dataNasc <> New Date Then
+            ' #1/1/1900# is the record's "no date" marker, and the mask is left empty for it.
+            If recDB.med_dataNasc <> #1/1/1900# Then
                 ' Same ten-character date cut as in Reset. It relies on the culture putting a
                 ' ten-character date first.
                 Me.MaskedTextBoxMed_DataNasc.Text = recDB.med_dataNasc.ToString.Substring(0, 10)
@@ -153,9 +153,9 @@ Partial Public Class Ditta
             Me.TextBoxDatoreLav_Nome.Text = recDB.datoreLav_nome
             Me.TextBoxDatoreLav_Indirizzo.Text = recDB.datoreLav_indirizzo
             Me.TextBoxDatoreLav_Qualifica.Text = recDB.datoreLav_qualifica
-            ' A default Date means no birth date was stored, so the mask is cleared instead of
+            ' #1/1/1900# means no birth date was stored, so the mask is cleared instead of
             ' showing it.
-            If recDB.datoreLav_natoIl <> New Date Then
+            If recDB.datoreLav_natoIl <> #1/1/1900# Then
                 Me.MaskedTextBoxDatoreLav_NatoIl.Text = recDB.datoreLav_natoIl.ToString.Substring(0, 10)
             Else
                 Me.MaskedTextBoxDatoreLav_NatoIl.Text = ""

@@ -91,7 +91,7 @@ Partial Module FunzioniStampa
             actStampa.testo(18) = Strings.Left(recDitta.s_fax, 40)
 
             actStampa.testo(19) = Strings.Left(recDitta.datoreLav_nome, 40)
-            actStampa.testo(20) = Strings.Left(recDitta.datoreLav_natoIl, 40)
+            actStampa.testo(20) = If(recDitta.datoreLav_natoIl = #1/1/1900#, "", Strings.Left(recDitta.datoreLav_natoIl, 40))
             actStampa.testo(21) = Strings.Left(recDitta.datoreLav_natoA, 40)
             actStampa.testo(22) = Strings.Left(recDitta.datoreLav_indirizzo, 40)
             actStampa.testo(23) = Strings.Left(recDitta.datoreLav_qualifica, 40)

@@ -44,8 +44,8 @@ Public Class DitteTests
     Return cod
   End Function
 
-  ''' <summary>Un lavoratore con la storia lavorativa nel reparto (visita medica ogni 12 mesi)</summary>
-  Private Function NuovoLavoratore(nome As String) As Integer
+  ''' <summary>Un lavoratore con la storia lavorativa nel reparto (l'esame del protocollo ogni 12 mesi)</summary>
+  Private Function NuovoLavoratore(nome As String, Optional esame As String = "Visita medica") As Integer
     Dim anag As New Record_Lav_Anagrafica
     anag.Reset(True)
     anag.nome = nome : anag.sesso = "M" : anag.n_data = #3/4/1980# : anag.attivo = "S"
@@ -53,7 +53,7 @@ Public Class DitteTests
     Dim storia As New Record_Lav_AnamLav
     storia.Reset(True)
     storia.codLav = lav : storia.codDitta = _reparto : storia.mansione = "Saldatore" : storia.inizio = #1/1/2020# : storia.attivo = "S"
-    storia.esami(0) = "Visita medica" : storia.periodi(0) = 12
+    storia.esami(0) = esame : storia.periodi(0) = 12
     Assert.True(archivioDB.Table_LavAnamLav_Insert(storia, True) > 0)
     Return lav
   End Function
@@ -212,6 +212,26 @@ Public Class DitteTests
       Assert.Equal("past", riga.Cells("TipoScadenza").Value)
       Assert.Equal(Now.Date.AddMonths(-1), CDate(riga.Cells("DataNext").Value))
       Assert.Equal(System.Drawing.Color.LightSalmon, riga.DefaultCellStyle.BackColor)
+    End Using
+  End Sub
+
+  <Fact>
+  Sub ProgrammazioneElencaLEsameDelProtocolloConAziendaEMansione()
+    Dim lav As Integer = NuovoLavoratore("BIANCHI ANNA", "Audiometria")
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = lav : visita.data = #3/10/2025# : visita.tipo = "PERIODICA" : visita.attivo = "S"
+    Assert.True(archivioDB.Table_LavVisite_Insert(visita, True) > 0)
+    Dim esame As New Record_Lav_Esami
+    esame.Reset(True)
+    esame.codLav = lav : esame.data = #3/10/2025# : esame.tipo = "Audiometria" : esame.attivo = "S"
+    Assert.True(archivioDB.Table_LavEsami_Insert(esame, True) > 0)
+    Using f As New Programmazione With {.elencoLavoratori = New List(Of Integer) From {lav}}
+      f.Show()
+      Dim r As DataRow = CType(f.DataGridElenco.DataSource, DataTable).Select("Accertamento = 'audiometria'").Single
+      Assert.Equal({"SALDATURA", "Saldatore"}, {r("DittaReparto").ToString, r("Mansione").ToString})
+      Assert.Equal(#3/10/2025#, CDate(r("DataLast")))
+      Assert.Equal(#3/10/2026#, CDate(r("DataNext")))
     End Using
   End Sub
 
