@@ -19,25 +19,19 @@ Partial Class Grafico
 
   <System.Diagnostics.DebuggerStepThrough()> _
   Private Sub InitializeComponent()
-    Me.Chart1 = New System.Windows.Forms.DataVisualization.Charting.Chart()
     Me.SuspendLayout()
-    '
-    'Chart1
-    '
-    Me.Chart1.Dock = System.Windows.Forms.DockStyle.Fill
-    Me.Chart1.Name = "Chart1"
     '
     'Grafico
     '
     Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
     Me.ClientSize = New System.Drawing.Size(640, 480)
-    Me.Controls.Add(Me.Chart1)
+    Me.BackColor = System.Drawing.Color.White
+    Me.ResizeRedraw = True
     Me.Name = "Grafico"
     Me.Text = "Grafico"
     Me.ResumeLayout(False)
     Me.PerformLayout()
 
   End Sub
-  Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
 End Class

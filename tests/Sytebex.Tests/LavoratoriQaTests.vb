@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Guasti trovati usando le schede del lavoratore come un utente (sotto Mono): una nuova anamnesi lavorativa si apre
 ''' senza errori, la scheda di un questionario mostra la sua pagina, le griglie della scheda Lavoratore tengono le
-''' colonne impostate. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
+''' colonne impostate, il grafico di un'audiometria disegna i valori dell'esame. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
 ''' </summary>
 <Collection("Programma")>
 Public Class LavoratoriQaTests
@@ -14,6 +14,7 @@ Public Class LavoratoriQaTests
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
   Private WithEvents _timer As New Timer With {.Interval = 50}
+  Private ReadOnly _disegni As New List(Of Drawing.Bitmap)
 
   Sub New()
     If systemDB Is Nothing Then
@@ -41,9 +42,14 @@ Public Class LavoratoriQaTests
     End Try
   End Sub
 
-  ' Ogni messaggio modale (ExceptionMessage) è annotato e chiuso
+  ' Ogni messaggio modale (ExceptionMessage) è annotato e chiuso; di un Grafico si tiene prima il disegno
   Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+      If TypeOf f Is Grafico Then
+        Dim b As New Drawing.Bitmap(f.ClientSize.Width, f.ClientSize.Height)
+        f.DrawToBitmap(b, New Drawing.Rectangle(0, 0, b.Width, b.Height))
+        _disegni.Add(b)
+      End If
       _messaggi.Add(f.Text)
       f.DialogResult = DialogResult.OK
     Next
@@ -88,5 +94,29 @@ Public Class LavoratoriQaTests
       Assert.Empty(_messaggi)
     End Using
   End Sub
+
+  <Fact>
+  Sub IlGraficoAudiometricoDisegnaIValoriDellEsame()
+    ApriGraficoAudiometria(NuovaAudiometria("20"), True)
+    ApriGraficoAudiometria(NuovaAudiometria("60"), True)
+    Assert.Equal({"Audiometria", "Audiometria"}, _messaggi)
+    Dim a As Drawing.Bitmap = _disegni(0), b As Drawing.Bitmap = _disegni(1)
+    Assert.Contains(Enumerable.Range(0, a.Width * a.Height), Function(i) a.GetPixel(i Mod a.Width, i \ a.Width) <> b.GetPixel(i Mod a.Width, i \ a.Width))
+  End Sub
+
+  ' Esame "Udito" salvato con la via aerea di entrambi gli orecchi a valore dB (campi 23-33 e 35-45)
+  Private Function NuovaAudiometria(valore As String) As Integer
+    Dim es As New Record_Lav_Esami
+    es.Reset(True)
+    es.codLav = _lav : es.data = Today : es.tipo = "Udito" : es.attivo = "S"
+    Dim zoom As New Record_Lav_Esami_Zoom
+    zoom.Reset(True)
+    zoom.tipoZoom = 1
+    For i As Integer = 23 To 45
+      If i <> 34 Then zoom.campo(i) = valore
+    Next
+    es.elencoZoom.Add(zoom)
+    Return archivioDB.Table_LavEsami_Insert(es, True)
+  End Function
 
 End Class
