@@ -5,7 +5,8 @@ Imports System.Windows.Forms
 ''' Guasti trovati usando le schede del lavoratore come un utente (sotto Mono): una nuova anamnesi lavorativa si apre
 ''' senza errori, la scheda di un questionario mostra la sua pagina, le griglie della scheda Lavoratore tengono le
 ''' colonne impostate, la descrizione grigia di un semaforo si modifica col doppio click, l'età di decesso dell'anamnesi
-''' familiare non accetta lettere. Serve un display (Xvfb) e l'archivio modello Prt.wsx fatto dalla build.
+''' familiare non accetta lettere, il grafico di un'audiometria disegna i valori dell'esame. Serve un display (Xvfb) e
+''' l'archivio modello Prt.wsx fatto dalla build.
 ''' </summary>
 <Collection("Programma")>
 Public Class LavoratoriQaTests
@@ -14,8 +15,15 @@ Public Class LavoratoriQaTests
   Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavQa-" & Guid.NewGuid.ToString("N") & ".wsx")
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
-  ' InputDati (descrizione del semaforo): scrive il testo e conferma; ogni altro messaggio modale (ExceptionMessage) è annotato e chiuso
+  Private ReadOnly _disegni As New List(Of Drawing.Bitmap)
+  ' InputDati (descrizione del semaforo): scrive il testo e conferma; di un Grafico si tiene il disegno; ogni finestra
+  ' modale (anche ExceptionMessage) è annotata e chiusa
   Private ReadOnly _timer As New RispostaModali(_messaggi, Function(f)
+                                                              If TypeOf f Is Grafico Then
+                                                                Dim b As New Drawing.Bitmap(f.ClientSize.Width, f.ClientSize.Height)
+                                                                f.DrawToBitmap(b, New Drawing.Rectangle(0, 0, b.Width, b.Height))
+                                                                _disegni.Add(b)
+                                                              End If
                                                               If TypeOf f IsNot InputDati Then Return False
                                                               CType(f, InputDati).TextBoxTesto.Text = "Pressione arteriosa"
                                                               CType(f, InputDati).ButtonOK.PerformClick()
@@ -111,5 +119,29 @@ Public Class LavoratoriQaTests
       Assert.Equal("7"c, cifra.KeyChar)
     End Using
   End Sub
+
+  <Fact>
+  Sub IlGraficoAudiometricoDisegnaIValoriDellEsame()
+    ApriGraficoAudiometria(NuovaAudiometria("20"), True)
+    ApriGraficoAudiometria(NuovaAudiometria("60"), True)
+    Assert.Equal({"Audiometria", "Audiometria"}, _messaggi)
+    Dim a As Drawing.Bitmap = _disegni(0), b As Drawing.Bitmap = _disegni(1)
+    Assert.Contains(Enumerable.Range(0, a.Width * a.Height), Function(i) a.GetPixel(i Mod a.Width, i \ a.Width) <> b.GetPixel(i Mod a.Width, i \ a.Width))
+  End Sub
+
+  ' Esame "Udito" salvato con la via aerea di entrambi gli orecchi a valore dB (campi 23-33 e 35-45)
+  Private Function NuovaAudiometria(valore As String) As Integer
+    Dim es As New Record_Lav_Esami
+    es.Reset(True)
+    es.codLav = _lav : es.data = Today : es.tipo = "Udito" : es.attivo = "S"
+    Dim zoom As New Record_Lav_Esami_Zoom
+    zoom.Reset(True)
+    zoom.tipoZoom = 1
+    For i As Integer = 23 To 45
+      If i <> 34 Then zoom.campo(i) = valore
+    Next
+    es.elencoZoom.Add(zoom)
+    Return archivioDB.Table_LavEsami_Insert(es, True)
+  End Function
 
 End Class
