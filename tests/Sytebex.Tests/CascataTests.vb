@@ -12,7 +12,7 @@ Public Class CascataTests
   Implements IDisposable
 
   Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-cascata-" & Guid.NewGuid.ToString("N") & ".mdb")
-  Private WithEvents _timer As New Timer With {.Interval = 50}
+  Private ReadOnly _timer As New RispostaModali(risposta:=AddressOf Rispondi)
   '''<summary>Per ogni lista che si apre, in ordine: il testo (C1) della voce da scegliere e il tasto premuto</summary>
   Private ReadOnly _scelte As New Queue(Of KeyValuePair(Of String, Keys))
   '''<summary>Le righe mostrate (C0) da ogni lista aperta</summary>
@@ -34,9 +34,12 @@ Public Class CascataTests
   End Sub
 
   ' Ogni lista nuova, quando carica ha finito (_attivo): annota le righe, seleziona la voce attesa e preme il tasto dopo
-  ' il Tick, perché un sottolivello apre un'altra lista modale. Una voce che manca chiude la lista con Esc.
-  Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
-    For Each c As Cascata In Application.OpenForms.OfType(Of Cascata).Where(Function(x) x._attivo AndAlso Not _gestite.Contains(x)).ToList
+  ' il Tick, perché un sottolivello apre un'altra lista modale. Una voce che manca chiude la lista con Esc. Le altre
+  ' finestre modali sono chiuse dal timer.
+  Private Function Rispondi(f As Form) As Boolean
+    If TypeOf f IsNot Cascata Then Return False
+    Dim c As Cascata = CType(f, Cascata)
+    If c._attivo AndAlso Not _gestite.Contains(c) Then
       _gestite.Add(c)
       Dim voci As List(Of DataRowView) = c.ListBox1.Items.Cast(Of DataRowView).ToList
       _viste.Add(voci.Select(Function(v) v("C0").ToString).ToArray)
@@ -46,8 +49,9 @@ Public Class CascataTests
       If indice < 0 Then scelta = New KeyValuePair(Of String, Keys)("", Keys.Escape) Else c.ListBox1.SelectedIndex = indice
       c.BeginInvoke(Sub() c.GetType().GetMethod("ListBox1_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
                       .Invoke(c, {c, New KeyEventArgs(scelta.Value)}))
-    Next
-  End Sub
+    End If
+    Return True
+  End Function
 
   <Fact>
   Sub ListeOffronoLeVociERestituisconoLaScelta()
