@@ -74,6 +74,7 @@ Partial Public Class Lavoratore
             ' bound view.
             _dataGridElenco(indice).Handle.ToString() ' under Mono a grid bound before its handle exists is bound again later, losing its column settings
             _dataGridElenco(indice).DataSource = dv
+            _dataGridElenco(indice).SelectionMode = DataGridViewSelectionMode.FullRowSelect ' a click selects the row that Apri and the double-click open
 
             ' The loop starts at 1, so column 0 keeps whatever ReadOnly and AutoSizeMode it
             ' already has.

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Guasti trovati usando le schede del lavoratore come un utente (sotto Mono): una nuova anamnesi lavorativa si apre
 ''' senza errori, la scheda di un questionario mostra la sua pagina, le griglie della scheda Lavoratore tengono le
-''' colonne impostate, la descrizione grigia di un semaforo si modifica col doppio click, l'età di decesso dell'anamnesi
+''' colonne impostate e scelgono la riga della cella cliccata, la descrizione grigia di un semaforo si modifica col doppio click, l'età di decesso dell'anamnesi
 ''' familiare non accetta lettere, il grafico di un'audiometria disegna i valori dell'esame. Serve un display (Xvfb) e
 ''' l'archivio modello Prt.wsx fatto dalla build.
 ''' </summary>
@@ -92,6 +92,9 @@ Public Class LavoratoriQaTests
       Application.DoEvents()
       Assert.Equal(1, f.DataGridElenco_8.RowCount)
       Assert.False(f.DataGridElenco_8.Columns("Codice").Visible)
+      ' un click su una cella sceglie la riga che Apri e il doppio click aprono
+      f.DataGridElenco_8.CurrentCell = f.DataGridElenco_8.Rows(0).Cells(1)
+      Assert.Equal(1, f.DataGridElenco_8.SelectedRows.Count)
       Assert.Empty(_messaggi)
     End Using
   End Sub
