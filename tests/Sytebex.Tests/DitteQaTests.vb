@@ -9,22 +9,10 @@ Imports Sytebex
 Public Class DitteQaTests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-dqa-" & Guid.NewGuid.ToString("N") & ".wsx")
-
-  Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.CF = "TESTDQA"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
-  End Sub
+  Private ReadOnly _file As String = ApriArchivioProva("dqa", "TESTDQA")
 
   Sub Dispose() Implements IDisposable.Dispose
-    archivioDB.ChiudiDB(False)
-    File.Delete(_file)
+    ChiudiArchivioProva(_file)
   End Sub
 
   <Fact>

@@ -9,30 +9,17 @@ Imports Sytebex
 Public Class DitteTests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-ditte-" & Guid.NewGuid.ToString("N") & ".wsx")
+  Private ReadOnly _file As String = ApriArchivioProva("ditte", "TESTDITTE")
   Private ReadOnly _ditta As Integer
   Private ReadOnly _reparto As Integer
 
   Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.Tipo = 0
-    actUser.CF = "TESTDITTE"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
     _ditta = NuovaDitta("ACME SPA", 0, 1)
     _reparto = NuovaDitta("SALDATURA", _ditta, 2)
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
-    archivioDB.ChiudiDB(False)
-    Try
-      File.Delete(_file)
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
 
   Private Function NuovaDitta(nome As String, padre As Integer, livello As Integer) As Integer
@@ -46,10 +33,7 @@ Public Class DitteTests
 
   ''' <summary>Un lavoratore con la storia lavorativa nel reparto (l'esame del protocollo ogni 12 mesi)</summary>
   Private Function NuovoLavoratore(nome As String, Optional esame As String = "Visita medica") As Integer
-    Dim anag As New Record_Lav_Anagrafica
-    anag.Reset(True)
-    anag.nome = nome : anag.sesso = "M" : anag.n_data = #3/4/1980# : anag.attivo = "S"
-    Dim lav As Integer = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(anag, True), False).codLav
+    Dim lav As Integer = NuovoLavoratoreProva(nome, "M", #3/4/1980#)
     Dim storia As New Record_Lav_AnamLav
     storia.Reset(True)
     storia.codLav = lav : storia.codDitta = _reparto : storia.mansione = "Saldatore" : storia.inizio = #1/1/2020# : storia.attivo = "S"

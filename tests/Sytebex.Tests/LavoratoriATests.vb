@@ -22,11 +22,7 @@ Public Class LavoratoriATests
     File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
     Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
     ' Un lavoratore per le schede: la nuova anagrafica senza lavoratore crea anche il lavoratore
-    Dim rec As New Record_Lav_Anagrafica
-    rec.Reset(True)
-    rec.nome = "BIANCHI ANNA" : rec.sesso = "F" : rec.n_data = #3/4/1980# : rec.attivo = "S"
-    _lav = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
-    Assert.True(_lav > 0)
+    _lav = NuovoLavoratoreProva("BIANCHI ANNA", "F", #3/4/1980#)
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose

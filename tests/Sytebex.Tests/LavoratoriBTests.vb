@@ -9,38 +9,16 @@ Imports Sytebex
 Public Class LavoratoriBTests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavB-" & Guid.NewGuid.ToString("N") & ".wsx")
+  Private ReadOnly _file As String = ApriArchivioProva("lavB", "TESTLAVB")
   Private ReadOnly _lav As Integer
 
   Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New GestioneDB.DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.Tipo = 0
-    actUser.CF = "TESTLAVB"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
-    _lav = NuovoLavoratore("VERDI LUCA", "M")
+    _lav = NuovoLavoratoreProva("VERDI LUCA", "M", #5/6/1975#)
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
-    archivioDB.ChiudiDB(False)
-    Try
-      File.Delete(_file)
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
-
-  Private Function NuovoLavoratore(nome As String, sesso As String) As Integer
-    Dim rec As New Record_Lav_Anagrafica
-    rec.Reset(True)
-    rec.nome = nome : rec.sesso = sesso : rec.n_data = #5/6/1975# : rec.attivo = "S"
-    Dim lav As Integer = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
-    Assert.True(lav > 0)
-    Return lav
-  End Function
 
   Private Function Riga(nome As String, codice As Integer) As DataRow
     Dim t As DataTable = archivioDB.GetDataTable(nome, _lav.ToString, 0, #1/1/1900#)
@@ -137,7 +115,7 @@ Public Class LavoratoriBTests
 
   <Fact>
   Sub SelezioneAvanzataTrovaSoloChiRispettaICriteri()
-    Dim altra As Integer = NuovoLavoratore("NERI PAOLA", "F")
+    Dim altra As Integer = NuovoLavoratoreProva("NERI PAOLA", "F", #5/6/1975#)
     Dim criterio As New Record_SelezioneCriteri
     criterio.Reset(False)
     criterio.riga = TipoCriterioSel.anagraf_sesso

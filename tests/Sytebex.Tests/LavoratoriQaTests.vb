@@ -12,7 +12,7 @@ Imports System.Windows.Forms
 Public Class LavoratoriQaTests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavQa-" & Guid.NewGuid.ToString("N") & ".wsx")
+  Private ReadOnly _file As String = ApriArchivioProva("lavQa", "TESTLAVQA", 1)
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
   Private ReadOnly _disegni As New List(Of Drawing.Bitmap)
@@ -31,29 +31,13 @@ Public Class LavoratoriQaTests
                                                             End Function)
 
   Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New GestioneDB.DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.Tipo = 1
-    actUser.CF = "TESTLAVQA"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
-    Dim rec As New Record_Lav_Anagrafica
-    rec.Reset(True)
-    rec.nome = "NERI PAOLO" : rec.sesso = "M" : rec.n_data = #5/6/1975# : rec.attivo = "S"
-    _lav = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
+    _lav = NuovoLavoratoreProva("NERI PAOLO", "M", #5/6/1975#)
     _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     _timer.Dispose()
-    archivioDB.ChiudiDB(False)
-    Try
-      File.Delete(_file)
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
 
   <Fact>

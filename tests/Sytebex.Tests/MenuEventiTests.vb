@@ -135,10 +135,7 @@ Public Class MenuEventiTests
   Private Function NuovoLavoratore() As Integer
     ApriArchivioNuovo()
     actUser.Tipo = 1
-    Dim rec As New Record_Lav_Anagrafica
-    rec.Reset(True)
-    rec.nome = "VERDI LUCA" : rec.sesso = "M" : rec.n_data = #5/6/1975# : rec.attivo = "S"
-    Return archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
+    Return NuovoLavoratoreProva("VERDI LUCA", "M", #5/6/1975#)
   End Function
 
   <Fact>

@@ -10,24 +10,11 @@ Imports System.Reflection
 Public Class StampaTests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-stampa-" & Guid.NewGuid.ToString("N") & ".wsx")
+  Private ReadOnly _file As String = ApriArchivioProva("stampa", "TESTSTAMPA")
   Private ReadOnly _lav As Integer
 
   Sub New()
-    If systemDB Is Nothing Then
-      systemDB = New DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.Tipo = 0
-    actUser.CF = "TESTSTAMPA"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
-    Dim rec As New Record_Lav_Anagrafica
-    rec.Reset(True)
-    rec.nome = "VERDI LUCA" : rec.sesso = "M" : rec.n_data = #3/4/1980# : rec.attivo = "S"
-    _lav = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(rec, True), False).codLav
-    Assert.True(_lav > 0)
+    _lav = NuovoLavoratoreProva("VERDI LUCA", "M", #3/4/1980#)
   End Sub
 
   Private ReadOnly Property Menu As MainMenu
@@ -40,11 +27,7 @@ Public Class StampaTests
     For Each f As System.Windows.Forms.Form In Menu.MdiChildren
       f.Close()
     Next
-    archivioDB.ChiudiDB(False)
-    Try
-      File.Delete(_file)
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
 
   ''' <summary>Stampa in anteprima con stampa() del programma; ritorna l'ID che l'anteprima ha ricevuto.</summary>
