@@ -131,11 +131,21 @@ Public Class ArchiviTests
   End Function
 
   <Fact>
-  Sub NuovoWsxSiApreAllaVersioneCorrenteESiRiapreAlLogin()
-    Dim nomeFile As String = NuovoWsx("Nuovo")
+  Sub WsxVecchioSiAggiornaAllaVersioneCorrenteESiRiapreAlLogin()
+    Dim nomeFile As String = NuovoWsx("Vecchio")
+    ' il modello riportato alla versione 118, senza le colonne che il passo 119 aggiunge
+    Dim db As New Database
+    Assert.Equal(119S, ApriFileAccess(db, nomeFile, "wsx"))
+    For Each comando In {"UPDATE a_Parametri SET Valore = '118' WHERE Codice = 1", "ALTER TABLE a_Lav_AnamLav DROP COLUMN Postazione",
+                         "ALTER TABLE a_Lav_AnamLav DROP COLUMN Responsabile", "ALTER TABLE a_Lav_AnamLav DROP COLUMN Email"}
+      Assert.True(db.EseguiComando(comando) >= 0, comando)
+    Next
+    db.Chiudi()
     Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile, True))
     Assert.Equal(nomeFile, archivioDB.NomeArchivio)
     Assert.Equal(119S, VersioneArchivioWsx(nomeFile))
+    ' la storia lavorativa si scrive con le colonne aggiunte
+    NuovoLavoratore(archivioDB, "Neri Anna", NuovaDitta(archivioDB, "Rossi srl"))
     ' parametri letti da UserLogin per riaprire l'ultimo archivio
     Assert.Equal(CInt(DataAccess.Database.DbType.MsAccess).ToString, systemDB(GestioneDB.DbSistema.ParamType.LocUltimoArchivioTipo))
     Assert.Equal(nomeFile, systemDB(GestioneDB.DbSistema.ParamType.LocUltimoArchivioNome))
