@@ -26,6 +26,8 @@ Public Class DitteQaTests
       f.Show()
       f.Aggiorna()
       Assert.Equal(azienda, CInt(f.ComboBoxPadre.SelectedValue))
+      ' le date di nascita non scritte restano vuote
+      Assert.Equal({"  /  /", "  /  /"}, {f.MaskedTextBoxMed_DataNasc.Text, f.MaskedTextBoxDatoreLav_NatoIl.Text})
     End Using
   End Sub
 

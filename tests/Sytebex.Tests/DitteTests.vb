@@ -187,6 +187,10 @@ Public Class DitteTests
     acc.Reset(True)
     acc.codLav = lav : acc.tipo = "Visita medica" : acc.scadenza = Now.Date.AddMonths(-1) : acc.attivo = "S"
     Assert.True(archivioDB.Table_LavAccertRichiesti_Insert(acc, True) > 0)
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = lav : visita.data = Now.Date.AddMonths(-2) : visita.tipo = "PERIODICA" : visita.attivo = "S"
+    Assert.True(archivioDB.Table_LavVisite_Insert(visita, True) > 0)
     ' Come ApriProgrammazione("D") dal reparto
     Dim lavoratori = archivioDB.GetElencoCodici("ElencoLavoratoriDitta", New List(Of Integer) From {_reparto}, #1/1/1900#, #1/1/1900#, "", False)
     Assert.Equal({lav}, lavoratori)
@@ -194,6 +198,7 @@ Public Class DitteTests
       f.Show()
       Dim riga As System.Windows.Forms.DataGridViewRow = f.DataGridElenco.Rows.Cast(Of System.Windows.Forms.DataGridViewRow).Single
       Assert.Equal("past", riga.Cells("TipoScadenza").Value)
+      Assert.Equal(Now.Date.AddMonths(-2), CDate(riga.Cells("DataLast").Value))
       Assert.Equal(Now.Date.AddMonths(-1), CDate(riga.Cells("DataNext").Value))
       Assert.Equal(System.Drawing.Color.LightSalmon, riga.DefaultCellStyle.BackColor)
     End Using
