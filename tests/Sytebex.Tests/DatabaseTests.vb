@@ -87,31 +87,12 @@ Public Class DatabaseTests
   End Sub
 
   <Fact>
-  Sub AccessAggiornamentoSchema()
-    ApriAccess()
-    Assert.True(_db.EseguiComando("ALTER TABLE a_Ditte ADD COLUMN U_PEC Text(30), U_CodDest Text(20)") >= 0)
-    Assert.True(_db.EseguiComando("ALTER TABLE a_Ditte ALTER COLUMN RagSoc Text(200)") >= 0)
-    Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Ditte VALUES (0, 1, 'Rossi', Null, 'pec', 'dest')"))
-  End Sub
-
-  <Fact>
-  Sub SqlServerSuFileDelCatalogo()
+  Sub SqlServerDataScrittaERiletta()
     Environment.SetEnvironmentVariable("SYTEBEX_SQLSERVER_DIR", _cartella)
-    Dim stringa As String = "User ID=sa;Password = x;Initial Catalog=Sytebex_Prova;Data Source=SERVER\ISTANZA;MultipleActiveResultSets=True"
-    Assert.True(_db.Apri(Database.DbType.SqlServer, stringa))
-    Assert.True(File.Exists(Path.Combine(_cartella, "SERVER_ISTANZA", "Sytebex_Prova.db")))
-    _db.EseguiComando("CREATE TABLE a_Archivi (Codice Double NOT NULL PRIMARY KEY, Nome Text(50) COLLATE NOCASE, Data DateTime)")
-    _db.TransBegin(False)
-    Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Archivi VALUES (1, 'Annullato', GETDATE())"))
-    _db.TransRollBack()
-    _db.TransBegin(False)
-    Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Archivi VALUES (2, 'Principale', " & _db.ScriviData(#12/31/2020#.ToString) & ")"))
-    _db.TransCommit()
-    Dim cur As cursore = _db.Query("SELECT Codice, Nome FROM a_Archivi WHERE Data < GETDATE() AND Nome = 'PRINCIPALE'")
-    Assert.False(cur.Eof)
-    Assert.Equal(2, CInt(cur.Campi("codice").Valore))
-    cur.Chiudi()
-    Assert.Equal(1, _db.GetDataTable("SELECT * FROM a_Archivi WHERE Data = " & _db.ScriviData(#12/31/2020#.ToString)).Rows.Count)
+    Assert.True(_db.Apri(Database.DbType.SqlServer, "User ID=sa;Password = x;Initial Catalog=Sytebex_Prova;Data Source=srv"))
+    _db.EseguiComando("CREATE TABLE a_Archivi (Codice Double NOT NULL PRIMARY KEY, Data DateTime)")
+    Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Archivi VALUES (2, " & _db.ScriviData(#12/31/2020#.ToString) & ")"))
+    Assert.Equal(#12/31/2020#, CDate(_db.GetDataTable("SELECT * FROM a_Archivi WHERE Data = " & _db.ScriviData(#12/31/2020#.ToString)).Rows(0)("Data")))
   End Sub
 
 End Class

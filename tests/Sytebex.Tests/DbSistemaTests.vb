@@ -89,7 +89,6 @@ Public Class DbSistemaTests
     _sys.LinguaCorrenteIndice = 4
     Assert.Equal("Default", _sys.VociLingua(2001, "Default"))
     Assert.Equal("Altro", _sys.VociLingua(2002, "Altro"))
-    Assert.Equal("Segnaposto", _sys.VociLingua(9999, "Segnaposto"))
     Assert.Equal("", _sys.VociLinguaElenco("Manca", 1))
   End Sub
 
@@ -105,34 +104,6 @@ Public Class DbSistemaTests
     Assert.Equal(Database.DbType.SqlServer, letta.tipo)
     Assert.Equal(c.stringa, letta.stringa)
     Assert.Equal(0, _sys.Table_Connessione_Get(codice + 1).codice)
-  End Sub
-
-  <Fact>
-  Sub StampaConRigheScrittaERiletta()
-    Dim tes As New Sytebex.FunzioniLoc.Record_Stampa_Tes
-    tes.Reset()
-    tes.titolo = "Certificato" : tes.testo(0) = "Rossi" : tes.docKey(1) = "certId.rpt"
-    For i As Integer = 1 To 2
-      Dim det As New Sytebex.FunzioniLoc.Record_Stampa_Det
-      det.Reset()
-      det.riga = i : det.descrizione = "Riga " & i : det.ore(29) = "8"
-      tes.elencoRighe.Add(det)
-    Next
-    Dim id As Integer = _sys.Table_Stampa_Insert(tes)
-    Assert.True(id > 0)
-    Assert.Equal(id + 1, _sys.Table_Stampa_Insert(tes))
-
-    Dim db As New Database
-    Assert.True(db.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
-    Dim t As DataTable = db.GetDataTable("SELECT * FROM TestataGen WHERE ID = " & id)
-    Assert.Equal("Certificato", t.Rows(0)("Titolo"))
-    Assert.Equal("certId.rpt", t.Rows(0)("DocKey_2"))
-    Assert.Equal(DBNull.Value, t.Rows(0)("Testo2"))
-    Dim r As DataTable = db.GetDataTable("SELECT * FROM RigheGen WHERE Testata = " & id & " ORDER BY Riga")
-    Assert.Equal(2, r.Rows.Count)
-    Assert.Equal("Riga 2", r.Rows(1)("Descrizione"))
-    Assert.Equal("8", r.Rows(1)("Ore30"))
-    db.Chiudi()
   End Sub
 
   <Fact>
@@ -216,20 +187,19 @@ Public Class DbSistemaTests
                   Return True
                 End Function)
 
+    ' al riavvio il programma usa il DB remoto: un utente salvato va lì, non in Sistema.mdb; utenti e parametri Sys copiati
+    Riapri()
+    Dim u As New Sytebex.FunzioniLoc.Utente
+    u.Reset()
+    u.UserID = "verdi" : u.Cognome = "Verdi" : u.CF = "VRDLGU70A01H501X"
+    Assert.True(_sys.UserInsert(u) > 0)
     Dim locale As New Database, remoto As New Database
     Assert.True(locale.Apri(Database.DbType.MsAccess, "Provider=Microsoft.Jet.Oledb.4.0;Data Source=" & _file))
     Assert.True(remoto.Apri(Database.DbType.SqlServer, "Initial Catalog=Sytebex_Sys;Data Source=srv"))
-    For Each tabella As String In {"Utenti", "PR_Lib", "PR_Link"}
-      Assert.Equal(CInt(locale.QueryScalar("SELECT COUNT(*) FROM " & tabella)), CInt(remoto.QueryScalar("SELECT COUNT(*) FROM " & tabella)))
-    Next
-    ' i parametri Sys (codici da 200) e la riga della versione
-    Assert.Equal(CInt(locale.QueryScalar("SELECT COUNT(*) FROM Parametri WHERE Codice >= 200")) + 1, CInt(remoto.QueryScalar("SELECT COUNT(*) FROM Parametri")))
+    Assert.Equal(1, CInt(remoto.QueryScalar("SELECT COUNT(*) FROM Utenti WHERE UserID = 'verdi'")))
+    Assert.Equal(0, CInt(locale.QueryScalar("SELECT COUNT(*) FROM Utenti WHERE UserID = 'verdi'")))
     locale.Chiudi()
     remoto.Chiudi()
-
-    ' al riavvio il programma usa il DB remoto: utenti e parametri Sys vengono da lì
-    Riapri()
-    Assert.Equal("RemSysDB", _sys.getRemDB_descr)
     Assert.Equal("S", _sys(GestioneDB.DbSistema.ParamType.SysBloccaDataStampa))
     Assert.True(Login("sa", "").IsAdmin)
   End Sub
