@@ -11,6 +11,7 @@ Imports NPOI.SS.UserModel
 Public Class ExcelTests
   Implements IDisposable
 
+  Private ReadOnly _file As String = ApriArchivioProva("xls", "TESTXLS")
   Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-xls-" & Guid.NewGuid.ToString("N"))
   Private ReadOnly _timer As New RispostaModali(risposta:=AddressOf Rispondi)
   Private _nomeFile As String = ""
@@ -18,21 +19,11 @@ Public Class ExcelTests
 
   Sub New()
     Directory.CreateDirectory(_cartella)
-    If systemDB Is Nothing Then
-      systemDB = New GestioneDB.DbSistema()
-      systemDB.Apri()
-    End If
-    actUser.Reset()
-    actUser.Tipo = 0
-    actUser.CF = "TESTXLS"
-    Dim wsx As String = Path.Combine(_cartella, "Prova.wsx")
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), wsx)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, wsx))
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     _timer.Dispose()
-    archivioDB.ChiudiDB(False)
+    ChiudiArchivioProva(_file)
     Try
       Directory.Delete(_cartella, True)
     Catch ex As Exception
@@ -97,10 +88,7 @@ Public Class ExcelTests
 
   ' Un lavoratore con anagrafica, periodo di lavoro nella ditta (fine 1/1/1900 = in corso) e un giudizio nell'anno
   Private Function Lavoratore(ditta As Integer, nome As String, sesso As String, inizio As Date, fine As Date, tipoGiudizio As Short, Optional cancerogeno As Boolean = False) As Integer
-    Dim anag As New Record_Lav_Anagrafica
-    anag.Reset(True)
-    anag.nome = nome : anag.sesso = sesso : anag.n_data = #3/4/1980# : anag.attivo = "S"
-    Dim lav As Integer = archivioDB.Table_LavAnagrafica_Get(archivioDB.Table_LavAnagrafica_Insert(anag, True), False).codLav
+    Dim lav As Integer = NuovoLavoratoreProva(nome, sesso, #3/4/1980#)
     Dim al As New Record_Lav_AnamLav
     al.Reset(True)
     al.codLav = lav : al.codDitta = ditta : al.inizio = inizio : al.fine = fine : al.attivo = "S"

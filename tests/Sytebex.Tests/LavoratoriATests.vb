@@ -9,31 +9,16 @@ Imports Sytebex
 Public Class LavoratoriATests
   Implements IDisposable
 
-  Private ReadOnly _file As String = Path.Combine(Path.GetTempPath(), "sytebex-lavA-" & Guid.NewGuid.ToString("N"))
+  Private ReadOnly _file As String = ApriArchivioProva("lavA", "TESTLAVA")
   Private ReadOnly _lav As Integer
 
   Sub New()
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Sistema.mdb"), _file & ".mdb")
-    systemDB = New DbSistema()
-    Assert.True(systemDB.Apri(_file & ".mdb"))
-    actUser.Reset()
-    actUser.Tipo = 0
-    actUser.CF = "TESTLAVA"
-    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Prt.wsx"), _file)
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, _file))
     ' Un lavoratore per le schede: la nuova anagrafica senza lavoratore crea anche il lavoratore
     _lav = NuovoLavoratoreProva("BIANCHI ANNA", "F", #3/4/1980#)
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
-    archivioDB.ChiudiDB(False)
-    systemDB.Chiudi()
-    systemDB = Nothing
-    Try
-      File.Delete(_file)
-      File.Delete(_file & ".mdb")
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
 
   Private Function Elenco(nome As String, Optional lav As Integer = 0) As DataTable

@@ -10,35 +10,21 @@ Imports Sytebex.FunzioniLoc
 Public Class SistemaQaTests
   Implements IDisposable
 
-  Private Shared ReadOnly DirApp As String = Path.GetDirectoryName(GetType(DbArchivio).Assembly.Location)
-  Private ReadOnly _cartella As String = Path.Combine(Path.GetTempPath(), "sytebex-qa-" & Guid.NewGuid.ToString("N"))
+  Private ReadOnly _file As String = ApriArchivioProva("qa", "RSSMRA80A01H501U")
   ' chiude con OK i messaggi
   Private ReadOnly _timer As New RispostaModali
 
   Sub New()
-    Directory.CreateDirectory(_cartella)
-    File.Copy(Path.Combine(DirApp, "Sistema.mdb"), Path.Combine(_cartella, "Sistema.mdb"))
-    File.Copy(Path.Combine(DirApp, "Prt.wsx"), Path.Combine(_cartella, "Prova.wsx"))
-    systemDB = New GestioneDB.DbSistema
-    Assert.True(systemDB.Apri(Path.Combine(_cartella, "Sistema.mdb")))
-    actUser.Reset()
-    actUser.CF = "RSSMRA80A01H501U"
     _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     _timer.Dispose()
-    archivioDB.ChiudiDB(True)
-    systemDB.Chiudi()
-    Try
-      Directory.Delete(_cartella, True)
-    Catch ex As Exception
-    End Try
+    ChiudiArchivioProva(_file)
   End Sub
 
   <Fact>
   Sub PasswordArchivioCambiataDaPwdChange()
-    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, Path.Combine(_cartella, "Prova.wsx")))
     Dim pwd As New PwdChange With {.tipoPwd = PwdType.Archivio, .userID = actUser.CF}
     pwd.Show()
     pwd.TextBoxPwdNuova.Text = "Archivio1"
