@@ -12,14 +12,20 @@ Public Class DitteTests
   Private ReadOnly _file As String = ApriArchivioProva("ditte", "TESTDITTE")
   Private ReadOnly _ditta As Integer
   Private ReadOnly _reparto As Integer
+  ' ogni finestra modale è annotata e chiusa: un messaggio inatteso fa fallire il test invece di fermarlo
+  Private ReadOnly _messaggi As New List(Of String)
+  Private ReadOnly _timer As New RispostaModali(_messaggi)
 
   Sub New()
     _ditta = NuovaDitta("ACME SPA", 0, 1)
     _reparto = NuovaDitta("SALDATURA", _ditta, 2)
+    _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     ChiudiArchivioProva(_file)
+    _timer.Dispose()
+    Assert.Empty(_messaggi)
   End Sub
 
   Private Function NuovaDitta(nome As String, padre As Integer, livello As Integer) As Integer

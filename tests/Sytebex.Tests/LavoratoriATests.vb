@@ -11,14 +11,20 @@ Public Class LavoratoriATests
 
   Private ReadOnly _file As String = ApriArchivioProva("lavA", "TESTLAVA")
   Private ReadOnly _lav As Integer
+  ' ogni finestra modale è annotata e chiusa: un messaggio inatteso fa fallire il test invece di fermarlo
+  Private ReadOnly _messaggi As New List(Of String)
+  Private ReadOnly _timer As New RispostaModali(_messaggi)
 
   Sub New()
     ' Un lavoratore per le schede: la nuova anagrafica senza lavoratore crea anche il lavoratore
     _lav = NuovoLavoratoreProva("BIANCHI ANNA", "F", #3/4/1980#)
+    _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     ChiudiArchivioProva(_file)
+    _timer.Dispose()
+    Assert.Empty(_messaggi)
   End Sub
 
   Private Function Elenco(nome As String, Optional lav As Integer = 0) As DataTable

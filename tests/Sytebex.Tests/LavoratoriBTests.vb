@@ -11,13 +11,19 @@ Public Class LavoratoriBTests
 
   Private ReadOnly _file As String = ApriArchivioProva("lavB", "TESTLAVB")
   Private ReadOnly _lav As Integer
+  ' ogni finestra modale è annotata e chiusa: un messaggio inatteso fa fallire il test invece di fermarlo
+  Private ReadOnly _messaggi As New List(Of String)
+  Private ReadOnly _timer As New RispostaModali(_messaggi)
 
   Sub New()
     _lav = NuovoLavoratoreProva("VERDI LUCA", "M", #5/6/1975#)
+    _timer.Start()
   End Sub
 
   Sub Dispose() Implements IDisposable.Dispose
     ChiudiArchivioProva(_file)
+    _timer.Dispose()
+    Assert.Empty(_messaggi)
   End Sub
 
   Private Function Riga(nome As String, codice As Integer) As DataRow

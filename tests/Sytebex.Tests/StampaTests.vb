@@ -12,9 +12,13 @@ Public Class StampaTests
 
   Private ReadOnly _file As String = ApriArchivioProva("stampa", "TESTSTAMPA")
   Private ReadOnly _lav As Integer
+  ' ogni finestra modale è annotata e chiusa: un messaggio inatteso fa fallire il test invece di fermarlo
+  Private ReadOnly _messaggi As New List(Of String)
+  Private ReadOnly _timer As New RispostaModali(_messaggi)
 
   Sub New()
     _lav = NuovoLavoratoreProva("VERDI LUCA", "M", #3/4/1980#)
+    _timer.Start()
   End Sub
 
   Private ReadOnly Property Menu As MainMenu
@@ -28,6 +32,8 @@ Public Class StampaTests
       f.Close()
     Next
     ChiudiArchivioProva(_file)
+    _timer.Dispose()
+    Assert.Empty(_messaggi)
   End Sub
 
   ''' <summary>Stampa in anteprima con stampa() del programma; ritorna l'ID che l'anteprima ha ricevuto.</summary>
