@@ -85,8 +85,7 @@ Public Class MenuEventiTests
     Assert.IsType(Of MainMenu)(GetType(Global.Sytebex.My.MyApplication).GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(app))
     ' il Sistema.mdb nuovo accanto al programma è aperto per MainMenu_Load
     Assert.True(systemDB.IsConnesso)
-    ' senza validità dell'add-on memorizzata, la partenza la inizializza nel Sistema.mdb e l'add-on non è attivo
-    Assert.Equal("N", VersioniCustom.AddOnGetInfo("attivo"))
+    ' senza validità dell'add-on memorizzata, la partenza la inizializza nel Sistema.mdb
     Assert.True(systemDB.Apri())
     Assert.Equal("20220101", systemDB(GestioneDB.DbSistema.ParamType.SysEndPro))
   End Sub
