@@ -47,8 +47,7 @@ Public Class CascataTests
       If _scelte.Count > 0 Then scelta = _scelte.Dequeue
       Dim indice As Integer = voci.FindIndex(Function(v) v("C1").ToString = scelta.Key)
       If indice < 0 Then scelta = New KeyValuePair(Of String, Keys)("", Keys.Escape) Else c.ListBox1.SelectedIndex = indice
-      c.BeginInvoke(Sub() c.GetType().GetMethod("ListBox1_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                      .Invoke(c, {c, New KeyEventArgs(scelta.Value)}))
+      c.BeginInvoke(Sub() RispostaModali.Evento(c.ListBox1, "KeyDown", New KeyEventArgs(scelta.Value)))
     End If
     Return True
   End Function

@@ -33,8 +33,7 @@ Public Class DitteQaTests
   Sub CascataChiusaRiattivaLaFinestra()
     Using owner As New Form, t As New RispostaModali(risposta:=Function(c)
                                                             If TypeOf c IsNot Cascata Then Return False
-                                                            c.GetType().GetMethod("ListBox1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                                                              .Invoke(c, {c, New KeyEventArgs(Keys.Escape)})
+                                                            RispostaModali.Evento(CType(c, Cascata).ListBox1, "KeyDown", New KeyEventArgs(Keys.Escape))
                                                             Return True
                                                           End Function)
       owner.Show()

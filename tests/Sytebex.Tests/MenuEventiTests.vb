@@ -117,15 +117,15 @@ Public Class MenuEventiTests
   Sub CampiNumericiDiDL_Rischio()
     Using f As New DL_Rischio
       Dim lettera As New KeyPressEventArgs("a"c)
-      Chiama(f, "MaskedTextBoxNumerico_KeyPress", f.MaskedTextBoxQtaAnno_3, lettera)
+      RispostaModali.Evento(f.MaskedTextBoxQtaAnno_3, "KeyPress", lettera)
       Assert.NotEqual("a"c, lettera.KeyChar)
       Dim cifra As New KeyPressEventArgs("7"c)
-      Chiama(f, "MaskedTextBoxNumerico_KeyPress", f.MaskedTextBoxMisura, cifra)
+      RispostaModali.Evento(f.MaskedTextBoxMisura, "KeyPress", cifra)
       Assert.Equal("7"c, cifra.KeyChar)
 
       f.MaskedTextBoxQtaAnno_12.Text = "abc"
       Dim annulla As New System.ComponentModel.CancelEventArgs
-      Chiama(f, "MaskedTextBoxNumerico_Validating", f.MaskedTextBoxQtaAnno_12, annulla)
+      RispostaModali.Evento(f.MaskedTextBoxQtaAnno_12, "Validating", annulla)
       Assert.True(annulla.Cancel)
       Assert.Equal("", f.MaskedTextBoxQtaAnno_12.Text)
     End Using
@@ -171,7 +171,7 @@ Public Class MenuEventiTests
     Using f As New Lavoratore With {.codiceLavoratore = codLav}
       f.Show()
       Dim prima As String = archivioDB.Table_Lav_Get(codLav, False).semaforo(6)
-      Chiama(f, "PictureBoxSemaforo_DoubleClick", f.PictureBox_SN_02, EventArgs.Empty)
+      RispostaModali.Evento(f.PictureBox_SN_02, "DoubleClick", EventArgs.Empty)
       Assert.NotEqual(prima, archivioDB.Table_Lav_Get(codLav, False).semaforo(6))
     End Using
     Assert.True(_modali.Count = 0, String.Join(" | ", _modali))

@@ -40,4 +40,9 @@ Public Class RispostaModali
     Return l
   End Function
 
+  '''<summary>Solleva l'evento di c col suo metodo protetto On&lt;evento&gt;: passa dagli Handles del form</summary>
+  Shared Sub Evento(c As Control, evento As String, e As EventArgs)
+    GetType(Control).GetMethod("On" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+  End Sub
+
 End Class
