@@ -49,6 +49,7 @@ Public Class ArchiviTests
       a.ChiudiDB(True)
     Next
     systemDB.Chiudi()
+    systemDB = Nothing
     Try
       Directory.Delete(_cartella, True)
     Catch ex As Exception
