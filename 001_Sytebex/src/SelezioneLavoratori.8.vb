@@ -71,12 +71,14 @@ Partial Public Class SelezioneLavoratori
     End Sub
 
     ''' <summary>
-    ''' Il doppio click fa scorrere l'esito richiesto dell'esame scelto: nessuno (-1), 0, 1, 2
+    ''' Il doppio click su una riga fa scorrere l'esito richiesto del suo esame: nessuno (-1), 0, 1, 2
     ''' </summary>
     Private Sub DataGrid_9_Esami_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid_9_Esami.DoubleClick
         Try
-            If DataGrid_9_Esami.CurrentRow Is Nothing Then Exit Sub
-            Dim i As Integer = CInt(DataGrid_9_Esami.CurrentRow.Cells("Codice").Value) - 1
+            Dim p As Point = DataGrid_9_Esami.PointToClient(Control.MousePosition)
+            Dim riga As Integer = DataGrid_9_Esami.HitTest(p.X, p.Y).RowIndex
+            If riga < 0 Then Exit Sub
+            Dim i As Integer = CInt(DataGrid_9_Esami.Rows(riga).Cells("Codice").Value) - 1
             _elencoEsami(i).stato = CShort(IIf(_elencoEsami(i).stato >= 2, -1, _elencoEsami(i).stato + 1))
             CaricaGriglia()
         Catch ex As Exception

@@ -199,4 +199,33 @@ Public Class MenuEventiTests
     Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
   End Sub
 
+  <Fact>
+  Sub IlDoppioClickSugliEsamiCambiaSoloLEsitoDellaRigaCliccata()
+    ApriArchivioNuovo()
+    Using f As New SelezioneLavoratori
+      f.Show()
+      ' più alta, perché sotto le righe degli esami resti spazio vuoto
+      f.SetBounds(0, 0, f.Width, f.Height + 300)
+      f.TabControl1.SelectedTab = f.TabPage9
+      Application.DoEvents()
+      Dim g As DataGridView = f.DataGrid_9_Esami
+      Dim stati = Function() g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Stato").Value)).ToList
+      Dim doppioClick = Sub(punto As Drawing.Point)
+                          Cursor.Position = g.PointToScreen(punto)
+                          GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+                        End Sub
+      Dim prima As List(Of String) = stati()
+      ' sotto le righe degli esami non cambia nulla
+      doppioClick(New Drawing.Point(50, g.Height - 5))
+      Assert.Equal(prima, stati())
+      ' sulla seconda riga cambia solo il suo esito
+      doppioClick(g.GetRowDisplayRectangle(1, False).Location + New Drawing.Size(50, 5))
+      Dim dopo As List(Of String) = stati()
+      Assert.NotEqual(prima(1), dopo(1))
+      dopo(1) = prima(1)
+      Assert.Equal(prima, dopo)
+    End Using
+    Assert.True(_modali.Count = 0, String.Join(" | ", _modali))
+  End Sub
+
 End Class
