@@ -98,7 +98,7 @@ Partial Class InputDati
     '
     Me.TextBoxTesto.Location = New System.Drawing.Point(12, 30)
     Me.TextBoxTesto.Size = New System.Drawing.Size(390, 20)
-    Me.TextBoxTesto.MaxLength = 25
+    Me.TextBoxTesto.MaxLength = 50
     Me.TextBoxTesto.Name = "TextBoxTesto"
     '
     'RadioButton1

@@ -16,8 +16,9 @@ Public Class LavoratoriQaTests
   Private ReadOnly _lav As Integer
   Private ReadOnly _messaggi As New List(Of String)
   Private ReadOnly _disegni As New List(Of Drawing.Bitmap)
-  ' InputDati (descrizione del semaforo): scrive il testo e conferma; di un Grafico si tiene il disegno; ogni finestra
+  ' InputDati (descrizione del semaforo): batte un testo di 50 caratteri e conferma; di un Grafico si tiene il disegno; ogni finestra
   ' modale (anche ExceptionMessage) è annotata e chiusa
+  Private Const Descrizione As String = "Pressione arteriosa e frequenza cardiaca a riposo."
   Private ReadOnly _timer As New RispostaModali(_messaggi, Function(f)
                                                               If TypeOf f Is Grafico Then
                                                                 Dim b As New Drawing.Bitmap(f.ClientSize.Width, f.ClientSize.Height)
@@ -25,7 +26,11 @@ Public Class LavoratoriQaTests
                                                                 _disegni.Add(b)
                                                               End If
                                                               If TypeOf f IsNot InputDati Then Return False
-                                                              CType(f, InputDati).TextBoxTesto.Text = "Pressione arteriosa"
+                                                              ' battuto come dalla tastiera (WM_CHAR), così conta la lunghezza massima della casella
+                                                              Dim t As TextBox = CType(f, InputDati).TextBoxTesto
+                                                              For Each c As Char In Descrizione
+                                                                GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {Message.Create(t.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+                                                              Next
                                                               CType(f, InputDati).ButtonOK.PerformClick()
                                                               Return True
                                                             End Function)
@@ -89,8 +94,8 @@ Public Class LavoratoriQaTests
       f.Show()
       f.Aggiorna()
       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Label_SD_03, {EventArgs.Empty})
-      Assert.Equal("Pressione arteriosa", archivioDB.Table_Lav_Get(_lav, False).semaforoDescr(2))
-      Assert.Equal("Pressione arteriosa", f.Label_SD_03.Text)
+      Assert.Equal(Descrizione, archivioDB.Table_Lav_Get(_lav, False).semaforoDescr(2))
+      Assert.Equal(Descrizione, f.Label_SD_03.Text)
       Assert.Empty(_messaggi)
     End Using
   End Sub
