@@ -41,6 +41,7 @@ Public Class MenuEventiTests
     If _main IsNot Nothing Then Global.Sytebex.My.MyProject.Forms.MainMenu = Nothing
     archivioDB.ChiudiDB(True)
     systemDB.Chiudi()
+    systemDB = Nothing
     Try
       Directory.Delete(_cartella, True)
     Catch ex As Exception
@@ -211,7 +212,7 @@ Public Class MenuEventiTests
       Dim stati = Function() g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Stato").Value)).ToList
       Dim doppioClick = Sub(punto As Drawing.Point)
                           Cursor.Position = g.PointToScreen(punto)
-                          GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+                          RispostaModali.Evento(g, "DoubleClick", EventArgs.Empty)
                         End Sub
       Dim prima As List(Of String) = stati()
       ' sotto le righe degli esami non cambia nulla
