@@ -93,7 +93,7 @@ Public Class LavoratoriQaTests
     Using f As New Lavoratore With {.codiceLavoratore = _lav}
       f.Show()
       f.Aggiorna()
-      GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Label_SD_03, {EventArgs.Empty})
+      RispostaModali.Evento(f.Label_SD_03, "DoubleClick", EventArgs.Empty)
       Assert.Equal(Descrizione, archivioDB.Table_Lav_Get(_lav, False).semaforoDescr(2))
       Assert.Equal(Descrizione, f.Label_SD_03.Text)
       Assert.Empty(_messaggi)
@@ -105,8 +105,8 @@ Public Class LavoratoriQaTests
     Using f As New L_AnamFam With {.codiceLavoratore = _lav}
       f.Show()
       Dim lettera As New KeyPressEventArgs("x"c), cifra As New KeyPressEventArgs("7"c)
-      GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TextBoxPadre_EtaDecesso, {lettera})
-      GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TextBoxMadre_EtaDecesso, {cifra})
+      RispostaModali.Evento(f.TextBoxPadre_EtaDecesso, "KeyPress", lettera)
+      RispostaModali.Evento(f.TextBoxMadre_EtaDecesso, "KeyPress", cifra)
       Assert.NotEqual("x"c, lettera.KeyChar)
       Assert.Equal("7"c, cifra.KeyChar)
     End Using
