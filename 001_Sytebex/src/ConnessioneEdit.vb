@@ -141,17 +141,19 @@ Public Class ConnessioneEdit
             ' Only SQL Server builds a string. Any other type saves an empty connection string.
             Select Case tmpConnessione.tipo
                 Case DataAccess.Database.DbType.SQLServer
-                    tmpStringaDb = "User ID=" & TextBoxUserID.Text
-                    tmpStringaDb &= ";Password = " & TextBoxPassword.Text
+                    Dim csb As New System.Data.Common.DbConnectionStringBuilder()
+                    csb("User ID") = TextBoxUserID.Text
+                    csb("Password") = TextBoxPassword.Text
                     ' The catalog depends on the mode, so the system and file databases can share
                     ' one server and login.
                     If connessioneDbSistema Then
-                        tmpStringaDb &= ";Initial Catalog=Sytebex_Sys"
+                        csb("Initial Catalog") = "Sytebex_Sys"
                     Else
-                        tmpStringaDb &= ";Initial Catalog=Sytebex_File"
+                        csb("Initial Catalog") = "Sytebex_File"
                     End If
-                    tmpStringaDb &= ";Data Source=" & TextBoxDataSource.Text
-                    tmpStringaDb &= ";MultipleActiveResultSets=True"
+                    csb("Data Source") = TextBoxDataSource.Text
+                    csb("MultipleActiveResultSets") = "True"
+                    tmpStringaDb = csb.ConnectionString
             End Select
             tmpConnessione.stringa = tmpStringaDb
             If connessioneDbSistema Then
