@@ -441,12 +441,12 @@ Partial Public Class DbArchivio
                         ' not the type.
                         If RecLav_Infortuni.tipo <> "@@@@@" And RecLav_Infortuni.tipoDanno1 <> "@@@@@" Then
                             If RecLav_Infortuni.tipo.ToUpper.Contains("INFORTUNIO") Then
-                                If Not infortuni.Contains(RecLav_Infortuni.tipo) Then
+                                If Not infortuni.Contains(RecLav_Infortuni.tipoDanno1) Then
                                     If infortuni <> "" Then infortuni &= "; "
                                     infortuni &= RecLav_Infortuni.tipoDanno1
                                 End If
                             ElseIf RecLav_Infortuni.tipo.ToUpper.Contains("INVALIDITA") Or RecLav_Infortuni.tipo.ToUpper.Contains("INPS") Then
-                                If Not malattie.Contains(RecLav_Infortuni.tipo) Then
+                                If Not malattie.Contains(RecLav_Infortuni.tipoDanno1) Then
                                     If malattie <> "" Then malattie &= "; "
                                     malattie &= RecLav_Infortuni.tipoDanno1
                                 End If
@@ -627,7 +627,7 @@ Partial Public Class DbArchivio
                                 Case "F"
                                     stringa = "Superalcolici: Forte"
                                 Case "N"
-                                    stringa = "Superalcolici: Saltuario"
+                                    stringa = "Superalcolici: No"
                             End Select
                         End If
 
