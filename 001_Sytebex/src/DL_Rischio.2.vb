@@ -135,6 +135,8 @@ Partial Public Class DL_Rischio
                 Me.TextBoxNCas_8.Enabled = False
                 Me.TextBoxNCas_9.Enabled = False
                 Me.TextBoxNCas_10.Enabled = False
+                Me.TextBoxNCas_11.Enabled = False
+                Me.TextBoxNCas_12.Enabled = False
                 Me.TextBoxUM_1.Enabled = False
                 Me.TextBoxUM_2.Enabled = False
                 Me.TextBoxUM_3.Enabled = False
@@ -145,6 +147,8 @@ Partial Public Class DL_Rischio
                 Me.TextBoxUM_8.Enabled = False
                 Me.TextBoxUM_9.Enabled = False
                 Me.TextBoxUM_10.Enabled = False
+                Me.TextBoxUM_11.Enabled = False
+                Me.TextBoxUM_12.Enabled = False
                 '' ************************************************************************
             End If
 
