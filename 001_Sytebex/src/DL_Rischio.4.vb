@@ -21,10 +21,9 @@ Partial Public Class DL_Rischio
             If actRischio.misura <> -99.99 Then MaskedTextBoxMisura.Text = actRischio.misura.ToString Else MaskedTextBoxMisura.Text = ""
             If actRischio.um <> "@@@@@" Then TextBoxUM.Text = actRischio.um
             If actRischio.stima <> "@@@@@" Then TextBoxStima.Text = actRischio.stima
-            ' Keeps the first ten characters of the culture's date-time string. With a
-            ' day/month/year culture, 05/03/2021 00:00:00 becomes "05/03/2021". This only gives
-            ' the bare date when the culture writes it in exactly ten characters.
-            If actRischio.data <> #1/1/1900# Then MaskedTextBoxData.Text = actRischio.data.ToString.Substring(0, 10) Else MaskedTextBoxData.Text = ""
+            ' Writes the bare date as day/month/year with leading zeros, so 5 March 2021 becomes
+            ' "05/03/2021" under a culture whose date separator is "/".
+            If actRischio.data <> #1/1/1900# Then MaskedTextBoxData.Text = actRischio.data.ToString("dd/MM/yyyy") Else MaskedTextBoxData.Text = ""
             If actRischio.commenti <> "@@@@@" Then TextBoxCommenti.Text = actRischio.commenti
             ' Setting these boxes raises CheckedChanged, which can hide the extra group box and
             ' reset its fields. That reset runs before the per-substance fields below are filled,
@@ -105,8 +104,8 @@ Partial Public Class DL_Rischio
             If actRischio.tempo(9) <> "@@@@@" Then TextBoxTempo_10.Text = actRischio.tempo(9)
             If actRischio.tempo(10) <> "@@@@@" Then TextBoxTempo_11.Text = actRischio.tempo(10)
             If actRischio.tempo(11) <> "@@@@@" Then TextBoxTempo_12.Text = actRischio.tempo(11)
-            ' Start and end dates use the same sentinel and the same ten-character cut as the main
-            ' date.
+            ' Start and end dates use the same sentinel as the main date and keep the first ten
+            ' characters of the culture's date-time string.
             If actRischio.inizio(0) <> #1/1/1900# Then MaskedTextBoxInizio_1.Text = actRischio.inizio(0).ToString.Substring(0, 10) Else MaskedTextBoxInizio_1.Text = ""
             If actRischio.inizio(1) <> #1/1/1900# Then MaskedTextBoxInizio_2.Text = actRischio.inizio(1).ToString.Substring(0, 10) Else MaskedTextBoxInizio_2.Text = ""
             If actRischio.inizio(2) <> #1/1/1900# Then MaskedTextBoxInizio_3.Text = actRischio.inizio(2).ToString.Substring(0, 10) Else MaskedTextBoxInizio_3.Text = ""
