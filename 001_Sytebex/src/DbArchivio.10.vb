@@ -864,13 +864,13 @@ Partial Public Class DbArchivio
                         Case "T"
                             elencoP = GetElencoPrestazioni(elencoCodici, True, False, True, True, dataInizio, dataFine, 0, True, True, flagAnnulla)
                         Case "E"
-                            elencoP = GetElencoPrestazioni(elencoCodici, True, False, False, False, dataInizio, dataFine, 0, True, flagAnnulla, False)
+                            elencoP = GetElencoPrestazioni(elencoCodici, True, False, False, False, dataInizio, dataFine, 0, True, True, flagAnnulla)
                         Case "G"
-                            elencoP = GetElencoPrestazioni(elencoCodici, False, True, False, False, dataInizio, dataFine, 0, True, flagAnnulla, False)
+                            elencoP = GetElencoPrestazioni(elencoCodici, False, True, False, False, dataInizio, dataFine, 0, True, True, flagAnnulla)
                         Case "VA"
-                            elencoP = GetElencoPrestazioni(elencoCodici, False, False, True, False, dataInizio, dataFine, 0, True, flagAnnulla, False)
+                            elencoP = GetElencoPrestazioni(elencoCodici, False, False, True, False, dataInizio, dataFine, 0, True, True, flagAnnulla)
                         Case "VI"
-                            elencoP = GetElencoPrestazioni(elencoCodici, False, False, False, True, dataInizio, dataFine, 0, True, flagAnnulla, False)
+                            elencoP = GetElencoPrestazioni(elencoCodici, False, False, False, True, dataInizio, dataFine, 0, True, True, flagAnnulla)
                         Case "I"
                             elencoP = GetElencoInfortuni(elencoCodici, dataInizio, dataFine, 0, True, flagAnnulla)
                         Case "AR"
