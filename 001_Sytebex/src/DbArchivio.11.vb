@@ -15,6 +15,7 @@ Partial Public Class DbArchivio
         ' Used only by the print-archive lists, which read the raw query here and copy a reshaped
         ' version into dt.
         Dim dt2 As New DataTable
+        Dim recAperto As DataAccess.cursore = Nothing
         Try
             Select Case tipo
                 Case "ElencoINT"
@@ -118,6 +119,7 @@ Partial Public Class DbArchivio
                     End If
                     sql = sql & " ORDER BY Anno, Ditta, Tipo"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         ' Reset for every row. A company code of 0 then shows "-", and a
                         ' Prestazione outside E, VA, VI and S leaves Tipo and Descrizione empty
@@ -182,6 +184,7 @@ Partial Public Class DbArchivio
                     sql = sql & " WHERE Archivio = " & _indiceArchivio.ToString
                     sql = sql & " ORDER BY Codice"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         cod = 0
                         cod = rec.Campi("Codice").Valore
@@ -235,6 +238,7 @@ Partial Public Class DbArchivio
                     ' between rows changed at the same moment.
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         ' Each row starts from a freshly reset record, so nothing carries over
                         ' from the previous row. For example, a null RagSoc leaves the reset
@@ -264,6 +268,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logDittaAll = Nothing : logDittaAll.Reset(True)
                         logDittaAll.tipoRecord = "D_A" : logDittaAll.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Allegato ditta")
@@ -290,6 +295,7 @@ Partial Public Class DbArchivio
                         sql = sql & " AND Attivo = 'S'"
                         sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                         rec = _db.Query(sql)
+                        recAperto = rec
                         Do While Not rec.Eof
                             logDittaGruppi = Nothing : logDittaGruppi.Reset(True)
                             logDittaGruppi.tipoRecord = "D_G" : logDittaGruppi.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Gruppo")
@@ -315,6 +321,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logDittaMans = Nothing : logDittaMans.Reset(True)
                         logDittaMans.tipoRecord = "D_M" : logDittaMans.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Mansione")
@@ -340,6 +347,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logDittaNote = Nothing : logDittaNote.Reset(True)
                         logDittaNote.tipoRecord = "D_N" : logDittaNote.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Nota ditta")
@@ -364,6 +372,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logDittaSopr = Nothing : logDittaSopr.Reset(True)
                         logDittaSopr.tipoRecord = "D_S" : logDittaSopr.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Sopralluogo")
@@ -393,6 +402,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAccRich = Nothing : logLavAccRich.Reset(True)
                         logLavAccRich.tipoRecord = "L_AR" : logLavAccRich.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Accertamento richiesto")
@@ -417,6 +427,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAll = Nothing : logLavAll.Reset(True)
                         logLavAll.tipoRecord = "L_A" : logLavAll.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Allegato lavoratore")
@@ -441,6 +452,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAnag = Nothing : logLavAnag.Reset(True)
                         logLavAnag.tipoRecord = "L_AN" : logLavAnag.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Anagrafica lavoratore")
@@ -465,6 +477,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAnamFam = Nothing : logLavAnamFam.Reset(True)
                         logLavAnamFam.tipoRecord = "L_AFA" : logLavAnamFam.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Anamnesi familiare")
@@ -489,6 +502,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAnamFis = Nothing : logLavAnamFis.Reset(True)
                         logLavAnamFis.tipoRecord = "L_AFI" : logLavAnamFis.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Anamnesi fisiologica")
@@ -513,6 +527,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAnamLav = Nothing : logLavAnamLav.Reset(True)
                         logLavAnamLav.tipoRecord = "L_AL" : logLavAnamLav.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Anamnesi lavorativa")
@@ -538,6 +553,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavAnamPat = Nothing : logLavAnamPat.Reset(True)
                         logLavAnamPat.tipoRecord = "L_AP" : logLavAnamPat.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Anamnesi patologica")
@@ -563,6 +579,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavDiarAss = Nothing : logLavDiarAss.Reset(True)
                         logLavDiarAss.tipoRecord = "L_DA" : logLavDiarAss.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Diario assistenziale")
@@ -589,6 +606,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavEsami = Nothing : logLavEsami.Reset(True)
                         logLavEsami.tipoRecord = "L_E" : logLavEsami.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Esame")
@@ -614,6 +632,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavGiudizi = Nothing : logLavGiudizi.Reset(True)
                         logLavGiudizi.tipoRecord = "L_G" : logLavGiudizi.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Giudizio")
@@ -640,6 +659,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavInf = Nothing : logLavInf.Reset(True)
                         logLavInf.tipoRecord = "L_I" : logLavInf.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Infortunio")
@@ -665,6 +685,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavNote = Nothing : logLavNote.Reset(True)
                         logLavNote.tipoRecord = "L_N" : logLavNote.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Nota lavoratore")
@@ -689,6 +710,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavVacc = Nothing : logLavVacc.Reset(True)
                         logLavVacc.tipoRecord = "L_VA" : logLavVacc.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Vaccinazione")
@@ -714,6 +736,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY LastMod_Data DESC, Codice DESC"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         logLavVisite = Nothing : logLavVisite.Reset(True)
                         logLavVisite.tipoRecord = "L_VI" : logLavVisite.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Visita")
@@ -906,9 +929,9 @@ Partial Public Class DbArchivio
                         r = dt.NewRow
                         r.Item("Codice") = 0
                         If tipo = "ListaDitteConLav_altro" Then
-                            r.Item("RagSoc") = FunzioniLoc.systemDB.VociLingua(3295, "< altro >")
+                            r.Item("RagSoc") = FunzioniLoc.systemDB.VociLingua(9999, "< altro >")
                         Else
-                            r.Item("RagSoc") = FunzioniLoc.systemDB.VociLingua(9999, "< tutti >")
+                            r.Item("RagSoc") = FunzioniLoc.systemDB.VociLingua(3295, "< tutti >")
                         End If
                         If tipo = "ListaDitteConLav_tutti" Or tipo = "ListaDitteConLav_altro" Then
                             r.Item("Livello") = 3
@@ -1397,8 +1420,8 @@ Partial Public Class DbArchivio
                     sql = sql & " SELECT Sintomo10 AS Descrizione"
                     sql = sql & " FROM a_Lav_Visite"
                     sql = sql & " WHERE Archivio = " & _indiceArchivio.ToString
-                    sql = sql & " AND Attivo = 'S'"
-                    sql = sql & " ORDER BY Descrizione)"
+                    sql = sql & " AND Attivo = 'S')"
+                    sql = sql & " ORDER BY Descrizione"
                     dt = _db.GetDataTable(sql)
 
                 Case "ListaVisite_Conclusioni"
@@ -1638,6 +1661,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND Attivo = 'S'"
                     sql = sql & " ORDER BY RagSoc"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
                         ditta = CInt(rec.Campi("Codice").Valore)
                         ' The name is fetched once per record, not once per visit month.
@@ -1702,6 +1726,7 @@ Partial Public Class DbArchivio
                     sql = sql & " AND a_Ditte_Gruppi.Attivo = 'S'"
                     sql = sql & " ORDER BY a_Ditte.RagSoc, a_Ditte_Gruppi.Gruppo"
                     rec = _db.Query(sql)
+                    recAperto = rec
                     Do While Not rec.Eof
 
                         ' Groups follow their own DataInizio and Periodo, not the company's visit
@@ -1736,6 +1761,7 @@ Partial Public Class DbArchivio
         Catch ex As Exception
             ' Errors never reach the caller. The message is shown here, and the caller gets
             ' whatever rows were built before the failure, which can be none at all.
+            If recAperto IsNot Nothing Then recAperto.Chiudi()
             FunzioniGen.ExceptionMessage(ex)
             Return dt
         End Try
