@@ -29,6 +29,11 @@ Partial Public Class DbArchivio
                 Dim nome As String = ""
                 Dim sesso As String = "M"
                 Dim temp_data As Date = #1/1/1900#
+                codDitta = 0
+                DittaReparto = ""
+                nomeComparto = ""
+                nomeArea = ""
+                mansione = ""
                 MainMenu.ProgressBar_Incrementa()
                 ' Cancel is checked once per worker, after the step, and the rows built so far are
                 ' dropped, so the caller never gets a partial list.
@@ -126,6 +131,11 @@ Partial Public Class DbArchivio
                 Dim nome As String = ""
                 Dim sesso As String = "M"
                 Dim temp_data As Date = #1/1/1900#
+                codDitta = 0
+                DittaReparto = ""
+                nomeComparto = ""
+                nomeArea = ""
+                mansione = ""
                 MainMenu.ProgressBar_Incrementa()
                 If MainMenu.ProgressBar_ButtonAnnullaClicked Then
                     listaPrestazioni.Clear()
