@@ -132,7 +132,7 @@ Partial Public Class DbArchivio
             rec.Chiudi()
             ' If the parent code is not found, padreLivello stays 0. Levels 2, 4 and 5 then fail,
             ' but level 3 passes. Level 3 accepts a parent of level 1 or 2, and level 5 accepts a
-            ' parent of level 3 or higher.
+            ' parent of level 3 or 4.
             Select Case actLivello
                Case 2
                   If padreLivello <> 1 Then
@@ -147,7 +147,7 @@ Partial Public Class DbArchivio
                      Return systemDB.VociLingua(5460, "Ascendente non corretto per questo livello")
                   End If
                Case 5
-                  If padreLivello < 3 Then
+                  If padreLivello < 3 Or padreLivello > 4 Then
                      Return systemDB.VociLingua(5460, "Ascendente non corretto per questo livello")
                   End If
             End Select
