@@ -1055,7 +1055,7 @@ Partial Public Class DbArchivio
                 Dim rec_ana As New Record_Lav_Anagrafica
                 Dim daImportare As Boolean = True
                 Dim daImportarePaziente As Boolean = False
-                Dim codLavor As Integer
+                Dim codLavor As Integer = 0
 
                 rec_ana.Reset(True)
 
@@ -1210,7 +1210,7 @@ Partial Public Class DbArchivio
                             ' leggo il record appena inserito
                             Dim newreco As Record_Lav_Anagrafica = Table_LavAnagrafica_Get(newCodice, False)
 
-                            If newreco.codLav <> 0 Then
+                            If newreco.codLav <> 0 AndAlso codLavor <> 0 Then
                                 elencoPazienti.Add(codLavor, newreco.codLav)
                             End If
                         End If
@@ -2757,11 +2757,11 @@ Partial Public Class DbArchivio
                     End If
 
                     If ris.campi("Press_Sist").IsNull = False Then
-                        rec_visita.pressMin = CType(ris.campi("Press_Sist").Valore, Integer)
+                        rec_visita.pressMax = CType(ris.campi("Press_Sist").Valore, Integer)
                     End If
 
                     If ris.campi("Press_Dias").IsNull = False Then
-                        rec_visita.pressMax = CType(ris.campi("Press_Dias").Valore, Integer)
+                        rec_visita.pressMin = CType(ris.campi("Press_Dias").Valore, Integer)
                     End If
 
                     If ris.campi("Freq_Card").IsNull = False Then
@@ -2947,7 +2947,7 @@ Partial Public Class DbArchivio
                         If ris.campi("DataVisita").IsNull = False Then
                             rec_giudizi.data = CType(ris.campi("DataVisita").Valore, Date)
 
-                            If rec_visita.data < #1/1/1800# Then rec_visita.data = #1/1/1800#
+                            If rec_giudizi.data < #1/1/1800# Then rec_giudizi.data = #1/1/1800#
                         End If
 
                         If ris.campi("Rischi").IsNull = False Then
@@ -3259,6 +3259,7 @@ Partial Public Class DbArchivio
 
                             risRighe.MoveNext()
                         Loop
+                        risRighe.Chiudi()
 
                         ' The header and all its collected rows are written by a single call.
                         If Table_Stampa_Insert(rec_stampa, False) <= 0 Then
