@@ -811,10 +811,12 @@ Partial Public Class DbArchivio
 
                 ' Prints left out are not added to recordNonImportati.
                 If esegui Then
-                    If Table_Stampa_Insert(rec_stampa_tes_edit, False) <= 0 Then
+                    Dim newcod_stampa As Integer = Table_Stampa_Insert(rec_stampa_tes_edit, False)
+                    If newcod_stampa <= 0 Then
                         _db.TransRollBack()
                         Return False
                     End If
+                    corrispondenzaIDstampa.Add(codOld_elenco, newcod_stampa)
                 End If
                 ' Advances for every print examined, copied or not, unlike the other loops, where
                 ' it advances only after an insert.
