@@ -29,10 +29,10 @@ Partial Public Class DbArchivio
             fl_power = VersioniCustom.CustPermesso("powerUser")
             '----------------------------------------------------------------
             ' Crea la tabella con i parametri di estrazione
-            descr = systemDB.VociLingua(3770, "Estrazione del") & " " & System.DateTime.Now.Date.ToString.Substring(0, 10)
-            ' Row 1 holds the extraction label with the first ten characters of today's date text.
+            descr = systemDB.VociLingua(3770, "Estrazione del") & " " & System.DateTime.Now.ToShortDateString()
+            ' Row 1 holds the extraction label with today's short date text.
             ' Row 2 holds the archive name.
-            Query = "INSERT INTO ParametriStatistica  VALUES (1,'" & descr & "')"
+            Query = "INSERT INTO ParametriStatistica  VALUES (1,'" & TogliApici(descr) & "')"
             ' A failure on either parameter row always stops the export, even for power users.
             ' These two rows never go through the collected-errors path that the data tables use.
             If fileStat.EseguiComando(Query) <= 0 Then
@@ -533,7 +533,7 @@ Partial Public Class DbArchivio
                     ' descrMans and compet are shared by every section below and are filled by
                     ' GetDittaMansione_Lav for each record before use.
                     GetDittaMansione_Lav(countLav, dataMin, codDitta, compet, descrMans)
-                    tariffaPrest = GetTariffaPrestazione("VA", recVacc.tipo, Year(recVacc.data(0)), codDitta)
+                    tariffaPrest = GetTariffaPrestazione("VA", recVacc.tipo, Year(dataMin), codDitta)
 
                     Query = "INSERT INTO Vaccinazioni VALUES ("
                     Query &= "'" & Left(TogliApici(codice), 25) & "',"  ' codice
