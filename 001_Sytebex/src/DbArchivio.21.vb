@@ -296,7 +296,7 @@ Partial Public Class DbArchivio
                 If VersioniCustom.CustPermesso("progr_exp_acc_EXCLUSIVE") Then
                     actProg.categoria(0) = "RBA"
                     If actProg.sesso = "M" Then
-                        If DateDiff(DateInterval.Year, actProg.dataNascita, Now) > 40 Then actProg.categoria(0) = "RE"
+                        If actProg.dataNascita.AddYears(41) <= Now Then actProg.categoria(0) = "RE"
                     End If
                 End If
                 Codice = Codice + 1
