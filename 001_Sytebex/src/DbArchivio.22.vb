@@ -9,7 +9,7 @@ Partial Public Class DbArchivio
     ''' </summary>
     Public Function Table_Ditte_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Ditte
         Dim objRec As New Record_Ditte
-        Dim objRs As cursore
+        Dim objRs As cursore = Nothing
         Dim strSql As String
 
         Try
@@ -97,6 +97,7 @@ Partial Public Class DbArchivio
 
         Catch ex As Exception
             ExceptionMessage(ex)
+            If objRs IsNot Nothing Then objRs.Chiudi()
             objRec.Reset(flagDefault)
             Table_Ditte_Get = objRec
         End Try
