@@ -221,7 +221,7 @@ Partial Public Class DbArchivio
 
     ' Reads at most one row, the first one the cursor returns, filtered by archive and Codice.
     Dim strSQL As String
-    Dim cur As cursore
+    Dim cur As cursore = Nothing
     Dim actRecord As New Record_Ditte_Allegati
 
     Try
@@ -256,6 +256,7 @@ Partial Public Class DbArchivio
     Catch ex As Exception
 
       ExceptionMessage(ex)
+      If cur IsNot Nothing Then cur.Chiudi()
       ' After an exception the record is reset again, so fields copied before the error are
       ' discarded and the caller receives the same record as for a missing row.
       actRecord.Reset(flagDefault)
@@ -440,7 +441,7 @@ Partial Public Class DbArchivio
   Public Function Table_DitteGruppi_Get(ByVal codice As Integer, ByVal flagDefault As Boolean) As Record_Ditte_Gruppi
 
     Dim strSQL As String
-    Dim cur As cursore
+    Dim cur As cursore = Nothing
     Dim actRecord As New Record_Ditte_Gruppi
 
     Try
@@ -482,6 +483,7 @@ Partial Public Class DbArchivio
     Catch ex As Exception
 
       ExceptionMessage(ex)
+      If cur IsNot Nothing Then cur.Chiudi()
       ' A reset on exception discards any exams or fields already read.
       actRecord.Reset(flagDefault)
 
