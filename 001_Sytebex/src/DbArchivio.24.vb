@@ -336,7 +336,7 @@ Partial Public Class DbArchivio
             rec.Chiudi()
 
             'analisi del caso in cui siano presenti esami vuoti
-            For i As Integer = 0 To 11
+            For i As Integer = 11 To 0 Step -1
                 ' A blank or sentinel exam closes the gap. Later exams move up one slot together
                 ' with their periods, so each exam stays paired with its period. Example: A, "",
                 ' C, D becomes A, C, D, and the last slot is cleared.
@@ -358,9 +358,10 @@ Partial Public Class DbArchivio
                         res.periodi(11) = 0
                     End If
                 End If
-                ' Each index is tested only once, so a slot can still be blank here after the
-                ' shift. For example, A, "", "", D becomes A, "", D. The period of such a slot is
-                ' then set to the matching empty value.
+                ' Slots are visited from the last one back, so the later exams are already
+                ' compacted. A slot can still be blank here after the shift only when every later
+                ' exam is blank too. The period of such a slot is then set to the matching empty
+                ' value.
                 If res.esami(i) = "" Or res.esami(i) = "@@@@@" Then
                     If flagDefault Then
                         res.periodi(i) = -99
