@@ -64,6 +64,7 @@ Partial Public Class DbArchivio
 
         Catch Ex As Exception
             Call ExceptionMessage(Ex)
+            If dbLocRec IsNot Nothing Then : dbLocRec.Chiudi() : End If
             actRecordMem.Reset(flagDefault)
             Return actRecordMem
         End Try
@@ -286,6 +287,7 @@ Partial Public Class DbArchivio
 
         Catch Ex As Exception
             Call ExceptionMessage(Ex)
+            If dbLocRec IsNot Nothing Then : dbLocRec.Chiudi() : End If
             actRecordMem.Reset(flagDefault)
             Return actRecordMem
         End Try
