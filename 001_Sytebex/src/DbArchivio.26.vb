@@ -365,7 +365,13 @@ Partial Public Class DbArchivio
 
             ' Ottiene il nuovo codice disponibile
             actRecord.codice = GetNewCodice("a_Lav_Anagrafica")
-            If actRecord.codice < 0 Then Return -1
+            If actRecord.codice < 0 Then
+                If flagTransazioneLoc And flagTrans Then
+                    _db.TransRollBack()
+                    flagTrans = False
+                End If
+                Return -1
+            End If
 
             ' VALUES is positional: Archivio, Codice, Lavoratore, then the fields in the same
             ' order as the table columns read in Table_LavAnagrafica_Get, ending with LastMod_Data
