@@ -125,11 +125,11 @@ Partial Public Class DbArchivio
                     Next k
 
                     If flagDefault Then
-                        result.esami(j) = "@@@@@"
-                        result.periodi(j) = -99
+                        result.esami(11) = "@@@@@"
+                        result.periodi(11) = -99
                     Else
-                        result.esami(j) = ""
-                        result.periodi(j) = 0
+                        result.esami(11) = ""
+                        result.periodi(11) = 0
                     End If
 
                 End If
