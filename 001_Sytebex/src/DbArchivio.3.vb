@@ -166,6 +166,7 @@ Partial Public Class DbArchivio
         Catch ex As Exception
             ' Any error leaves the archive marked as closed.
             FunzioniGen.ExceptionMessage(ex)
+            Me.ChiudiDB(True)
             Me._dbAperto = False
         End Try
     End Sub
