@@ -321,7 +321,7 @@ Partial Public Class DbArchivio
             Else
                 varSql = varSql & "'" & FunzioniGen.TogliApici(actRecord.ipertensione) & "',"
             End If
-            If actRecord.ipertensione = "@@@@@" Then
+            If actRecord.terapiaIpertensione = "@@@@@" Then
                 varSql = varSql & "Null,"
             Else
                 varSql = varSql & "'" & FunzioniGen.TogliApici(actRecord.terapiaIpertensione) & "',"
