@@ -86,8 +86,12 @@ Partial Public Class DbArchivio
 
                         If (result > 0) Then
                             ' The deactivation runs inside the open transaction and its result is
-                            ' not checked, so a failed deactivation does not undo the insert.
-                            Ri_Dis_Attiva("D_Mansione", codiceMans, "N", False)
+                            ' checked, so a failed deactivation undoes the insert.
+                            If (Ri_Dis_Attiva("D_Mansione", codiceMans, "N", False) < 0) Then
+                                _db.TransRollBack()
+                                flagTrans = False
+                                Return -1
+                            End If
                         End If
 
                         MainMenu.ProgressBar_Incrementa()
@@ -135,7 +139,11 @@ Partial Public Class DbArchivio
                         End If
 
                         If (result > 0) Then
-                            Ri_Dis_Attiva("L_AnamLav", codiceAnagLav, "N", False)
+                            If (Ri_Dis_Attiva("L_AnamLav", codiceAnagLav, "N", False) < 0) Then
+                                _db.TransRollBack()
+                                flagTrans = False
+                                Return -1
+                            End If
                         End If
 
                         MainMenu.ProgressBar_Incrementa()
