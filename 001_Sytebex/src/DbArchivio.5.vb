@@ -180,7 +180,7 @@ Partial Public Class DbArchivio
                                           Optional ByVal tipo As String = "", _
                                           Optional ByVal anno As Int32 = 0, _
                                           Optional ByVal codiceDitta As Int32 = 0) As Single
-        Dim cursore As cursore
+        Dim cursore As cursore = Nothing
         Dim tariffa As Single = 0
         Dim sqlSt As String
 
@@ -215,6 +215,9 @@ Partial Public Class DbArchivio
 
         Catch ex As Exception
             ExceptionMessage(ex)
+            If cursore IsNot Nothing Then
+                cursore.Chiudi()
+            End If
             Return 0
         End Try
 
