@@ -106,17 +106,20 @@ Partial Public Class DbArchivio
           ' Name, level and parent come from one query. An unknown code leaves the name empty and
           ' the level 0, so the result is "".
           cursor = _db.Query(query)
-          If Not cursor.Eof Then
-            nomeDitta = cursor.Campi("RagSoc").Valore.ToString
-            livello = cursor.Campi("Livello").Valore
-            codPadre = cursor.Campi("CodPadre").Valore
-          Else
-            livello = 0
-            codPadre = 0
-          End If
-          ' The cursor is closed before recursing, so this branch never holds more than one open
-          ' cursor.
-          cursor.Chiudi()
+          Try
+            If Not cursor.Eof Then
+              nomeDitta = cursor.Campi("RagSoc").Valore.ToString
+              livello = cursor.Campi("Livello").Valore
+              codPadre = cursor.Campi("CodPadre").Valore
+            Else
+              livello = 0
+              codPadre = 0
+            End If
+          Finally
+            ' The cursor is closed before recursing, so this branch never holds more than one open
+            ' cursor.
+            cursor.Chiudi()
+          End Try
           ' Only levels above 3 are prefixed with their parent's path, so the path starts at the
           ' nearest ancestor of level 3 or less, e.g. "company / unit". An empty parent path adds
           ' no leading separator.
@@ -379,7 +382,7 @@ Partial Public Class DbArchivio
           If codDitta > 0 Then
             Return GetAttributo("D_nome", codDitta)
           Else
-            Return GetAttributo("L_dittaNoClass", codice)
+            Return GetAttributo("L_dittaNoClass", codice, dataMax, dataMin)
           End If
         Case "L_nomeDitta"
           Dim codDitta As Integer = GetAttributo("L_codDitta", codice, dataMax, dataMin)
@@ -464,10 +467,13 @@ Partial Public Class DbArchivio
             query &= " WHERE Archivio = " & _indiceArchivio.ToString
             query &= " AND Codice = " & maxLav.ToString
             cursor = _db.Query(query)
-            If Not cursor.Eof Then
-              gruppo = cursor.Campi("Gruppo").Valore
-            End If
-            cursor.Chiudi()
+            Try
+              If Not cursor.Eof Then
+                gruppo = cursor.Campi("Gruppo").Valore
+              End If
+            Finally
+              cursor.Chiudi()
+            End Try
           End If
           ' A group code of 0, or a missing record, means no group and returns "".
           If gruppo > 0 Then
