@@ -21,12 +21,15 @@ Partial Public Class DbArchivio
                 sql &= " WHERE Archivio = " & _indiceArchivio.ToString
                 sql &= " AND Codice = " & codMaxLav.ToString
                 cursor = _db.Query(sql)
-                If Not cursor.Eof Then
-                    codDitta = cursor.Campi("Ditta").Valore
-                    If Not cursor.Campi("DittaDescr").IsNull Then ditta = cursor.Campi("DittaDescr").Valore.ToString
-                    If Not cursor.Campi("Mansione").IsNull Then mans = cursor.Campi("Mansione").Valore.ToString
+                Try
+                    If Not cursor.Eof Then
+                        codDitta = cursor.Campi("Ditta").Valore
+                        If Not cursor.Campi("DittaDescr").IsNull Then ditta = cursor.Campi("DittaDescr").Valore.ToString
+                        If Not cursor.Campi("Mansione").IsNull Then mans = cursor.Campi("Mansione").Valore.ToString
+                    End If
+                Finally
                     cursor.Chiudi()
-                End If
+                End Try
 
                 ' For codes 0 and -99 the description stored on the worker record is kept.
                 If codDitta <> 0 AndAlso codDitta <> -99 Then
