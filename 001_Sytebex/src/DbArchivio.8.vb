@@ -553,6 +553,7 @@ Partial Public Class DbArchivio
                             ' error instead.
                             If My.Forms.MainMenu.ProgressBar_ButtonAnnullaClicked Then
                                 'annullo tutto
+                                cursore.Chiudi()
                                 elenco.Clear()
                                 elenco.Add(-1)
                                 Return elenco
