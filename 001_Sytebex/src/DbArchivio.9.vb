@@ -211,10 +211,10 @@ Partial Public Class DbArchivio
                     End If
                     sql &= " AND Attivo = 'S'"
                     ' This excludes the job record whose code is held in the worker's MaxLav field
-                    ' in a_Lav. Under standard SQL NULL rules, a NULL MaxLav makes NOT IN unknown
-                    ' for every row, and the list comes back empty.
+                    ' in a_Lav. A NULL MaxLav is left out of the subquery, so no past role is
+                    ' excluded in that case.
                     sql &= " AND Codice NOT IN (SELECT MaxLav FROM a_Lav WHERE Archivio = " & _indiceArchivio.ToString
-                    sql &= " AND Codice = " & codice.ToString & ")"
+                    sql &= " AND Codice = " & codice.ToString & " AND MaxLav Is Not Null)"
                     sql &= " AND Codice IN (SELECT Codice FROM a_Rischi"
                     sql &= " WHERE Archivio = " & _indiceArchivio.ToString
                     sql &= " AND Tipo = 'L'"
