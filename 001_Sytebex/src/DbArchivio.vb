@@ -70,6 +70,7 @@ fine:
             Return table
         Catch ex As Exception
             FunzioniGen.ExceptionMessage(ex)
+            ChiudiDB(True)
             Return table
         End Try
     End Function
@@ -117,6 +118,7 @@ fine:
             If Not rs.Eof Then
                 FunzioniGen.Messaggio(FunzioniGen.TipoMsg.Exclamation, FunzioniLoc.systemDB.VociLingua(5651, "Nome archivio già esistente"))
                 rs.Chiudi()
+                ChiudiDB(True)
                 Return 0
             End If
             rs.Chiudi()
@@ -163,6 +165,7 @@ fine:
             If flgTransaz Then
                 _db.TransRollBack()
             End If
+            ChiudiDB(True)
             Return retValue
         End Try
     End Function
@@ -325,6 +328,7 @@ fine:
             If flgTrans Then
                 _db.TransRollBack()
             End If
+            ChiudiDB(True)
             Return -1
         End Try
     End Function
