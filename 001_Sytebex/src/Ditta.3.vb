@@ -351,11 +351,10 @@ Partial Public Class Ditta
 
         Try
 
-            ' Calling with the current state returns at once, and _modificato and the menus keep
-            ' their values. Ditta_Load sets "read", so the later CambiaStato("read") in Aggiorna
-            ' changes nothing, and the remove/restore items keep the _recordAttivo value from the
-            ' first switch.
-            If _stato = newStato Then
+            ' Calling "edit" while already in edit returns at once, and _modificato and the menus
+            ' keep their values. "read" is always reapplied, so the remove/restore items follow
+            ' the _recordAttivo value of the record loaded by Aggiorna.
+            If _stato = newStato AndAlso newStato <> "read" Then
                 Exit Sub
             Else
                 _stato = newStato
