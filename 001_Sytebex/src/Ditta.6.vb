@@ -163,9 +163,13 @@ Partial Public Class Ditta
             Me.TextBoxDatoreLav_NatoA.Text = recDB.datoreLav_natoA
             Me.TextBoxCicloProd.Text = recDB.cicloProd
             Me.TextBoxCommenti.Text = recDB.commenti
-            ' Unlike the birth dates, this date has no empty check and is always written to
-            ' the picker.
-            Me.DateTimePickerVisiteInizio.Text = recDB.visite_inizio.ToString.Substring(0, 10)
+            ' The picker cannot show a year-1 date, so it shows today instead, as in Reset. The
+            ' 1/1/1900 no-date marker is within its range and shown as it is.
+            If recDB.visite_inizio <> New Date Then
+                Me.DateTimePickerVisiteInizio.Text = recDB.visite_inizio.ToString.Substring(0, 10)
+            Else
+                Me.DateTimePickerVisiteInizio.Text = Now.Date.ToString.Substring(0, 10)
+            End If
             Me.MaskedTextBoxVisitePeriodo.Text = recDB.visite_periodo.ToString
             ' Visits count as complete only when the flag is exactly "S".
             Me.CheckBoxVisite_Complete.Checked = (recDB.visite_complete = "S")
