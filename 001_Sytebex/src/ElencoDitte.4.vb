@@ -18,9 +18,9 @@ Partial Public Class ElencoDitte
             rTes.titolo = systemDB.VociLingua(5210, "Elenco aziende")
             rDet.intestazioneElenco = systemDB.VociLingua(9999, "Aziende")
 
-            ' Keeps the first 10 characters of the culture-formatted date. This gives the date
-            ' part only when the short date format is exactly 10 characters, as in dd/MM/yyyy.
-            titolo = systemDB.VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+            ' Uses the culture's short date format, so only the date part is shown, whatever
+            ' its length.
+            titolo = systemDB.VociLingua(3770, "Estrazione del") & " " & Now.ToShortDateString()
             rTes.righeTestata.Add(titolo)
             titolo = systemDB.VociLingua(3771, "Archivio") & ": " & archivioDB.NomeArchivioSenzaPath
             rTes.righeTestata.Add(titolo)
