@@ -351,9 +351,9 @@ Partial Public Class ElencoDitte
                     Dati_da_stampare = FunzioniLoc.systemDB.VociLingua(9999, "Data visita") & " "
 
                     If Not IsDBNull(Me.DataGridElenco.Rows(n).Cells("Visite_Inizio").Value) Then
-                        ' The same ten-character cut applies to the stored visit date. It relies
-                        ' on the cell value's ToString starting with a ten-character date.
-                        Dati_da_stampare &= Me.DataGridElenco.Rows(n).Cells("Visite_Inizio").Value.ToString.Substring(0, 10)
+                        ' The stored visit date is printed whole, in the culture's short date
+                        ' pattern.
+                        Dati_da_stampare &= CDate(Me.DataGridElenco.Rows(n).Cells("Visite_Inizio").Value).ToShortDateString
                     Else
                         ' A blank line is printed where there is no visit date, leaving space to
                         ' write one in by hand.
