@@ -155,6 +155,7 @@ Module FunzioniGen
                 accum = accum & ch
             Next
             accum = accum.Trim
+            If accum = "" Then continua = False
             Do While continua
                 If accum.Substring(0, 1) = vbCr Or accum.Substring(0, 1) = vbCrLf Or accum.Substring(0, 1) = vbNewLine Then
                     'Riga completa
@@ -864,7 +865,7 @@ Module FunzioniGen
         Try
             elencoInvertito.Clear()
             elencoCodici.Sort()
-            codMax = elencoCodici.Item(elencoCodici.Count - 1)
+            If elencoCodici.Count > 0 Then codMax = elencoCodici.Item(elencoCodici.Count - 1)
             For i = 1 To codMax
                 If Not elencoCodici.Contains(i) Then
                     elencoInvertito.Add(i)
@@ -892,7 +893,7 @@ Module FunzioniGen
                 If Suc.Name = disco And Suc.IsReady Then
                     bFound = True
                     Exit For
-                ElseIf Suc.VolumeLabel = disco And Suc.IsReady Then
+                ElseIf Suc.IsReady AndAlso Suc.VolumeLabel = disco Then
                     bFound = True
                     Exit For
                 End If
@@ -905,7 +906,7 @@ Module FunzioniGen
 
             objComputer = CreateObject("Scripting.FileSystemObject")
 
-            objDrive = objComputer.GetDrive(objComputer.GetDriveName(objComputer.GetAbsolutePathName(disco)))
+            objDrive = objComputer.GetDrive(objComputer.GetDriveName(Suc.Name))
             volserno = Hex(objDrive.SerialNumber)
             SerialNumberHD = volserno
         Catch ex As Exception
