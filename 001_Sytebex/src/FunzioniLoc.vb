@@ -585,6 +585,7 @@ Module FunzioniLoc
 
         Catch ex As Exception
             ExceptionMessage(ex)
+            dbFile2.Chiudi()
             Return -1
         End Try
 
@@ -2354,6 +2355,7 @@ Module FunzioniLoc
                     dataInizio = inputStats.dataInizio
                     dataFine = inputStats.dataFine
                 Else
+                    inputStats.Dispose()
                     nuovaConn.Chiudi()
                     'Distrugge l'archivio
                     If nomeArchivioNew <> "" Then My.Computer.FileSystem.DeleteFile(nomeArchivioNew)
@@ -2621,8 +2623,10 @@ Module FunzioniLoc
             inputDati.tipoInput = "elencoEsposti"
             inputDati.ShowDialog()
             ' Returns "" on cancel.
-            If inputDati.inputAnnullato Then Return ""
-            Return inputDati.rischio
+            Dim rischio As String = ""
+            If Not inputDati.inputAnnullato Then rischio = inputDati.rischio
+            inputDati.Dispose()
+            Return rischio
 
         Catch ex As Exception
             ExceptionMessage(ex)
