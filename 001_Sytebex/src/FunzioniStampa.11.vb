@@ -305,7 +305,7 @@ Partial Module FunzioniStampa
             indrEsame = 0
             ' Row n carries risk n-1 and the next non-empty exam slot, so gaps in esami never
             ' leave empty exam cells between filled ones. The exam column is filled only on the
-            ' first 11 rows.
+            ' first 12 rows, while exam slots remain.
             For itema = 1 To maxEsami
                 itemStampaDet.Reset(True)
                 itemStampaDet.gruppo = numGruppo
@@ -314,7 +314,7 @@ Partial Module FunzioniStampa
                 If itema <= recAnamL.elencoRischi.Count Then
                     itemStampaDet.ore(4) = Left(recAnamL.elencoRischi(itema - 1).rischio, 145)
                 End If
-                If itema <= 11 Then
+                If itema <= 12 And indrEsame <= 11 Then
                     If systemDB(DbSistema.ParamType.SysBloccaCertificatoProtocollo) = "N" Then
                         ' indrEsame stops at 11, so both sides of And index within slots 0 to 11
                         ' even though And evaluates both.
