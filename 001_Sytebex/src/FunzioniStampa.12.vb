@@ -808,6 +808,7 @@ Partial Module FunzioniStampa
                         Qri = "Stampa non ancora realizzata"
                         currentRow.ore(1) = Left(Qri, 135)
                         actStampa.elencoRighe.Add(currentRow)
+                        ReDim elem(4, 0)
                 End Select
                 ' Rows print in elem index order from 1 to the upper bound, not in the order the
                 ' cases assign them. The second index alone therefore fixes where a question
