@@ -172,7 +172,7 @@ Partial Module FunzioniStampa
                 ElseIf actVisita.ri(0) = "2" Then
                     stringa = systemDB.get_VociLingua(4571, "Irradiazione interna ed esterna")
                 Else
-                    stringa = systemDB.get_VociLingua(4361, "Irradiazione esterna")
+                    stringa = systemDB.get_VociLingua(4361, "Irradiazione interna")
                 End If
 
                 rigaDoc.Reset(True)
