@@ -146,7 +146,7 @@ Partial Module FunzioniStampa
                         rigaDocumento &= systemDB.VociLingua(3282, "Menopausa") & " " & parte
                     End If
                     parte = anamFis.menop_anni.ToString
-                    If parte <> "" Then
+                    If parte <> "0" Then
                         If rigaDocumento <> "" Then
                             rigaDocumento &= "; "
                         End If
@@ -407,7 +407,7 @@ Partial Module FunzioniStampa
                         End If
                     Case 8
                         ' Impostazione superalcolici
-                        If actVisita.superalcol <> "N" Then
+                        If (actVisita.superalcol <> "N") And (actVisita.superalcol <> "") And (actVisita.superalcol <> "@@@@@") Then
                             rigaDit = systemDB.VociLingua(4219, "Beve superalcolici")
                         Else
                             rigaDit = systemDB.VociLingua(4220, "Non beve superalcolici")
