@@ -242,7 +242,7 @@ Partial Module FunzioniStampa
         Try
 
             ' -- Esito Visita  --
-            If testata <> "@@@@@" Then
+            If actVisita.conclusioni <> "@@@@@" Then
                 ' The visit conclusions are printed before the advice block.
                 testata = actVisita.conclusioni
             End If
