@@ -214,10 +214,10 @@ Partial Module FunzioniStampa
                 ' eseguiStampa chooses the report class from this name, so it must match one of
                 ' its cases, ignoring letter case.
                 datiStampa.docKey(1) = nomeReport
-                ' Takes the first ten characters of the current culture's date-time text, which
-                ' includes a time part, so the time is cut off.
-                datiStampa.docKey(2) = Now.Date.ToString.Substring(0, 10)
-                datiStampa.docKey(4) = tit & " (" & Now.Date.ToString.Substring(0, 10) & ")"
+                ' The current date in the culture's short date format, with no time part. The saved
+                ' documents list reads docKey(2) back with CDate.
+                datiStampa.docKey(2) = Now.ToShortDateString
+                datiStampa.docKey(4) = tit & " (" & Now.ToShortDateString & ")"
             End If
 
             idStampa = eseguiStampa(datiStampa, flagAnteprima)
@@ -322,6 +322,8 @@ Partial Module FunzioniStampa
                         myreport.RecordSelectionFormula = formula
                         ' One copy, not collated; start and end page 0 print all pages.
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "certid.rpt"
@@ -339,6 +341,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "docsan.rpt"
@@ -356,6 +360,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "esposti.rpt"
@@ -373,6 +379,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "librsan.rpt"
@@ -390,6 +398,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "progr.rpt"
@@ -407,6 +417,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "regespostia.rpt"
@@ -424,6 +436,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "regespostib.rpt"
@@ -441,6 +455,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case "regespostic.rpt"
@@ -458,6 +474,8 @@ Partial Module FunzioniStampa
                         Threading.Thread.Sleep(5000)
                         myreport.RecordSelectionFormula = formula
                         myreport.PrintToPrinter(1, False, 0, 0)
+                        myreport.Close()
+                        myreport.Dispose()
                     End If
 
                 Case Else

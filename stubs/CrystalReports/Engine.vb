@@ -34,6 +34,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim doc As StampaDoc = StampaDoc.Carica(Me, RecordSelectionFormula)
             doc.Stampa(nCopies, collated, startPageN, endPageN)
         End Sub
+
+        ''' <summary>Closes the report; each print reads its data and closes it again, so nothing stays open.</summary>
+        Public Sub Close()
+        End Sub
     End Class
 
     Public Class ReportClass
