@@ -280,7 +280,7 @@ Partial Module FunzioniStampa
                             recRiga.gruppo = gruppo
                             numGruppo = numGruppo + 1
                             recRiga.riga = numGruppo
-                            recRiga.ore(0) = Microsoft.VisualBasic.Left$(systemDB.get_VociLingua(5063, "Secondo lei ci sente?"), 100)
+                            recRiga.ore(2) = Microsoft.VisualBasic.Left$(systemDB.get_VociLingua(5063, "Secondo lei ci sente?"), 100)
                             stringa = recZoom.campo(0)
                             ' Each module field is checked this way before printing, so the
                             ' "@@@@@" marker never reaches the report as text.
