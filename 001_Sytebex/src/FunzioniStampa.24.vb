@@ -57,7 +57,11 @@ Partial Module FunzioniStampa
 
             'SUB DATI
             '-------------------
-            actStampa.titolo = Left("Soltevik 2000 NE - " & systemDB.get_VociLingua(5263, "Vaccinazione del") & " " & mioRecordLavVaccinazioni.data(0).ToString.Substring(0, 10), 50)
+            Dim indTitolo As Integer = 0
+            Do While mioRecordLavVaccinazioni.data(indTitolo) = #1/1/1900#
+                indTitolo += 1
+            Loop
+            actStampa.titolo = Left("Soltevik 2000 NE - " & systemDB.get_VociLingua(5263, "Vaccinazione del") & " " & mioRecordLavVaccinazioni.data(indTitolo).ToString.Substring(0, 10), 50)
 
             ' docKey(6) holds the worker's name and is printed again in the worker row below.
             actStampa.docKey(5) = mioRecordLavVaccinazioni.codLav.ToString
