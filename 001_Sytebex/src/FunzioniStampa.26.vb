@@ -452,10 +452,10 @@ Partial Module FunzioniStampa
                                 cognomeNome = archivioDB.GetAttributo("L_nome", cod, #1/1/1900#, #1/1/1900#, "", 0)
                                 mansione = archivioDB.GetAttributo("L_mansione", cod, #1/1/1900#, #1/1/1900#, "", 0)
                                 nascita = archivioDB.GetAttributo("L_nascita", cod, #1/1/1900#, #1/1/1900#, "", 0)
-                                ' The birth date is cut to 10 characters only when IsDate accepts
-                                ' it. Any other text, empty included, is printed as it is.
+                                ' The birth date is printed as a short date only when IsDate
+                                ' accepts it. Any other text, empty included, is printed as it is.
                                 If IsDate(nascita) Then
-                                    nascita = nascita.Substring(0, 10)
+                                    nascita = CDate(nascita).ToShortDateString
                                 End If
                                 ReDim riga(24)
                                 ' The "Lavoratori" label appears only on the first worker row of
@@ -495,7 +495,7 @@ Partial Module FunzioniStampa
                     xElenco.pagineRighe.Add(recordElenco)
                 End If
                 If xElenco.pagineRighe.Count > 0 Then
-                    stampaElenco(xElenco, True, False)
+                    stampaElenco(xElenco, flagAnteprima, flagCanSave)
                 Else
                     Messaggio(FunzioniGen.TipoMsg.Exclamation, systemDB.get_VociLingua(9999, "Nessun dato disponibile"))
                 End If
@@ -556,7 +556,7 @@ Partial Module FunzioniStampa
                 ' empty at the check below.
                 xElenco.pagineRighe.Add(recordElenco)
                 If xElenco.pagineRighe.Count > 0 Then
-                    stampaElenco(xElenco, True, False)
+                    stampaElenco(xElenco, flagAnteprima, flagCanSave)
                 Else
                     Messaggio(FunzioniGen.TipoMsg.Exclamation, systemDB.get_VociLingua(9999, "Nessun dato disponibile"))
                 End If
