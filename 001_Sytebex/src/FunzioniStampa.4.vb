@@ -894,7 +894,7 @@ Partial Module FunzioniStampa
 
                     valoreTxt = actEsame.campo(28)
                     If valoreTxt <> "" And valoreTxt <> "@@@@@" Then
-                        If retValue <> "" Then
+                        If retValue <> "" And Right(retValue, 2) <> ": " Then
                             retValue = retValue & "; "
                         End If
 
