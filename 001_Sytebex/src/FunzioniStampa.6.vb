@@ -96,10 +96,8 @@ Partial Module FunzioniStampa
             actStampa.testo(22) = Strings.Left(recDitta.datoreLav_indirizzo, 40)
             actStampa.testo(23) = Strings.Left(recDitta.datoreLav_qualifica, 40)
 
-            ' Takes the first ten characters of the current-culture date string. With a dd/MM/yyyy
-            ' format this is the date alone. Other formats cut it differently, and anything
-            ' shorter than ten characters throws.
-            actStampa.ore(2) = Now.Date.ToString.Substring(0, 10)
+            ' Writes the current date as dd/MM/yyyy, whatever the machine culture.
+            actStampa.ore(2) = Now.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
             If tipo = "A" Then
                 ' CInt throws on a non-numeric attribute. The Catch below then turns this into -1.
                 d = CInt(archivioDB.GetAttributo("D_numMaschi", codiceDitta, #1/1/1900#, #1/1/1900#, "", 0))
