@@ -205,12 +205,11 @@ Partial Module FunzioniStampa
             actRiga.riga = numRiga
             actStampa.elencoRighe.Add(actRiga)
 
-            ' Substring(0, 10) keeps only the first ten characters of the date's culture-formatted
-            ' text. This assumes the date part is ten characters long, e.g. "05/03/2023 00:00:00"
-            ' gives "05/03/2023". The padding spaces keep both dates on one row with a gap between
+            ' ToShortDateString gives only the date, in the culture's short date format, with no
+            ' time part. The padding spaces keep both dates on one row with a gap between
             ' them.
-            testoRiga = systemDB.VociLingua(4418, "Dal") & " " & dataInizio.ToString.Substring(0, 10) & "           "
-            testoRiga = testoRiga & systemDB.VociLingua(4419, "Al") & " " & dataFine.ToString.Substring(0, 10)
+            testoRiga = systemDB.VociLingua(4418, "Dal") & " " & dataInizio.ToShortDateString & "           "
+            testoRiga = testoRiga & systemDB.VociLingua(4419, "Al") & " " & dataFine.ToShortDateString
 
             actRiga.Reset(True)
             actRiga.gruppo = numGruppo
