@@ -120,11 +120,11 @@ Partial Module FunzioniStampa
                         differenzaValida = IsDate(sEta)
                         If (differenzaValida) Then
                             ' DateDiff with DateInterval.Year counts year boundaries crossed, not
-                            ' completed years. A worker born on the last day of one year and
-                            ' reported on the first day of the year 40 years later gets 40, though
-                            ' only 39 full years have passed. Both seniority figures below are
-                            ' computed the same way.
+                            ' completed years, so one year is taken off when the birthday has not
+                            ' yet come by dataFine. Both seniority figures below use DateDiff
+                            ' alone.
                             iEta = DateDiff(DateInterval.Year, CDate(sEta), dataFine)
+                            If (CDate(sEta).AddYears(iEta) > dataFine) Then iEta -= 1
                             durataMed += iEta
                         End If
                     End If
