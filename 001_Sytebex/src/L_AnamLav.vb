@@ -74,10 +74,9 @@ Partial Public Class L_AnamLav
                     ' With a template and no record to replace, the template's dates are dropped:
                     ' the start becomes today and the end is blank.
                     If _codiceDaSostituire = 0 Then
-                        ' This keeps the first 10 characters of the current culture's date string,
-                        ' e.g. a dd/MM/yyyy date without its time. A shorter culture format makes
-                        ' Substring throw, which the Catch reports.
-                        DateTimePickerDataInizio.Text = Now.Date.ToString.Substring(0, 10)
+                        ' This sets today's date, without its time, whatever the culture's date
+                        ' format.
+                        DateTimePickerDataInizio.Value = Now.Date
                         MaskedTextBoxDataFine.Text = ""
                     End If
                 Else
