@@ -25,10 +25,9 @@ Partial Public Class L_Visita
                 If codiceModello <> 0 Then
                     Carica(codiceModello)
                     ' When _codiceDaSostituire is 0, the template's date is replaced by today's.
-                    ' This keeps the first 10 characters of the current culture's date-time string
-                    ' as the date part.
+                    ' The picker's value is set directly to today's date, with no time part.
                     If _codiceDaSostituire = 0 Then
-                        DateTimePickerData.Text = Now().Date.ToString.Substring(0, 10)
+                        DateTimePickerData.Value = Now().Date
                     End If
                 Else
                     ' A blank new visit counts as active. In the template branch _recordAttivo is
