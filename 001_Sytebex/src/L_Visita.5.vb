@@ -134,7 +134,7 @@ Partial Public Class L_Visita
                 rec.ri(0) = "0"
             ElseIf RadioButtonRI_1.Checked Then
                 rec.ri(0) = "1"
-            ElseIf RadioButtonRischi_2.Checked Then
+            ElseIf RadioButtonRI_2.Checked Then
                 rec.ri(0) = "2"
             End If
             If TextBoxR2.Text <> "" Then rec.ri(1) = TextBoxR2.Text
@@ -292,7 +292,7 @@ Partial Public Class L_Visita
         Try
             FunzioniStampa.stampaSingola(FunzioniStampa.TipoStampa.lav_visita, codice, 0, True, False)
         Catch ex As Exception
-
+            FunzioniGen.ExceptionMessage(ex)
         End Try
     End Sub
 
