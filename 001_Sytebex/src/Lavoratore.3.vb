@@ -1,6 +1,8 @@
 Partial Public Class Lavoratore
     Inherits System.Windows.Forms.Form
 
+    Private _saltaAttivazione As Boolean = False
+
     ''' <summary>
     ''' Reloads the worker's file and every tab list. Filters, search boxes and grid visibility are
     ''' reset only when attivaForm is False. Activation passes True, so a user's filter survives
@@ -73,11 +75,10 @@ Partial Public Class Lavoratore
             ' restriction.
             CambiaStato()
 
-            Label_SA_01.Font = New Font(Label_SA_01.Font, FontStyle.Bold)
-            Label_SA_02.Font = New Font(Label_SA_02.Font, FontStyle.Bold)
-            Label_SA_03.Font = New Font(Label_SA_03.Font, FontStyle.Bold)
-            ' Appends to the current caption instead of replacing it. Each call to Aggiorna,
-            ' including every activation, adds another " - " and name.
+            If Not Label_SA_01.Font.Bold Then Label_SA_01.Font = New Font(Label_SA_01.Font, FontStyle.Bold)
+            If Not Label_SA_02.Font.Bold Then Label_SA_02.Font = New Font(Label_SA_02.Font, FontStyle.Bold)
+            If Not Label_SA_03.Font.Bold Then Label_SA_03.Font = New Font(Label_SA_03.Font, FontStyle.Bold)
+            ' LeggiLabel has just reset the caption, so the name is added once.
             Text = Text & " - " & archivioDB.GetAttributo("L_nomeNascita", codiceLavoratore, #1/1/1900#, #1/1/1900#, "", 0)
 
             MainMenu.ProgressBar_Incrementa()
@@ -238,6 +239,7 @@ Partial Public Class Lavoratore
         Catch ex As Exception
             ' Reports the error and leaves the form open. Tabs not yet reached keep the data from
             ' the previous load.
+            _saltaAttivazione = True
             ExceptionMessage(ex)
         Finally
             MainMenu.ProgressBar_Disattiva()
@@ -246,10 +248,15 @@ Partial Public Class Lavoratore
 
     ''' <summary>
     ''' Activated fires every time the form regains focus. Each return to the window therefore
-    ''' re-runs all per-tab queries, keeping the user's filters.
+    ''' re-runs all per-tab queries, keeping the user's filters, except the one return that follows
+    ''' a failed refresh.
     ''' </summary>
     Private Sub Lavoratore_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Aggiorna(True)
+        If _saltaAttivazione Then
+            _saltaAttivazione = False
+        Else
+            Aggiorna(True)
+        End If
     End Sub
 
     ''' <summary>
