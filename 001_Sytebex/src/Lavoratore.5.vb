@@ -62,6 +62,8 @@ Partial Public Class Lavoratore
                             filtro = filtro & "Tipo LIKE '" & TogliApici(testo) & "*'"
                         Case 12
                             filtro = filtro & "Tipo LIKE '" & TogliApici(testo) & "*'"
+                        Case Else
+                            If filtro <> "" Then filtro = filtro.Substring(0, filtro.Length - 5)
                     End Select
                 End If
             End If
