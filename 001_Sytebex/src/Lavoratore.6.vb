@@ -82,9 +82,9 @@ Partial Public Class Lavoratore
             ' Takes the first 10 characters of the date's current-culture string, so this assumes
             ' a format whose date part is exactly 10 characters long (for example dd/MM/yyyy).
             TextBoxDataNascita.Text = rk.n_data.ToString.Substring(0, 10)        ' data di nascita
-            ' Subtracts calendar years only. Someone born 31/12/1980 and viewed on 01/01/2020
-            ' shows 40, not 39.
-            TextBoxEta.Text = Now.Year - rk.n_data.Year						' eta'
+            ' Subtracts calendar years, less one when this year's birthday is still ahead.
+            ' Someone born 31/12/1980 and viewed on 01/01/2020 shows 39.
+            TextBoxEta.Text = Now.Year - rk.n_data.Year - If(rk.n_data.Date.AddYears(Now.Year - rk.n_data.Year) > Now.Date, 1, 0)						' eta'
             TextBoxCF.Text = rk.cf									' codice fiscale
 
             ' descrizione semafori
@@ -310,14 +310,16 @@ Partial Public Class Lavoratore
                     ' CDbl parses with the current culture, so the decimal separator returned by
                     ' calcolaBMI must match it.
                     bmi_double = CDbl(BMI)
-                    ' The bands leave gaps. A BMI below 18.5, or one between 24.9 and 25 such as
-                    ' 24.95, keeps the neutral icon. For example, 27.3 gives orange and 31 gives
+                    ' The bands cover every value. A BMI below 18.5 gives orange, 18.5 to under
+                    ' 25 green, 25 to under 30 orange. For example, 27.3 gives orange and 31 gives
                     ' red.
-                    If (bmi_double >= 18.5 And bmi_double <= 24.9) Then
-                        PictureBox_SA_01.Image = My.Resources.verde
-                    ElseIf (bmi_double >= 25 And bmi_double <= 29.9) Then
+                    If (bmi_double < 18.5) Then
                         PictureBox_SA_01.Image = My.Resources.arancione
-                    ElseIf (bmi_double >= 30) Then
+                    ElseIf (bmi_double < 25) Then
+                        PictureBox_SA_01.Image = My.Resources.verde
+                    ElseIf (bmi_double < 30) Then
+                        PictureBox_SA_01.Image = My.Resources.arancione
+                    Else
                         PictureBox_SA_01.Image = My.Resources.rosso
                     End If
                 End If
