@@ -639,8 +639,8 @@ Public Structure Record_Lav_Giudizi
                 Return items
             Catch ex As Exception
                 FunzioniGen.ExceptionMessage(ex)
-                ReDim items(3)
-                For i As Integer = 0 To 3
+                ReDim items(4)
+                For i As Integer = 0 To 4
                     items(i) = ""
                 Next
                 Return items
