@@ -66,7 +66,7 @@ Partial Public Class MainMenu
             ' The typed text is compared numerically with the option numbers shown above, so the
             ' menu text and these Case values must stay in step. The "Esci" number matches no
             ' active branch, so choosing it does nothing.
-            Select Case operaz
+            Select Case If(IsNumeric(operaz), CDbl(operaz), -1)
                 Case 0
                     Process.Start(siteUrl)
                 Case 1
