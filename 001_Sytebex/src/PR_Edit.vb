@@ -329,7 +329,7 @@ Public Class PR_Edit
                 Aggiorna()
             End If
         Catch ex As Exception
-
+            FunzioniGen.ExceptionMessage(ex)
         End Try
     End Sub
 
@@ -770,7 +770,7 @@ Public Class PR_Edit
                 Aggiorna()
             End If
         Catch ex As Exception
-
+            FunzioniGen.ExceptionMessage(ex)
         End Try
     End Sub
 
