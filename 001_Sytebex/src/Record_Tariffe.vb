@@ -12,6 +12,7 @@ Public Structure Record_Tariffe
 
         If flagDefault = True Then defStringa = "@@@@@"
 
+        Me.codice = 0
         Me.anno = 0
         Me.codDitta = 0
         Me.prestazione = defStringa
