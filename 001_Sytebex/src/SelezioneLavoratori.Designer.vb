@@ -378,7 +378,7 @@ Partial Class SelezioneLavoratori
         'RadioButton_1_maschio
         '
         Me.RadioButton_1_maschio.AutoSize = True
-        Me.RadioButton_1_maschio.Checked = True
+        Me.RadioButton_1_maschio.Checked = False
         Me.RadioButton_1_maschio.Location = New System.Drawing.Point(328, 15)
         Me.RadioButton_1_maschio.Name = "RadioButton_1_maschio"
         Me.RadioButton_1_maschio.Size = New System.Drawing.Size(65, 17)
