@@ -153,6 +153,9 @@ Public Class Database
       Catch ex As Exception
 
       End Try
+      _transazioneAperta = False
+      _oleDbTrans = Nothing
+      _sqlDbTrans = Nothing
     End If
   End Sub
 
@@ -351,9 +354,11 @@ Public Class Database
       Select Case _tipoDB
         Case DbType.MsAccess
           Dim da As New OleDb.OleDbDataAdapter(qry, _oleDbConn)
+          If _transazioneAperta Then da.SelectCommand.Transaction = _oleDbTrans
           da.Fill(ms)
         Case DbType.SqlServer
           Dim da As New SqlClient.SqlDataAdapter(qry, _sqlDbConn)
+          If _transazioneAperta Then da.SelectCommand.Transaction = _sqlDbTrans
           da.Fill(ms)
         Case Else
           Return Nothing

@@ -187,31 +187,23 @@ End Class
 ''' </summary>
 Public MustInherit Class AdattatoreSqlite
 
-  Private _sql As String
-  Private _conn As ConnessioneSqlite
-
   Private _comando As ComandoSqlite
-
-  Protected Sub New(sql As String, conn As ConnessioneSqlite)
-    _sql = sql
-    _conn = conn
-  End Sub
 
   Protected Sub New(comando As ComandoSqlite)
     _comando = comando
   End Sub
 
+  ReadOnly Property SelectCommand As ComandoSqlite
+    Get
+      Return _comando
+    End Get
+  End Property
+
   Function Fill(ds As DataSet) As Integer
     Dim n As Integer
-    If _comando IsNot Nothing Then
-      Using da As New SqliteDataAdapter(_comando.Prepara(Dialetto.Traduci(_comando.CommandText)))
-        n = da.Fill(ds)
-      End Using
-    Else
-      Using da As New SqliteDataAdapter(Dialetto.Traduci(_sql), _conn._conn)
-        n = da.Fill(ds)
-      End Using
-    End If
+    Using da As New SqliteDataAdapter(_comando.Prepara(Dialetto.Traduci(_comando.CommandText)))
+      n = da.Fill(ds)
+    End Using
     ' Gli interi di SQLite (Int64) diventano Int32, i codici Integer del programma: così le liste
     ' legate ai codici trovano il valore che i form impostano (SelectedValue = codice)
     Dim tabelle As New List(Of DataTable)

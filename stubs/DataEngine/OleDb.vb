@@ -57,7 +57,7 @@ Namespace OleDb
     Inherits AdattatoreSqlite
 
     Sub New(sql As String, conn As OleDbConnection)
-      MyBase.New(sql, conn)
+      MyBase.New(New OleDbCommand(conn) With {.CommandText = sql})
     End Sub
 
     Sub New(selectCommand As OleDbCommand)

@@ -78,7 +78,7 @@ Namespace SqlClient
     Inherits AdattatoreSqlite
 
     Sub New(sql As String, conn As SqlConnection)
-      MyBase.New(sql, conn)
+      MyBase.New(New SqlCommand(conn) With {.CommandText = sql})
     End Sub
 
     Sub New(selectCommand As SqlCommand)
