@@ -75,6 +75,11 @@ Public Class DatabaseTests
     _db.Chiudi()
     Assert.True(_db.Apri())
     Assert.Equal("Confermata", _db.QueryScalar("SELECT RagSoc FROM a_Ditte WHERE RagSoc = 'CONFERMATA'"))
+    ' una transazione lasciata aperta finisce con la connessione: riaperta, i comandi vanno a buon fine
+    _db.TransBegin(False)
+    _db.Chiudi()
+    Assert.True(_db.Apri())
+    Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Ditte VALUES (0, 2, 'Dopo', Null)"))
   End Sub
 
   <Fact>
