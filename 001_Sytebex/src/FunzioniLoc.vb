@@ -633,6 +633,7 @@ Module FunzioniLoc
 
         Catch ex As Exception
             ExceptionMessage(ex)
+            dbFile.Chiudi()
             Return -1
         End Try
 
