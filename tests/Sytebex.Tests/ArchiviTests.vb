@@ -237,6 +237,19 @@ Public Class ArchiviTests
   End Sub
 
   <Fact>
+  Sub ArchivioConVersioneIlleggibileNonImpedisceDiAprirneUnAltro()
+    Dim nomeFile As String = NuovoWsx("Illeggibile")
+    Dim db As New Database
+    Assert.Equal(119S, ApriFileAccess(db, nomeFile, "wsx"))
+    Assert.True(db.EseguiComando("UPDATE a_Parametri SET Valore = 'abc' WHERE Codice = 1") >= 0)
+    db.Chiudi()
+    Assert.Equal(0, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, nomeFile))
+    Assert.Contains(_messaggi, Function(m) m.Contains("ERRORE"))
+    _messaggi.Clear()
+    Assert.Equal(1, ApriArchivio(archivioDB, DataAccess.Database.DbType.MsAccess, 0, 0, NuovoWsx("Buono")))
+  End Sub
+
+  <Fact>
   Sub ManutenzioneEliminaRimossiEOrfani()
     Dim a As DbArchivio = Apri(NuovoWsx("Manutenzione"))
     Dim attiva As Integer = NuovaDitta(a, "Attiva")
