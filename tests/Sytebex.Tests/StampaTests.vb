@@ -106,6 +106,30 @@ Public Class StampaTests
     Assert.Contains("VERDI LUCA", s.Righe)
   End Sub
 
+  <Fact>
+  Sub VisitaConIrradiazioneInterna()
+    Dim v As New Record_Lav_Visite
+    v.Reset(True)
+    v.codLav = _lav : v.data = #5/6/2026# : v.tipo = "PERIODICA" : v.tipoRischio = 0 : v.ri(0) = "1" : v.attivo = "S"
+    Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_visita, archivioDB.Table_LavVisite_Insert(v)))
+    Assert.Contains("|Irradiazione interna|", s.Righe)
+  End Sub
+
+  <Fact>
+  Sub VisitaSenzaEtaDellaMenopausa()
+    Dim lav As Integer = NuovoLavoratoreProva("BIANCHI ANNA", "F", #3/4/1980#)
+    Dim f As New Record_Lav_AnamFis
+    f.Reset(True)
+    f.codLav = lav : f.menarca = 12 : f.attivo = "S"
+    Assert.True(archivioDB.Table_LavAnamFis_Insert(f) > 0)
+    Dim v As New Record_Lav_Visite
+    v.Reset(True)
+    v.codLav = lav : v.data = #5/6/2026# : v.tipo = "PRIMA VISITA" : v.attivo = "S"
+    Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_visita, archivioDB.Table_LavVisite_Insert(v)))
+    Assert.Contains("Età del Menarca [Anni] 12", s.Righe)
+    Assert.DoesNotContain("Menopausa [Anni]", s.Righe)
+  End Sub
+
   <Theory>
   <InlineData(204, "A", "regEspostiA.rpt")>
   <InlineData(204, "B", "regEspostiB.rpt")>
