@@ -91,6 +91,19 @@ Public Class StampaTests
     Assert.Contains("02/07/2026", s.Righe)
   End Sub
 
+  <Fact>
+  Sub CertificatoConProtocolloDiDodiciEsami()
+    Dim a As New Record_Lav_AnamLav
+    a.Reset(True)
+    a.codLav = _lav : a.inizio = #1/1/2020# : a.descrDitta = "ACME SPA" : a.mansione = "MAGAZZINIERE" : a.attivo = "S"
+    For i As Integer = 0 To 11
+      a.esami(i) = "ESAME " & (i + 1) : a.periodi(i) = 12
+    Next
+    Assert.True(archivioDB.Table_LavAnamLav_Insert(a) > 0)
+    Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_certificato, _lav, "01/07/2026", "02/07/2026"))
+    Assert.Contains("ESAME 12 (12)", s.Righe)
+  End Sub
+
   <Theory>
   <InlineData(107, "cartSan.rpt", "VERDI LUCA")>
   <InlineData(103, "docSan.rpt", "")>
