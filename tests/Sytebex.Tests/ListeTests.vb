@@ -35,4 +35,17 @@ Public Class ListeTests
     Assert.True(_modali.Count = 1, String.Join(" | ", _modali))
   End Sub
 
+  <Fact>
+  Sub LaVisitaSalvaIlTerzoValoreDiRI()
+    Dim lav As Integer = NuovoLavoratoreProva("NERI PAOLO", "M", #3/4/1980#)
+    _timer.Start()
+    Using f As New L_Visita With {.codice = 0, .codiceLavoratore = lav}
+      f.Show()
+      f.TextBoxTipo.Text = "PREVENTIVA"
+      f.RadioButtonRI_2.Checked = True
+      f.SalvaToolStripButton.PerformClick()
+      Assert.Equal("2", archivioDB.Table_LavVisite_Get(f.codice, False).ri(0))
+    End Using
+  End Sub
+
 End Class
