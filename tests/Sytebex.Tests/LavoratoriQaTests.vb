@@ -113,6 +113,15 @@ Public Class LavoratoriQaTests
   End Sub
 
   <Fact>
+  Sub LEtaNonContaIlCompleannoAncoraDaVenire()
+    Using f As New Lavoratore With {.codiceLavoratore = NuovoLavoratoreProva("GIALLI ROSA", "F", Today.AddYears(-40).AddDays(1))}
+      f.Show()
+      f.Aggiorna()
+      Assert.Equal("39", f.TextBoxEta.Text)
+    End Using
+  End Sub
+
+  <Fact>
   Sub IlGraficoAudiometricoDisegnaIValoriDellEsame()
     ApriGraficoAudiometria(NuovaAudiometria("20"), True)
     ApriGraficoAudiometria(NuovaAudiometria("60"), True)
