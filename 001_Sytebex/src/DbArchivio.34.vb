@@ -312,7 +312,11 @@ Partial Public Class DbArchivio
                 End If
 
                 If (result > 0) Then
-                    Ri_Dis_Attiva("L_AnamLav", Codice, "N", False)
+                    If (Ri_Dis_Attiva("L_AnamLav", Codice, "N", False) < 0) Then
+                        _db.TransRollBack()
+                        flagTrans = False
+                        Return -1
+                    End If
                 End If
             Next
 
@@ -384,7 +388,7 @@ Partial Public Class DbArchivio
                     End If
 
                     If (rowCount > 0) Then
-                        Ri_Dis_Attiva("D_Allegato", Codice, "N", False)
+                        rowCount = Ri_Dis_Attiva("D_Allegato", Codice, "N", False)
                     End If
                 Else
                     Dim record As Record_Lav_Allegati
@@ -416,11 +420,12 @@ Partial Public Class DbArchivio
                     End If
 
                     If (rowCount > 0) Then
-                        Ri_Dis_Attiva("L_Allegato", Codice, "N", False)
+                        rowCount = Ri_Dis_Attiva("L_Allegato", Codice, "N", False)
                     End If
                 End If
 
-                ' Any negative insert result undoes every path already rewritten in this call.
+                ' Any negative insert or deactivation result undoes every path already rewritten
+                ' in this call.
                 If (rowCount < 0) Then
                     _db.TransRollBack()
                     flagTrans = False
