@@ -115,7 +115,7 @@ Partial Public Class DbArchivio
 
             Cursore.Chiudi()
 
-            For j = 0 To 11
+            For j = 11 To 0 Step -1
 
                 If result.esami(j) = "" Or result.esami(j) = "@@@@@" Then
 
