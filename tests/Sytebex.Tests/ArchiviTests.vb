@@ -335,8 +335,8 @@ Public Class ArchiviTests
     Assert.True(systemDB.PR_Importa(listaLib, listaLink) > 0)
   End Sub
 
-  <Fact>
-  Sub ImportaArchivio2xInUnNuovoArchivio()
+  ''' <summary>Archivio Sytebex 2.x (.was) con una ditta, un paziente e la sua anagrafica, più le righe date</summary>
+  Private Function Archivio2x(ParamArray altre() As String) As String
     Dim colDitte As String = "Codice INTEGER, Livello INTEGER, CodPadre INTEGER, Visite_Period INTEGER, " & String.Join(", ",
       Split("Ateco CC Cap_Ditta Cap_Stabil CodComStab Cod_Fiscal CodcomDitt Com_Ditta Com_Stabil Commenti Data_Mod DatoreLav Denominaz Fax_Ditta Fax_Stabil Istat Labor_Rif Med_CF Med_Email Med_Ind Med_Tel Medico Part_Iva Prv_Ditta Prv_Stabil Settore Tel_Ditta Tel_Stabil Tipo_Prod Usl Via_Ditta Via_Stabil Visite_Compl Visite_Inizio").Select(Function(c) c & " TEXT"))
     Dim colAnagr As String = "Codice INTEGER, CodPaz INTEGER, Data_Nasc DATETIME, " & String.Join(", ",
@@ -350,12 +350,28 @@ Public Class ArchiviTests
     For Each tabella In Split("CliCiclo DitteFile DitteGruppi CliSorve DitteVisite CliFile CliFoto CliAnFam CliAnFis CliAnLav CliAnRem CliEsami CliInfMp CliVacc Visite File Tariffe")
       comandi.Add("CREATE TABLE " & tabella & " (Codice INTEGER)")
     Next
-    Dim was As String = NuovoMdb("Vecchio.was", comandi.ToArray)
+    comandi.AddRange(altre)
+    Return NuovoMdb("Vecchio.was", comandi.ToArray)
+  End Function
+
+  <Fact>
+  Sub ImportaArchivio2xInUnNuovoArchivio()
+    Dim was As String = Archivio2x()
     Dim a As DbArchivio = Apri(NuovoWsx("Importato"))
     Dim nr As Integer
     Assert.True(a.ImportaArchivioSytebex_2x(was, nr))
     Assert.Equal({"Vecchia Ditta"}, Ditte(a))
     Assert.Equal("Grigi Ugo", a.Table_Lav_Get(a.GetElencoCodici("ElencoRec_lav", 0).Single, True).nome)
+  End Sub
+
+  <Fact>
+  Sub ImportaArchivio2xConUnAnagraficaSenzaPaziente()
+    ' un'anagrafica senza paziente dopo un'altra: crea il suo lavoratore e non annulla l'importazione
+    Dim was As String = Archivio2x("INSERT INTO CliAnagr (Codice, Nome, Sesso, Data_Nasc, CC) VALUES (4, 'Rosa Lia', 'F', '1985-02-03', 'S')")
+    Dim a As DbArchivio = Apri(NuovoWsx("Importato"))
+    Dim nr As Integer
+    Assert.True(a.ImportaArchivioSytebex_2x(was, nr))
+    Assert.Equal({"Grigi Ugo", "Rosa Lia"}, a.GetElencoCodici("ElencoRec_lav", 0).Select(Function(c) a.Table_Lav_Get(c, True).nome).OrderBy(Function(n) n))
   End Sub
 
 End Class
