@@ -374,4 +374,25 @@ Public Class ArchiviTests
     Assert.Equal({"Grigi Ugo", "Rosa Lia"}, a.GetElencoCodici("ElencoRec_lav", 0).Select(Function(c) a.Table_Lav_Get(c, True).nome).OrderBy(Function(n) n))
   End Sub
 
+  <Fact>
+  Sub EsportazioneLeonardoDiChiNonBeveSuperalcolici()
+    Dim a As DbArchivio = Apri(NuovoWsx("Esporta"))
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = NuovoLavoratore(a, "Viola Carla", NuovaDitta(a, "Azzurri srl"))
+    visita.data = #3/2/2024# : visita.tipo = "PERIODICA" : visita.superalcol = "N" : visita.attivo = "S"
+    Assert.True(a.Table_LavVisite_Insert(visita, True) > 0)
+    ' la riga di Leonardo è quella del giudizio, con la visita di quel giorno
+    Dim giudizio As New Record_Lav_Giudizi
+    giudizio.Reset(True)
+    giudizio.codLav = visita.codLav : giudizio.data = visita.data : giudizio.attivo = "S"
+    Assert.True(a.Table_LavGiudizi_Insert(giudizio, True) > 0)
+    Dim leo As String = NuovoMdb("ExportLeo.mdb", "CREATE TABLE Leonardo (" & String.Join(", ", Enumerable.Range(1, 150).Select(Function(i) "C" & i & " TEXT")) & ")")
+    Dim db As New Database
+    ApriFileAccess(db, leo, "mdb")
+    Assert.True(a.EsportaDatiLeo(db))
+    db.Chiudi()
+    Assert.Equal({"Superalcolici: No"}, Valori(leo, "SELECT C34 FROM Leonardo"))
+  End Sub
+
 End Class
