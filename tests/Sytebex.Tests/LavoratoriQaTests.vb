@@ -58,6 +58,20 @@ Public Class LavoratoriQaTests
   End Sub
 
   <Fact>
+  Sub GliEsamiDellAnamnesiLavorativaSalgonoAlPostoDiQuelliVuoti()
+    Using f As New L_AnamLav With {.codiceLavoratore = _lav}
+      f.Show()
+      f.TextBoxAltraDitta.Text = "Officina Rossi"
+      f.ComboBoxMansione.Text = "Saldatore"
+      f.TextBoxEsame1.Text = "Spirometria"
+      f.TextBoxEsame4.Text = "Audiometria"
+      f.SalvaToolStripButton.PerformClick()
+      Assert.Empty(_messaggi)
+      Assert.Equal({"Spirometria", "Audiometria", "", ""}, archivioDB.Table_LavAnamLav_Get(f.codice, False).esami.Take(4))
+    End Using
+  End Sub
+
+  <Fact>
   Sub IlQuestionarioMostraLaSuaPagina()
     Dim es As New Record_Lav_Visite_Esami
     es.Reset(True, 6)
