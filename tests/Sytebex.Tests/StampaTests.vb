@@ -185,6 +185,18 @@ Public Class StampaTests
   End Sub
 
   <Fact>
+  Sub VaccinazioneSenzaPrimaDoseTitolaConLaDoseFatta()
+    Dim v As New Record_Lav_Vaccinazioni
+    v.Reset(True)
+    v.codLav = _lav : v.tipo = "ANTITETANICA" : v.data(1) = #2/10/2026# : v.attivo = "S"
+    Dim codice As Integer = archivioDB.Table_LavVaccinazioni_Insert(v)
+    Assert.True(codice > 0)
+    Dim titolo As String = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_vaccinazione, codice)).Testata("Titolo").ToString
+    Assert.Contains("2026", titolo)
+    Assert.DoesNotContain("1900", titolo)
+  End Sub
+
+  <Fact>
   Sub LibrettoSanitarioSenzaRigheSalvaSoloLaTestata()
     Dim id As Integer = Stampa(FunzioniStampa.TipoStampa.lav_librettoSanitario, _lav)
     Assert.Equal("({TestataGen.ID}=" & id & ")", CType(Menu.MdiChildren.Last, Stampe).ReportViewer.ViewTimeSelectionFormula)
