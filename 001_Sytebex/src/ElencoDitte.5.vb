@@ -328,10 +328,7 @@ Partial Public Class ElencoDitte
             elencoStampa_Tes.numColonne = 2
             elencoStampa_Tes.titolo = FunzioniLoc.systemDB.VociLingua(5210, "Menu gestione Aziende")
             elencoStampa_Det.intestazioneElenco = FunzioniLoc.systemDB.VociLingua(9999, "Aziende")
-            ' Substring(0, 10) keeps only the first ten characters of the date-and-time string.
-            ' That is the whole date only for a ten-character date pattern such as dd/MM/yyyy;
-            ' other culture formats print a partial or mixed value.
-            Dati_da_stampare = FunzioniLoc.systemDB.VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+            Dati_da_stampare = FunzioniLoc.systemDB.VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
             elencoStampa_Tes.righeTestata.Add(Dati_da_stampare)
             Dati_da_stampare = FunzioniLoc.systemDB.VociLingua(3771, "Archivio") & ": " & FunzioniLoc.archivioDB.NomeArchivioSenzaPath
             elencoStampa_Tes.righeTestata.Add(Dati_da_stampare)
