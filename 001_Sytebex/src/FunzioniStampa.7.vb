@@ -254,7 +254,7 @@ Partial Module FunzioniStampa
             actRiga.riga = numRiga
             actStampa.elencoRighe.Add(actRiga)
 
-            valStringa = systemDB.VociLingua(4410, "Nel Periodo dal") & " " & dataInizio.ToString.Substring(0, 10) & " " & systemDB.VociLingua(4411, "al") & " " & dataFine.ToString.Substring(0, 10)
+            valStringa = systemDB.VociLingua(4410, "Nel Periodo dal") & " " & dataInizio.ToShortDateString & " " & systemDB.VociLingua(4411, "al") & " " & dataFine.ToShortDateString
             valStringa = valStringa & " " & systemDB.VociLingua(4412, "sono stati eseguiti gli Accertamenti Sanitari Periodici presso l'azienda:")
 
             ' The loop ends only because DividiRighe shortens valStringa on each call. Each pass
