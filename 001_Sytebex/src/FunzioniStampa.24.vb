@@ -61,7 +61,7 @@ Partial Module FunzioniStampa
             Do While mioRecordLavVaccinazioni.data(indTitolo) = #1/1/1900#
                 indTitolo += 1
             Loop
-            actStampa.titolo = Left("Soltevik 2000 NE - " & systemDB.get_VociLingua(5263, "Vaccinazione del") & " " & mioRecordLavVaccinazioni.data(indTitolo).ToString.Substring(0, 10), 50)
+            actStampa.titolo = Left("Soltevik 2000 NE - " & systemDB.get_VociLingua(5263, "Vaccinazione del") & " " & mioRecordLavVaccinazioni.data(indTitolo).ToShortDateString, 50)
 
             ' docKey(6) holds the worker's name and is printed again in the worker row below.
             actStampa.docKey(5) = mioRecordLavVaccinazioni.codLav.ToString
@@ -104,10 +104,9 @@ Partial Module FunzioniStampa
             'datanascita
             actRecDet.ore(6) = Left(systemDB.get_VociLingua(9999, "Data nascita:"), 100)
             DatiEstratti = archivioDB.GetAttributo("L_nascita", mioRecordLavVaccinazioni.codLav, #1/1/1900#, #1/1/1900#, "", 0)
-            ' Only a parseable birth date is printed. Substring keeps the first 10 characters, so
-            ' with a dd/MM/yyyy culture "15/03/1970 00:00:00" becomes "15/03/1970".
+            ' Only a parseable birth date is printed, as a short date without its time.
             If IsDate(DatiEstratti) Then
-                DatiEstratti = DatiEstratti.Substring(0, 10)
+                DatiEstratti = CDate(DatiEstratti).ToShortDateString
             Else
                 DatiEstratti = ""
             End If
@@ -150,7 +149,7 @@ Partial Module FunzioniStampa
                     actRecDet.ore(6) = Left(systemDB.get_VociLingua(3642 + index, "Dose " & (index + 1).ToString), 100)
                     ' When the dose was given elsewhere ("S" in prestExt), "   (EXT)" is added
                     ' after its date.
-                    actRecDet.ore(23) = Left(mioRecordLavVaccinazioni.data(index).ToString.Substring(0, 10) & strVaccinazione, 100)
+                    actRecDet.ore(23) = Left(mioRecordLavVaccinazioni.data(index).ToShortDateString & strVaccinazione, 100)
                     actStampa.elencoRighe.Add(actRecDet)
                 End If
             Next
@@ -197,7 +196,7 @@ Partial Module FunzioniStampa
             actRecDet.ore(6) = Left(systemDB.get_VociLingua(5245, "Prossima scadenza"), 100)
             ' An unset next due date leaves the value cell blank but still prints the label row.
             If mioRecordLavVaccinazioni.proxScadenza <> #1/1/1900# Then
-                actRecDet.ore(23) = Left(mioRecordLavVaccinazioni.proxScadenza.ToString.Substring(0, 10), 100)
+                actRecDet.ore(23) = Left(mioRecordLavVaccinazioni.proxScadenza.ToShortDateString, 100)
             End If
             actStampa.elencoRighe.Add(actRecDet)
 
@@ -562,7 +561,7 @@ Partial Module FunzioniStampa
                     oldIndice = rec.codLav
                     actRecDet.ore(0) = Left(rec.nome, 200)
                     actRecDet.ore(1) = Left(rec.sesso, 200)
-                    actRecDet.ore(2) = Left(rec.dataNasc.ToString.Substring(0, 10), 200)
+                    actRecDet.ore(2) = Left(rec.dataNasc.ToShortDateString, 200)
                     actRecDet.ore(10) = Left(rec.sede, 200)
                     actRecDet.ore(3) = Left(rec.mansione, 200)
                 End If
@@ -572,13 +571,13 @@ Partial Module FunzioniStampa
 
                 ' Unset last and next dates print "-" so the column is not left empty.
                 If rec.dataLast <> #1/1/1900# Then
-                    actRecDet.ore(5) = Left(rec.dataLast.ToString.Substring(0, 10), 200)
+                    actRecDet.ore(5) = Left(rec.dataLast.ToShortDateString, 200)
                 Else
                     actRecDet.ore(5) = "-"
                 End If
 
                 If rec.dataNext <> #1/1/1900# Then
-                    actRecDet.ore(6) = Left(rec.dataNext.ToString.Substring(0, 10), 200)
+                    actRecDet.ore(6) = Left(rec.dataNext.ToShortDateString, 200)
                 Else
                     actRecDet.ore(6) = "-"
                 End If
