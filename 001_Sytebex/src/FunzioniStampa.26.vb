@@ -98,7 +98,7 @@ Partial Module FunzioniStampa
                 xElenco.numColonne = 99
                 ' intestazione della stampa
                 xElenco.titolo = systemDB.get_VociLingua(9999, "Programmazione gruppi")
-                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
                 xElenco.righeTestata.Add(intestazione)
                 intestazione = systemDB.get_VociLingua(3771, "Archivio") & ": " & archivioDB.NomeArchivioSenzaPath
                 xElenco.righeTestata.Add(intestazione)
@@ -222,9 +222,8 @@ Partial Module FunzioniStampa
                     recordElenco.righeElenco.Add(riga)
                     ReDim riga(24)
                     riga(11) = Microsoft.VisualBasic.Left(systemDB.get_VociLingua(5288, "Periodicità") & ": " & gruppo.periodo.ToString & " " & systemDB.get_VociLingua(5201, "mesi"), 100)
-                    ' The start date keeps only the first 10 characters of its current-culture
-                    ' text, as does the extraction date in the header.
-                    riga(12) = Microsoft.VisualBasic.Left(systemDB.get_VociLingua(5289, "Inizio") & ": " & gruppo.dataInizio.ToString.Substring(0, 10), 100)
+                    ' The start date is a short date, as is the extraction date in the header.
+                    riga(12) = Microsoft.VisualBasic.Left(systemDB.get_VociLingua(5289, "Inizio") & ": " & gruppo.dataInizio.ToShortDateString, 100)
                     recordElenco.righeElenco.Add(riga)
                     totLav += elencoLav.Count
                     ReDim riga(24)
@@ -343,7 +342,7 @@ Partial Module FunzioniStampa
                 xElenco.tipo = "elencoDitte"
                 xElenco.numColonne = 99
                 xElenco.titolo = systemDB.get_VociLingua(5210, "Menu gestione Aziende")
-                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
                 xElenco.righeTestata.Add(intestazione)
                 intestazione = systemDB.get_VociLingua(3771, "Archivio") & ": " & archivioDB.NomeArchivioSenzaPath
                 xElenco.righeTestata.Add(intestazione)
@@ -409,7 +408,7 @@ Partial Module FunzioniStampa
                         recordElenco.righeElenco.Add(riga)
                         riga(10) = Microsoft.VisualBasic.Left(systemDB.get_VociLingua(9999, "Scadenza"), 100)
                         If rDitta.visite_inizio <> #1/1/1900# Then
-                            riga(23) = rDitta.visite_inizio.ToString.Substring(0, 10)
+                            riga(23) = rDitta.visite_inizio.ToShortDateString
                         End If
                         ReDim riga(24)
                         recordElenco.righeElenco.Add(riga)
@@ -530,7 +529,7 @@ Partial Module FunzioniStampa
                 xElenco.tipo = "elencoDitte"
                 xElenco.numColonne = 99
                 xElenco.titolo = systemDB.get_VociLingua(5210, "Menu gestione Aziende")
-                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+                intestazione = systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
                 xElenco.righeTestata.Add(intestazione)
                 intestazione = systemDB.get_VociLingua(3771, "Archivio") & ": " & archivioDB.NomeArchivioSenzaPath
                 xElenco.righeTestata.Add(intestazione)
