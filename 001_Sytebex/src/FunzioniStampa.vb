@@ -27,12 +27,9 @@ Partial Module FunzioniStampa
 
             recStampa.docKey(0) = CShort(401).ToString
             recStampa.docKey(1) = nomeReport
-            ' Substring(0, 10) keeps the date only when the current culture's short date is 10
-            ' characters long, as in dd/MM/yyyy; a shorter format lets the start of the time slip
-            ' in.
-            recStampa.docKey(2) = Now.Date.ToString.Substring(0, 10)
+            recStampa.docKey(2) = Now.ToShortDateString
             ' Default description: the title followed by the date in brackets.
-            recStampa.docKey(4) = titoloBackup & " (" & Now.Date.ToString.Substring(0, 10) & ")"
+            recStampa.docKey(4) = titoloBackup & " (" & Now.ToShortDateString & ")"
 
             esitoStampa = eseguiStampa(recStampa, flagAnteprima)
 
@@ -91,8 +88,8 @@ Partial Module FunzioniStampa
 
             recStampa.docKey(0) = CShort(404).ToString
             recStampa.docKey(1) = nomeReport
-            recStampa.docKey(2) = Now.Date.ToString.Substring(0, 10)
-            recStampa.docKey(4) = titoloBackup & " (" & Now.Date.ToString.Substring(0, 10) & ")"
+            recStampa.docKey(2) = Now.ToShortDateString
+            recStampa.docKey(4) = titoloBackup & " (" & Now.ToShortDateString & ")"
 
             esitoStampa = eseguiStampa(recStampa, flagAnteprima)
 
@@ -125,8 +122,8 @@ Partial Module FunzioniStampa
             If tipo = TipoStampa.lav_certificato And Not VersioniCustom.CustPermesso("certId_noFirmaUt") Then
                 ' The answers are passed on unchecked; a cancelled box gives an empty string and
                 ' the print still runs.
-                firmaCertId = InputBox(systemDB.VociLingua(5657, "Data di trasmissione del giudizio al Lavoratore"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.Date.ToString.Substring(0, 10))
-                firmaImprId = InputBox(systemDB.VociLingua(5658, "Data di trasmissione del giudizio al Datore di Lavoro"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.Date.ToString.Substring(0, 10))
+                firmaCertId = InputBox(systemDB.VociLingua(5657, "Data di trasmissione del giudizio al Lavoratore"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.ToShortDateString)
+                firmaImprId = InputBox(systemDB.VociLingua(5658, "Data di trasmissione del giudizio al Datore di Lavoro"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.ToShortDateString)
             ElseIf tipo = TipoStampa.ditta_relazione Then
                 ' dataDa and dataA keep #12/30/1899# for every type but this one.
                 InputRelazione(dataDa, dataA, elencoSport)
@@ -257,8 +254,8 @@ Partial Module FunzioniStampa
                 ' Dates are asked once, after the preview and save questions, and shared by every
                 ' document in the batch.
                 If tipo = TipoStampa.lav_certificato And Not VersioniCustom.CustPermesso("certId_noFirmaUt") Then
-                    firmaCertId = InputBox(systemDB.VociLingua(5657, "Data di trasmissione del giudizio al Lavoratore"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.Date.ToString.Substring(0, 10))
-                    firmaImprId = InputBox(systemDB.VociLingua(5658, "Data di trasmissione del giudizio al Datore di Lavoro"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.Date.ToString.Substring(0, 10))
+                    firmaCertId = InputBox(systemDB.VociLingua(5657, "Data di trasmissione del giudizio al Lavoratore"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.ToShortDateString)
+                    firmaImprId = InputBox(systemDB.VociLingua(5658, "Data di trasmissione del giudizio al Datore di Lavoro"), systemDB.VociLingua(1061, "Certificato di Idoneità"), Now.ToShortDateString)
                 ElseIf tipo = TipoStampa.ditta_relazione Then
                     InputRelazione(dataDa, dataA, elencoSport)
                     If elencoSport Is Nothing Then
