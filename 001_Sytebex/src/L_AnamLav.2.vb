@@ -528,10 +528,7 @@ Partial Public Class L_AnamLav
 
             _codiceDitta = 0
 
-            ' This relies on the current culture printing the date first, in exactly ten
-            ' characters, as with dd/MM/yyyy. With a shorter pattern such as d/M/yyyy, the cut
-            ' would include part of the time.
-            DateTimePickerDataInizio.Text = Now.Date.ToString.Substring(0, 10)
+            DateTimePickerDataInizio.Value = Now.Date
             MaskedTextBoxDataFine.Text = ""
             ' Only ComboBoxGruppo is guarded against an empty list. An empty Ditta, Contratto or
             ' Orario list makes SelectedIndex = 0 throw, and the fields after it are not cleared.
