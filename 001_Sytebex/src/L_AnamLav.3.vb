@@ -58,9 +58,7 @@ Partial Public Class L_AnamLav
             Me.codiceLavoratore = rec.codLav
 
             _codiceDitta = rec.codDitta
-            ' This keeps the first 10 characters of the culture-formatted date. That is the date
-            ' part only when the current culture prints dates in 10 characters, e.g. 05/03/2021.
-            Me.DateTimePickerDataInizio.Text = CDate(rec.inizio.Date).ToString.Substring(0, 10)
+            Me.DateTimePickerDataInizio.Value = rec.inizio.Date
 
             ' 1 January 1900 stands for "no end date" and leaves the end box empty.
             If rec.fine <> New DateTime(1900, 1, 1) Then
