@@ -20,7 +20,7 @@ Partial Public Class L_Visita
             '///////////////////////////////////////////////////////////////////
             '///
             '///  SEZIONE IDENTIFICAZIONE ---------------------------------------
-            DateTimePickerData.Text = vo.data.Date.ToString().Substring(0, 10)
+            DateTimePickerData.Value = vo.data.Date
             ' "@@@@@" marks missing text. In that case the box is not cleared and keeps what it
             ' held before, while the numeric fields below are emptied.
             If vo.tipo <> "@@@@@" Then TextBoxTipo.Text = vo.tipo
