@@ -80,9 +80,7 @@ Partial Public Class DbArchivio
 
                 If RecLav_Anagrafica.nome <> "@@@@@" Then valori(3) = RecLav_Anagrafica.nome
 
-                ' As with the judgment date, the first 10 characters of the date's culture text
-                ' are kept, and a shorter text throws.
-                If RecLav_Anagrafica.n_data <> #1/1/1900# Then valori(4) = RecLav_Anagrafica.n_data.ToString.Substring(0, 10)
+                If RecLav_Anagrafica.n_data <> #1/1/1900# Then valori(4) = RecLav_Anagrafica.n_data.ToShortDateString
 
                 valore = GetAttributo("L_maxAnamFam", progrAn, #1/1/1900#, #1/1/1900#, "", 0)
                 ' A code of "0" or non-numeric text leaves slots 14 and 15 empty.
@@ -322,10 +320,7 @@ Partial Public Class DbArchivio
                     RecLav_Giudizi = Table_LavGiudizi_Get(elencoGiudiziLavoratore.Item(numGiud - 1), True)
 
                     data = RecLav_Giudizi.data
-                    ' The first 10 characters of the date's culture text are taken, e.g.
-                    ' "05/03/2021 00:00:00" gives "05/03/2021". A shorter text throws, which ends
-                    ' the export through the Catch.
-                    valori(6) = data.ToString.Substring(0, 10)
+                    valori(6) = data.ToShortDateString
                     '' data giudizio
 
                     If RecLav_Giudizi.mansTipoGiudizio > 0 Then
@@ -471,7 +466,7 @@ Partial Public Class DbArchivio
                                     If vacc <> "" Then vacc &= "; "
                                     vacc &= RecLav_Vacc.tipo
                                     If dataVacc <> "" Then dataVacc &= "; "
-                                    dataVacc &= RecLav_Vacc.data(i).ToString.Substring(0, 10)
+                                    dataVacc &= RecLav_Vacc.data(i).ToShortDateString
                                 End If
                             End If
                         Next
