@@ -376,11 +376,7 @@ Partial Public Class DbArchivio
                     Do While Not rec.Eof
                         logDittaSopr = Nothing : logDittaSopr.Reset(True)
                         logDittaSopr.tipoRecord = "D_S" : logDittaSopr.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Sopralluogo")
-                        ' Keeps the first 10 characters of the date's text form, dropping the
-                        ' time. For example, "05/03/2012 00:00:00" becomes "05/03/2012". The
-                        ' result follows the current culture's date format. A shorter text makes
-                        ' Substring throw, and the Catch then ends the whole log.
-                        If rec.Campi("DataVisita").IsNull = False Then logDittaSopr.descrizione = rec.Campi("DataVisita").Valore.ToString.Substring(0, 10)
+                        If rec.Campi("DataVisita").IsNull = False Then logDittaSopr.descrizione = CDate(rec.Campi("DataVisita").Valore).ToShortDateString
                         logDittaSopr.codiceRecord = rec.Campi("Codice").Valore
                         logDittaSopr.codDitta = rec.Campi("Ditta").Valore
                         If rec.Campi("LastMod_Data").IsNull = False Then logDittaSopr.dataMod = rec.Campi("LastMod_Data").Valore
@@ -583,8 +579,7 @@ Partial Public Class DbArchivio
                     Do While Not rec.Eof
                         logLavDiarAss = Nothing : logLavDiarAss.Reset(True)
                         logLavDiarAss.tipoRecord = "L_DA" : logLavDiarAss.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Diario assistenziale")
-                        ' Same 10-character cut of the date text as the site-visit block.
-                        If rec.Campi("Data").IsNull = False Then logLavDiarAss.descrizione = rec.Campi("Data").Valore.ToString.Substring(0, 10)
+                        If rec.Campi("Data").IsNull = False Then logLavDiarAss.descrizione = CDate(rec.Campi("Data").Valore).ToShortDateString
                         logLavDiarAss.codiceRecord = rec.Campi("Codice").Valore
                         logLavDiarAss.codLav = rec.Campi("Lavoratore").Valore
                         If rec.Campi("LastMod_Data").IsNull = False Then logLavDiarAss.dataMod = rec.Campi("LastMod_Data").Valore
@@ -636,8 +631,7 @@ Partial Public Class DbArchivio
                     Do While Not rec.Eof
                         logLavGiudizi = Nothing : logLavGiudizi.Reset(True)
                         logLavGiudizi.tipoRecord = "L_G" : logLavGiudizi.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Giudizio")
-                        ' Same 10-character cut of the date text as the site-visit block.
-                        If rec.Campi("Data").IsNull = False Then logLavGiudizi.descrizione = rec.Campi("Data").Valore.ToString.Substring(0, 10)
+                        If rec.Campi("Data").IsNull = False Then logLavGiudizi.descrizione = CDate(rec.Campi("Data").Valore).ToShortDateString
                         logLavGiudizi.codiceRecord = rec.Campi("Codice").Valore
                         logLavGiudizi.codLav = rec.Campi("Lavoratore").Valore
                         If rec.Campi("LastMod_Data").IsNull = False Then logLavGiudizi.dataMod = rec.Campi("LastMod_Data").Valore
@@ -740,8 +734,7 @@ Partial Public Class DbArchivio
                     Do While Not rec.Eof
                         logLavVisite = Nothing : logLavVisite.Reset(True)
                         logLavVisite.tipoRecord = "L_VI" : logLavVisite.tipo = FunzioniLoc.systemDB.VociLingua(9999, "Visita")
-                        ' Same 10-character cut of the date text as the site-visit block.
-                        If rec.Campi("Data").IsNull = False Then logLavVisite.descrizione = rec.Campi("Data").Valore.ToString.Substring(0, 10)
+                        If rec.Campi("Data").IsNull = False Then logLavVisite.descrizione = CDate(rec.Campi("Data").Valore).ToShortDateString
                         logLavVisite.codiceRecord = rec.Campi("Codice").Valore
                         logLavVisite.codLav = rec.Campi("Lavoratore").Valore
                         If rec.Campi("LastMod_Data").IsNull = False Then logLavVisite.dataMod = rec.Campi("LastMod_Data").Valore
