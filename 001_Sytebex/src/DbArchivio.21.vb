@@ -195,7 +195,7 @@ Partial Public Class DbArchivio
 
             ' data di creazione archivio
             '
-            leggi1 = FunzioniLoc.systemDB.VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+            leggi1 = FunzioniLoc.systemDB.VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
             sql = "INSERT INTO ParametriEsportazione  VALUES (" & 1 & ",'" & TogliApici(leggi1) & "')"
 
             If fileStat.EseguiComando(sql) <= 0 Then
