@@ -230,9 +230,7 @@ Partial Public Class DbArchivio
             If dataModifica = #1/1/1900# Then 'data sconosciuta
                 frase = frase & "sconosciuta"
             Else
-                ' Takes the first 10 characters of the culture-formatted date-time, e.g.
-                ' "dd/MM/yyyy hh:mm:ss" gives "dd/MM/yyyy".
-                frase = frase & dataModifica.ToString.Substring(0, 10)
+                frase = frase & dataModifica.ToShortDateString
             End If
             frase = frase & vbCrLf
 
