@@ -296,11 +296,9 @@ Partial Public Class DbArchivio
             ' nomeDitta is reused here as the buffer for the worker's name.
             nomeDitta = cursor.Campi("Nome").Valore.ToString
             Dim nato As Date = cursor.Campi("Nato_Data").Valore
-            ' #1/1/1900# marks an unknown birth date, which is left out. Substring(0, 10) keeps
-            ' the date part of the culture-formatted text, e.g. "05/03/1970 00:00:00" gives
-            ' "05/03/1970", and assumes a 10-character short date.
+            ' #1/1/1900# marks an unknown birth date, which is left out.
             If nato <> #1/1/1900# Then
-              nomeDitta &= " (" & nato.ToString.Substring(0, 10) & ")"
+              nomeDitta &= " (" & nato.ToShortDateString & ")"
             End If
           End If
           cursor.Chiudi()
@@ -572,7 +570,7 @@ Partial Public Class DbArchivio
             If Not (valore Is DBNull.Value Or valore Is Nothing) Then
               If IsDate(valore) Then
                 If CDate(valore) <> #1/1/1900# Then
-                  Return valore.ToString.Substring(0, 10)
+                  Return CDate(valore).ToShortDateString
                 End If
               End If
             End If
@@ -693,12 +691,11 @@ Partial Public Class DbArchivio
             query &= " WHERE Archivio = " & _indiceArchivio.ToString
             query &= " AND Codice = " & visita.ToString
             valore = _db.QueryScalar(query)
-            ' The date comes back as the first 10 characters of the culture-formatted value, and
-            ' #1/1/1900# is treated as no date.
+            ' The date comes back as a short date, and #1/1/1900# is treated as no date.
             If Not (valore Is DBNull.Value Or valore Is Nothing) Then
               If IsDate(valore) Then
                 If CDate(valore) <> #1/1/1900# Then
-                  Return valore.ToString.Substring(0, 10)
+                  Return CDate(valore).ToShortDateString
                 End If
               End If
             End If
@@ -713,7 +710,7 @@ Partial Public Class DbArchivio
             If Not (valore Is DBNull.Value Or valore Is Nothing) Then
               If IsDate(valore) Then
                 If CDate(valore) <> #1/1/1900# Then
-                  Return valore.ToString.Substring(0, 10)
+                  Return CDate(valore).ToShortDateString
                 End If
               End If
             End If
@@ -790,7 +787,7 @@ Partial Public Class DbArchivio
             If Not (valore Is DBNull.Value Or valore Is Nothing) Then
               If IsDate(valore) Then
                 If CDate(valore) <> #1/1/1900# Then
-                  Return valore.ToString.Substring(0, 10)
+                  Return CDate(valore).ToShortDateString
                 End If
               End If
             End If
@@ -857,7 +854,7 @@ Partial Public Class DbArchivio
             End If
           End If
           If dataProxVisita <> #1/1/1900# Then
-            Return dataProxVisita.ToString.Substring(0, 10)
+            Return dataProxVisita.ToShortDateString
           Else
             Return ""
           End If
