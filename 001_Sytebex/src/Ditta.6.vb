@@ -66,9 +66,7 @@ Partial Public Class Ditta
             Me.TextBoxDatoreLav_NatoA.Text = ""
             Me.TextBoxCicloProd.Text = ""
             Me.TextBoxCommenti.Text = ""
-            ' Keeps only the first ten characters of the culture's date-and-time string. This
-            ' assumes the date part is exactly ten characters, as in dd/MM/yyyy.
-            Me.DateTimePickerVisiteInizio.Text = Now.Date.ToString.Substring(0, 10)
+            Me.DateTimePickerVisiteInizio.Value = Now.Date
             ' Default visit period for a new record.
             Me.MaskedTextBoxVisitePeriodo.Text = "12"
             Me.CheckBoxVisite_Complete.Checked = False
@@ -141,9 +139,7 @@ Partial Public Class Ditta
             Me.TextBoxMed_CF.Text = recDB.med_cf
             ' #1/1/1900# is the record's "no date" marker, and the mask is left empty for it.
             If recDB.med_dataNasc <> #1/1/1900# Then
-                ' Same ten-character date cut as in Reset. It relies on the culture putting a
-                ' ten-character date first.
-                Me.MaskedTextBoxMed_DataNasc.Text = recDB.med_dataNasc.ToString.Substring(0, 10)
+                Me.MaskedTextBoxMed_DataNasc.Text = recDB.med_dataNasc.ToString("dd/MM/yyyy")
             Else
                 Me.MaskedTextBoxMed_DataNasc.Text = ""
             End If
@@ -156,7 +152,7 @@ Partial Public Class Ditta
             ' #1/1/1900# means no birth date was stored, so the mask is cleared instead of
             ' showing it.
             If recDB.datoreLav_natoIl <> #1/1/1900# Then
-                Me.MaskedTextBoxDatoreLav_NatoIl.Text = recDB.datoreLav_natoIl.ToString.Substring(0, 10)
+                Me.MaskedTextBoxDatoreLav_NatoIl.Text = recDB.datoreLav_natoIl.ToString("dd/MM/yyyy")
             Else
                 Me.MaskedTextBoxDatoreLav_NatoIl.Text = ""
             End If
@@ -166,9 +162,9 @@ Partial Public Class Ditta
             ' The picker cannot show a year-1 date, so it shows today instead, as in Reset. The
             ' 1/1/1900 no-date marker is within its range and shown as it is.
             If recDB.visite_inizio <> New Date Then
-                Me.DateTimePickerVisiteInizio.Text = recDB.visite_inizio.ToString.Substring(0, 10)
+                Me.DateTimePickerVisiteInizio.Value = recDB.visite_inizio.Date
             Else
-                Me.DateTimePickerVisiteInizio.Text = Now.Date.ToString.Substring(0, 10)
+                Me.DateTimePickerVisiteInizio.Value = Now.Date
             End If
             Me.MaskedTextBoxVisitePeriodo.Text = recDB.visite_periodo.ToString
             ' Visits count as complete only when the flag is exactly "S".
