@@ -420,7 +420,7 @@ Partial Public Class ElencoDitte
 
             'righe testata
             'Estrazione del XX-XX-XXXX
-            riga = systemDB.get_VociLingua(3770, "Estrazione del") + " " + Now.Date.ToString.Substring(0, 10)
+            riga = systemDB.get_VociLingua(3770, "Estrazione del") + " " + Now.Date.ToShortDateString
             listaInfoStampa.righeTestata.Add(riga)
             'archivio
             riga = systemDB.get_VociLingua(3771, "Archivio") + ": " + archivioDB.NomeArchivioSenzaPath
