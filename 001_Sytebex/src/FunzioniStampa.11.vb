@@ -158,9 +158,7 @@ Partial Module FunzioniStampa
             numRiga += 1
             itemStampaDet.riga = numRiga
             itemStampaDet.ore(6) = Left(systemDB.VociLingua(4007, "Data di Nascita:"), 135)
-            ' Keeps the first 10 characters of the date text, which is the date part when the
-            ' format starts like 05/03/1980.
-            itemStampaDet.ore(11) = Left(recAnag.n_data.ToString.Substring(0, 10), 135)
+            itemStampaDet.ore(11) = Left(recAnag.n_data.ToShortDateString, 135)
             actStampa.elencoRighe.Add(itemStampaDet)
 
 
@@ -241,11 +239,11 @@ Partial Module FunzioniStampa
                 itemStampaDet.riga = numRiga
                 itemStampaDet.ore(6) = Left(systemDB.VociLingua(4011, "Data Assunzione:"), 135)
                 If recAnag.dataAssunzione <> #1/1/1900# Then
-                    itemStampaDet.ore(11) = Left(recAnag.dataAssunzione.ToString.Substring(0, 10), 135)
+                    itemStampaDet.ore(11) = Left(recAnag.dataAssunzione.ToShortDateString, 135)
                 End If
                 itemStampaDet.ore(8) = Left(systemDB.VociLingua(4012, "Data Inizio Mansione Attuale:"), 135)
                 If recAnamL.inizio <> #1/1/1900# Then
-                    itemStampaDet.ore(13) = Left(recAnamL.inizio.ToString.Substring(0, 10), 135)
+                    itemStampaDet.ore(13) = Left(recAnamL.inizio.ToShortDateString, 135)
                 End If
                 actStampa.elencoRighe.Add(itemStampaDet)
             End If
@@ -366,7 +364,7 @@ Partial Module FunzioniStampa
                         itemStampaDet.riga = numRiga
                         recEsami = archivioDB.Table_LavEsami_Get(codItem, False)
 
-                        stResp = recEsami.data.ToString.Substring(0, 10) & "  " & recEsami.tipo
+                        stResp = recEsami.data.ToShortDateString & "  " & recEsami.tipo
                         itemStampaDet.ore(4) = Left(stResp, 135)
 
                         stResp = systemDB.VociLingua(4229, "Esito:")
@@ -404,7 +402,7 @@ Partial Module FunzioniStampa
                         codItem = elencoCodUltimiRep.Item(maxEsami - 1)
                         recEsami = archivioDB.Table_LavEsami_Get(codItem, False)
 
-                        stResp = recEsami.data.ToString.Substring(0, 10) & "  " & recEsami.tipo
+                        stResp = recEsami.data.ToShortDateString & "  " & recEsami.tipo
                         itemStampaDet.ore(4) = Left(stResp, 135)
 
                         maxEsami += 1
@@ -412,7 +410,7 @@ Partial Module FunzioniStampa
                             codItem = elencoCodUltimiRep.Item(maxEsami - 1)
                             recEsami = archivioDB.Table_LavEsami_Get(codItem, False)
 
-                            stResp = recEsami.data.ToString.Substring(0, 10) & "  " & recEsami.tipo
+                            stResp = recEsami.data.ToShortDateString & "  " & recEsami.tipo
                             itemStampaDet.ore(5) = Left(stResp, 135)
 
                             maxEsami += 1
@@ -444,7 +442,7 @@ Partial Module FunzioniStampa
             End If
             stResp &= ")" & " " & systemDB.VociLingua(4253, "effettuata in data") & " "
             If recVisita.data <> #1/1/1900# Then
-                stResp &= recVisita.data.ToString.Substring(0, 10) & ":"
+                stResp &= recVisita.data.ToShortDateString & ":"
             End If
             ' DividiRighe moves up to 145 characters from stResp into stData. The loop ends only
             ' once stResp has been emptied, and each piece becomes its own row in column 1.
@@ -591,7 +589,7 @@ Partial Module FunzioniStampa
                         tmpDate = CDate(strProxScad)
                     End If
                 End If
-                stResp = systemDB.VociLingua(9999, "Scadenza visita medica successiva") & ": " & tmpDate.ToString.Substring(0, 10)
+                stResp = systemDB.VociLingua(9999, "Scadenza visita medica successiva") & ": " & tmpDate.ToShortDateString
                 stResp &= " " & systemDB.VociLingua(4259, "previa esecuzione degli accertamenti")
                 stResp &= " " & systemDB.VociLingua(4260, "previsti dal protocollo sanitario")
                 While stResp <> ""
@@ -635,7 +633,7 @@ Partial Module FunzioniStampa
             ' Without a judgement, the date cell stays empty while the doctor's stamp is still
             ' printed.
             If recGiudizio.data <> #1/1/1900# Then
-                itemStampaDet.ore(10) = Left(recGiudizio.data.ToString.Substring(0, 10), 135)
+                itemStampaDet.ore(10) = Left(recGiudizio.data.ToShortDateString, 135)
             End If
             itemStampaDet.ore(5) = timbroMed(0)
             actStampa.elencoRighe.Add(itemStampaDet)
