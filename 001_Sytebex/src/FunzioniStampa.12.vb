@@ -55,9 +55,7 @@ Partial Module FunzioniStampa
             actStampa.testo(6) = Left(systemDB.VociLingua(4019, "Data"), 100)
             actStampa.testo(2) = Left(systemDB.VociLingua(4568, "Visita del"), 100)
             actStampa.testo(3) = Left(systemDB.VociLingua(4003, "Lavoratore:"), 100)
-            ' Keeps the first ten characters of the date's default text, which is the date part in
-            ' a dd/MM/yyyy culture.
-            actStampa.testo(4) = Left(currentRecord.data.ToString.Substring(0, 10), 100)
+            actStampa.testo(4) = Left(currentRecord.data.ToShortDateString, 100)
             'Nome del lavoratore
             'Lavoratore
             codLav = currentRecord.codLav
