@@ -130,9 +130,7 @@ Partial Module FunzioniStampa
             actRigaStampa.gruppo = gruppo
             contRighe += 1
             actRigaStampa.riga = contRighe
-            ' This keeps the first 10 characters of the date string. A culture whose date text is
-            ' shorter makes Substring throw, and the function returns -1.
-            actRigaStampa.ore(1) = Now.Date.ToString.Substring(0, 10)
+            actRigaStampa.ore(1) = Now.Date.ToShortDateString
             actStampa.elencoRighe.Add(actRigaStampa)
 
             actRigaStampa.Reset(True)
@@ -249,9 +247,8 @@ Partial Module FunzioniStampa
                             actRigaStampa.gruppo = gruppo
                             contRighe += 1
                             actRigaStampa.riga = contRighe
-                            ' The date is cut to its first 10 characters, the same way as the
-                            ' letter date.
-                            rigaTesto = systemDB.VociLingua(9999, "Data ultimo giudizio") & ": " & actGiudizio.data.ToString.Substring(0, 10)
+                            ' The date is a short date, the same way as the letter date.
+                            rigaTesto = systemDB.VociLingua(9999, "Data ultimo giudizio") & ": " & actGiudizio.data.ToShortDateString
                             actRigaStampa.ore(1) = Microsoft.VisualBasic.Left(rigaTesto, 250)
                             actStampa.elencoRighe.Add(actRigaStampa)
                         End If
