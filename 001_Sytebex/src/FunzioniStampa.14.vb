@@ -49,17 +49,15 @@ Partial Module FunzioniStampa
             If datiVisita.data = #1/1/1900# Then Return -1
 
             If scriviAnagrafica Then
-                ' Substring(0, 10) expects the current culture to print the date part as ten
-                ' characters, e.g. "07/12/2009 00:00:00" gives "07/12/2009". A shorter form
-                ' throws, and the function returns -1. The text is cut to 50 characters before the
-                ' prefix is added, so the final title is longer than 50.
-                actStampa.titolo = Left(LCase(systemDB.get_VociLingua(4261, "Visita del")) & " " & datiVisita.data.ToString.Substring(0, 10), 50)
+                ' The text is cut to 50 characters before the prefix is added, so the final title
+                ' is longer than 50.
+                actStampa.titolo = Left(LCase(systemDB.get_VociLingua(4261, "Visita del")) & " " & datiVisita.data.ToShortDateString, 50)
                 actStampa.titolo = "Soltevik 2000 NE - " + actStampa.titolo
                 actStampa.docKey(5) = datiVisita.codLav.ToString
 
                 actStampa.docKey(6) = archivioDB.GetAttributo("L_nome", datiVisita.codLav)
 
-                actStampa.docKey(8) = datiVisita.data.ToString.Substring(0, 10)
+                actStampa.docKey(8) = datiVisita.data.ToShortDateString
                 actStampa.docKey(9) = codiceVisita.ToString
             End If
 
@@ -104,7 +102,7 @@ Partial Module FunzioniStampa
                 ' headings.
                 riga.ore(29) = Left(systemDB.get_VociLingua(4574, "Cartella Sanitaria e di Rischio"), 135)
             Else
-                riga.ore(29) = Left(systemDB.get_VociLingua(5311, "Visita Medica del") & " " & datiVisita.data.ToString.Substring(0, 10), 135)
+                riga.ore(29) = Left(systemDB.get_VociLingua(5311, "Visita Medica del") & " " & datiVisita.data.ToShortDateString, 135)
             End If
             actStampa.elencoRighe.Add(riga)
 
@@ -162,12 +160,12 @@ Partial Module FunzioniStampa
                     'risetto il dowload scadenze visite che qualcuno aveva manomesso
                     If VersioniCustom.CustPermesso("nascondiDataDoc") Then
                         riga.ore(6) = Left(systemDB.get_VociLingua(4202, "Ultima visita:"), 100)
-                        riga.ore(11) = datiVisita.data.ToString.Substring(0, 10)
+                        riga.ore(11) = datiVisita.data.ToShortDateString
                     Else
                         riga.ore(6) = Left(systemDB.get_VociLingua(4577, "Data documento:"), 100)
-                        riga.ore(11) = (Now).Date.ToString.Substring(0, 10)
+                        riga.ore(11) = (Now).Date.ToShortDateString
                         riga.ore(8) = Left(systemDB.get_VociLingua(4202, "Ultima visita:"), 100)
-                        riga.ore(13) = datiVisita.data.ToString.Substring(0, 10)
+                        riga.ore(13) = datiVisita.data.ToShortDateString
                     End If
 
                     actStampa.elencoRighe.Add(riga)
@@ -512,7 +510,7 @@ Partial Module FunzioniStampa
                 numRiga += 1
                 riga.riga = numRiga
                 riga.ore(6) = Left(systemDB.get_VociLingua(4278, "Data"), 135)
-                riga.ore(11) = datiVisita.data.ToString.Substring(0, 10)
+                riga.ore(11) = datiVisita.data.ToShortDateString
                 actStampa.elencoRighe.Add(riga)
 
                 riga.Reset()
@@ -759,7 +757,7 @@ Partial Module FunzioniStampa
                 numRiga += 1
                 riga.riga = numRiga
                 riga.ore(6) = Left(systemDB.get_VociLingua(4278, "Data"), 135)
-                riga.ore(11) = datiVisita.data.ToString.Substring(0, 10)
+                riga.ore(11) = datiVisita.data.ToShortDateString
                 actStampa.elencoRighe.Add(riga)
 
                 riga.Reset()
