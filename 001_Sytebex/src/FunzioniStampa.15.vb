@@ -385,13 +385,11 @@ Partial Module FunzioniStampa
                     ' #1/1/1900# is used as "no date": start and end dates equal to it leave their
                     ' columns blank, while the "Dal"/"Al" labels are still printed.
                     If RecLavoratore.inizio <> #1/1/1900# Then
-                        ' Keeps the first 10 characters of the date's text, e.g. "05/03/2012
-                        ' 00:00:00" becomes "05/03/2012"; the time part is dropped.
-                        rigaDoc.ore(11) = Left(RecLavoratore.inizio.ToString.Substring(0, 10) & "", 100)
+                        rigaDoc.ore(11) = Left(RecLavoratore.inizio.ToShortDateString & "", 100)
                     End If
                     rigaDoc.ore(8) = Left(systemDB.get_VociLingua(4035, "Al") & "", 100)
                     If RecLavoratore.fine <> #1/1/1900# Then
-                        rigaDoc.ore(13) = Left(RecLavoratore.fine.ToString.Substring(0, 10) & "", 100)
+                        rigaDoc.ore(13) = Left(RecLavoratore.fine.ToShortDateString & "", 100)
                     End If
                     actStampa.elencoRighe.Add(rigaDoc)
                     ' *** identificazione del replot sull'azienda / reparto
