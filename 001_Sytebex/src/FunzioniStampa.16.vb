@@ -279,9 +279,7 @@ Partial Module FunzioniStampa
                             numRiga = numRiga + 1
                             actRiga.riga = numRiga
                             actRiga.ore(2) = Left(systemDB.VociLingua(9999, "Data comunicazione al Medico"), 100)
-                            ' Takes the first 10 characters of the date's text in the current
-                            ' culture, so "15/03/2010 00:00:00" prints as "15/03/2010".
-                            actRiga.ore(12) = Left(anamPatRem.dataComunicazione.ToString.Substring(0, 10), 100)
+                            actRiga.ore(12) = Left(anamPatRem.dataComunicazione.ToShortDateString, 100)
                             actStampa.elencoRighe.Add(actRiga)
                         End If
                     End If
