@@ -193,9 +193,7 @@ Partial Module FunzioniStampa
                     ' Date and exam type go only on the first wrapped row of each exam, and
                     ' rientro is set again for the next exam.
                     If rientro Then
-                        ' This takes the first 10 characters of the culture-formatted date and
-                        ' time. A shorter string throws, and the function returns -1.
-                        actRiga.ore(4) = Left(actEsame.data.ToString.Substring(0, 10) & "  " & actEsame.tipo, 135)
+                        actRiga.ore(4) = Left(actEsame.data.ToShortDateString & "  " & actEsame.tipo, 135)
                         rientro = False
                     End If
                     actRiga.ore(5) = Left(testoRiga, 100)
@@ -326,7 +324,7 @@ Partial Module FunzioniStampa
                 numRiga = numRiga + 1
                 actRiga.riga = numRiga
                 actStampa.elencoRighe.Add(actRiga)
-                testo = CStr(systemDB.get_VociLingua(4256, "Da sottoporre a nuova visita entro")) & " " & scadenza.ToString.Substring(0, 10) & "."
+                testo = CStr(systemDB.get_VociLingua(4256, "Da sottoporre a nuova visita entro")) & " " & scadenza.ToShortDateString & "."
                 ' INIZIALIZZO LA RIGA CON ATTRIBUTI GENERICI 
                 actRiga.Reset(True)
                 actRiga.gruppo = numGruppo
