@@ -165,9 +165,9 @@ Partial Module FunzioniStampa
                     Rec_tmpStampa.gruppo = numGruppo
                     numRiga = numRiga + 1
                     Rec_tmpStampa.riga = numRiga
-                    ' Date and injury type share one row, in ore(10) and ore(23). The date keeps
-                    ' its first 10 characters, and the type is followed by a colon.
-                    Rec_tmpStampa.ore(10) = Left(rec_infort.data.ToString.Substring(0, 10), 100)
+                    ' Date and injury type share one row, in ore(10) and ore(23). The date is a
+                    ' short date, and the type is followed by a colon.
+                    Rec_tmpStampa.ore(10) = Left(rec_infort.data.ToShortDateString, 100)
                     Rec_tmpStampa.ore(23) = Left(rec_infort.tipo, 100) & ":"
                     'inserisco nell'elenco
                     actStampa.elencoRighe.Add(Rec_tmpStampa)
@@ -487,9 +487,7 @@ Partial Module FunzioniStampa
                 For wrk_contaVacc = 0 To 4
                     If recVacc.data(wrk_contaVacc) <> New DateTime(1900, 1, 1) Then
                         If wrk_dosi <> "" Then wrk_dosi = wrk_dosi & "; "
-                        ' Only the first 10 characters of the date text are kept. Shorter text
-                        ' makes Substring throw, and the routine then returns -1.
-                        wrk_dosi = wrk_dosi & recVacc.data(wrk_contaVacc).ToString.Substring(0, 10)
+                        wrk_dosi = wrk_dosi & recVacc.data(wrk_contaVacc).ToShortDateString
                     End If
                 Next
                 Rec_tmpStampa.ore(23) = Left(systemDB.VociLingua(5261, "Dosi") & ": " & wrk_dosi, 100)
@@ -550,8 +548,7 @@ Partial Module FunzioniStampa
             wrk_Testo = rec_Anag.nome & " (" & rec_Anag.sesso & ")"
             Rec_tmpStampa.ore(11) = Left(wrk_Testo, 135)
             Rec_tmpStampa.ore(8) = Left(systemDB.VociLingua(4007, "Data di Nascita:"), 135)
-            ' Only the first 10 characters of the birth date text are kept.
-            Rec_tmpStampa.ore(13) = Left(rec_Anag.n_data.ToString.Substring(0, 10), 135)
+            Rec_tmpStampa.ore(13) = Left(rec_Anag.n_data.ToShortDateString, 135)
             'inserisco nell'elenco
             actStampa.elencoRighe.Add(Rec_tmpStampa)
             '### CITTA' ###
