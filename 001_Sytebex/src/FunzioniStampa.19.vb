@@ -127,11 +127,7 @@ Partial Module FunzioniStampa
 
                 myRigaDet.riga = numRiga
 
-                ' The first 10 characters of the date's ToString are taken as the date. This
-                ' depends on the current culture starting with a 10-character date such as
-                ' dd/MM/yyyy. A shorter string throws, which ends in the catch below and returns
-                ' -1.
-                myRigaDet.ore(10) = Left(visita_0.data.ToString.Substring(0, 10), 100)
+                myRigaDet.ore(10) = Left(visita_0.data.ToShortDateString, 100)
                 myRigaDet.ore(11) = Left(visita_0.tipo, 100)
                 actStampa.elencoRighe.Add(myRigaDet)
             Next
@@ -390,9 +386,7 @@ Partial Module FunzioniStampa
 
             myRigaDet.riga = numRiga
 
-            ' Same culture-dependent cut as the visit dates: the first 10 characters of ToString
-            ' are taken as the date of birth.
-            myRigaDet.ore(23) = Left(anagrafica.n_data.ToString.Substring(0, 10), 135)
+            myRigaDet.ore(23) = Left(anagrafica.n_data.ToShortDateString, 135)
             actStampa.elencoRighe.Add(myRigaDet)
 
             'Indirizzo di residenza-------------------------------------
@@ -487,7 +481,7 @@ Partial Module FunzioniStampa
             myRigaDet.ore(6) = Left(systemDB.get_VociLingua(4274, "Data di assunzione"), 135)
             ' #1/1/1900# counts as no hiring date. The row is still added, with an empty value.
             If anagrafica.dataAssunzione <> #1/1/1900# Then
-                myRigaDet.ore(23) = Left(anagrafica.dataAssunzione.ToString.Substring(0, 10), 135)
+                myRigaDet.ore(23) = Left(anagrafica.dataAssunzione.ToShortDateString, 135)
             End If
             actStampa.elencoRighe.Add(myRigaDet)
             '-----------------------------------------------------
