@@ -270,10 +270,7 @@ Partial Module FunzioniStampa
             recStampa.gruppo = numGruppo
             numRiga += 1
             recStampa.riga = numRiga
-            ' Substring(0, 10) assumes the date text is at least 10 characters long and starts
-            ' with the date part, e.g. "05/03/1970" from "05/03/1970 00:00:00". Shorter text
-            ' throws, and the function returns -1 with rows already added.
-            recStampa.ore(23) = Left(lav.n_data.ToString.Substring(0, 10), 135)
+            recStampa.ore(23) = Left(lav.n_data.ToShortDateString, 135)
 
             actStampa.elencoRighe.Add(recStampa)
 
@@ -462,7 +459,7 @@ Partial Module FunzioniStampa
             ' #1/1/1900# is treated as "no date", the same value passed to GetAttributo. The hire
             ' date column is then left empty but the row is still added.
             If lav.dataAssunzione <> #1/1/1900# Then
-                recStampa.ore(23) = Left(lav.dataAssunzione.ToString.Substring(0, 10), 135)
+                recStampa.ore(23) = Left(lav.dataAssunzione.ToShortDateString, 135)
             End If
             actStampa.elencoRighe.Add(recStampa)
 
