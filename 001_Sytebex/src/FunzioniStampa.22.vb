@@ -374,10 +374,10 @@ Partial Module FunzioniStampa
                                     100)
             ' dataNascita
             date1 = archivioDB.GetAttributo("L_nascita", codiceLav, #1/1/1900#, #1/1/1900#, "", 0)
-            ' Non-date text prints as an empty field. A date keeps only its first 10 characters,
-            ' for example "25/12/1980 00:00:00" becomes "25/12/1980".
+            ' Non-date text prints as an empty field. A date prints as a short date without its
+            ' time.
             If IsDate(date1) Then
-                date1 = date1.Substring(0, 10)
+                date1 = CDate(date1).ToShortDateString
             Else
                 date1 = ""
             End If
@@ -416,11 +416,10 @@ Partial Module FunzioniStampa
                     rec.riga = numRiga
                     ' An author of "@@@@@" prints the date alone.
                     If rec_record.autore <> "@@@@@" Then
-                        ' Only the first 10 characters of the date text are kept, as with the
-                        ' birth date.
-                        rec.ore(6) = Left(rec_record.data.ToString.Substring(0, 10) & " - " & rec_record.autore, 100)
+                        ' The date is a short date, as with the birth date.
+                        rec.ore(6) = Left(rec_record.data.ToShortDateString & " - " & rec_record.autore, 100)
                     Else
-                        rec.ore(6) = Left(rec_record.data.ToString.Substring(0, 10), 100)
+                        rec.ore(6) = Left(rec_record.data.ToShortDateString, 100)
                     End If
                     rec.ore(23) = Left(testoPart, 200)
                     actStampa.elencoRighe.Add(rec)
