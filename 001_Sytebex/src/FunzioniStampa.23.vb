@@ -61,12 +61,9 @@ Partial Module FunzioniStampa
                 actStampa.testo(11) = "X"
             End If
 
-            ' Substring(0, 10) keeps the first ten characters of DateTime.ToString, whose format
-            ' follows the current culture. For a text shaped like dd/MM/yyyy HH:mm:ss, that keeps
-            ' dd/MM/yyyy. A culture whose date text is shorter than ten characters makes Substring
-            ' throw, and the function returns -1. The whole title is cut to 50 characters. With
-            ' the default texts it is 16 + 9 + 1 + 10 = 36 characters long, so nothing is cut.
-            actStampa.titolo = Microsoft.VisualBasic.Left$("Soltevik 2000 NE - " & systemDB.get_VociLingua(5196, "Esame del") & " " & rec.data.ToString.Substring(0, 10), 50)
+            ' The whole title is cut to 50 characters. With the default texts it is 16 + 9 + 1 +
+            ' 10 = 36 characters long, so nothing is cut.
+            actStampa.titolo = Microsoft.VisualBasic.Left$("Soltevik 2000 NE - " & systemDB.get_VociLingua(5196, "Esame del") & " " & rec.data.ToShortDateString, 50)
             actStampa.docKey(5) = rec.codLav.ToString
             ' The worker name is looked up by codLav. It is kept in docKey(6) and reused for the
             ' worker row below.
@@ -84,7 +81,7 @@ Partial Module FunzioniStampa
             recRiga.riga = numGruppo
             ' ore(29) is the only field cut at 135 characters. All other fields are cut at 100.
             ' Left$ returns the whole text when it is shorter than the limit.
-            recRiga.ore(29) = Microsoft.VisualBasic.Left$(rec.tipo & " " & systemDB.get_VociLingua(5198, "del") & " " & rec.data.ToString.Substring(0, 10), 135)
+            recRiga.ore(29) = Microsoft.VisualBasic.Left$(rec.tipo & " " & systemDB.get_VociLingua(5198, "del") & " " & rec.data.ToShortDateString, 135)
             actStampa.elencoRighe.Add(recRiga)
             'riga vuota
             recRiga.Reset(True)
@@ -124,8 +121,7 @@ Partial Module FunzioniStampa
             numGruppo = numGruppo + 1
             recRiga.riga = numGruppo
             recRiga.ore(6) = Microsoft.VisualBasic.Left$(systemDB.get_VociLingua(3322, "Data"), 100)
-            ' Uses the same ten-character date cut as the title, so the same culture rule applies.
-            recRiga.ore(23) = Microsoft.VisualBasic.Left$(rec.data.ToString.Substring(0, 10), 100)
+            recRiga.ore(23) = Microsoft.VisualBasic.Left$(rec.data.ToShortDateString, 100)
             actStampa.elencoRighe.Add(recRiga)
             'numero all.
             recRiga.Reset(True)
