@@ -91,9 +91,7 @@ Partial Module FunzioniStampa
             recordSopr.gruppo = nGruppo
             nRigheStampa = nRigheStampa + 1
             recordSopr.riga = nRigheStampa
-            ' Substring(0, 10) assumes the date string starts with a ten-character date such as
-            ' dd/MM/yyyy. A shorter date format throws, and the exception handler returns -1.
-            recordSopr.ore(13) = recordSopralluogo.dataVisita.ToString.Substring(0, 10)
+            recordSopr.ore(13) = recordSopralluogo.dataVisita.ToShortDateString
             actStampa.elencoRighe.Add(recordSopr)
 
             recordSopr.Reset(True)
@@ -132,7 +130,7 @@ Partial Module FunzioniStampa
 
 
             str1 = FunzioniLoc.systemDB.get_VociLingua(4394, "") & " " & FunzioniLoc.systemDB.get_VociLingua(4395, "") & " " & _
-                FunzioniLoc.systemDB.get_VociLingua(4396, "") & " " & recordSopralluogo.dataVisita.ToString.Substring(0, 10) & " " & _
+                FunzioniLoc.systemDB.get_VociLingua(4396, "") & " " & recordSopralluogo.dataVisita.ToShortDateString & " " & _
                 FunzioniLoc.systemDB.get_VociLingua(4397, "") & " " & recordSopralluogo.unitaProd & " "
             ' The loop ends only when DividiRighe has emptied str1. Each pass adds one row of at
             ' most 145 characters, so long texts take several consecutive rows.
@@ -359,8 +357,7 @@ Partial Module FunzioniStampa
             myRecord.tipo = "progAnno"
             myRecord.numColonne = 2
             myRecord.titolo = FunzioniLoc.systemDB.get_VociLingua(5223, "Programma annuale")
-            ' This Substring(0, 10) has the same ten-character date assumption as the visit date.
-            elemento = FunzioniLoc.systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToString.Substring(0, 10)
+            elemento = FunzioniLoc.systemDB.get_VociLingua(3770, "Estrazione del") & " " & Now.Date.ToShortDateString
             myRecord.righeTestata.Add(elemento)
             elemento = FunzioniLoc.systemDB.get_VociLingua(3771, "Archivio") & ": " & FunzioniLoc.archivioDB.NomeArchivioSenzaPath
             myRecord.righeTestata.Add(elemento)
