@@ -1197,10 +1197,7 @@ Partial Module FunzioniStampa
             For Each codiceSopr In elencoSopralluoghi
                 actSopr = New Record_Ditte_Sopralluoghi
                 actSopr = archivioDB.Table_DitteSopralluoghi_Get(codiceSopr, False)
-                ' Keeps the first ten characters of the date's string form under the current
-                ' culture. That is the date alone only when the short date pattern is ten
-                ' characters long, as with dd/MM/yyyy.
-                testo = systemDB.get_VociLingua(4604, "Data sopralluogo") & ": " & actSopr.dataVisita.ToString.Substring(0, 10)
+                testo = systemDB.get_VociLingua(4604, "Data sopralluogo") & ": " & actSopr.dataVisita.ToShortDateString
 
                 actDettaglio.Reset(True)
                 actDettaglio.gruppo = numGruppo
