@@ -236,10 +236,7 @@ Partial Module FunzioniStampa
                 actDetail.gruppo = numGruppo
                 numRiga += 1
                 actDetail.riga = numRiga
-                ' Takes the first ten characters of the current time as formatted by the current
-                ' culture; this is the whole date only where that culture writes it in exactly ten
-                ' characters.
-                actDetail.ore(10) = Now.ToString.Substring(0, 10)
+                actDetail.ore(10) = Now.ToShortDateString
                 actDetail.ore(12) = Left(actUser.Timbro1, 135)
                 actStampa.elencoRighe.Add(actDetail)
 
