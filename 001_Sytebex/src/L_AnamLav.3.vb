@@ -62,7 +62,7 @@ Partial Public Class L_AnamLav
 
             ' 1 January 1900 stands for "no end date" and leaves the end box empty.
             If rec.fine <> New DateTime(1900, 1, 1) Then
-                MaskedTextBoxDataFine.Text = CDate(rec.fine).ToString.Substring(0, 10)
+                MaskedTextBoxDataFine.Text = CDate(rec.fine).ToString("dd/MM/yyyy")
             Else
                 MaskedTextBoxDataFine.Text = ""
             End If
