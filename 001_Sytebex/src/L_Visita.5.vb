@@ -304,9 +304,7 @@ Partial Public Class L_Visita
 #Region "Procedure"
     Private Sub Reset()
         Try
-            ' Keeps the first ten characters of the date-and-time text. That is the date part when
-            ' the short date has ten characters, as in dd/MM/yyyy.
-            DateTimePickerData.Text = Now.Date.ToString.Substring(0, 10)
+            DateTimePickerData.Value = Now.Date
             TextBoxTipo.Text = ""
             TextBoxMotivo.Text = ""
             ' A risk button is always checked after a reset, so an untouched form does not take
