@@ -149,11 +149,9 @@ Partial Public Class L_Visita
             If vo.ri(17) <> "@@@@@" Then TextBoxR18.Text = vo.ri(17)
             If vo.ri(18) <> "@@@@@" Then TextBoxR19.Text = vo.ri(18)
             If vo.ri(19) <> "@@@@@" Then TextBoxR20.Text = vo.ri(19)
-            ' 1 January 1900 marks a missing date. The first ten characters are kept, which is the
-            ' date part only when the current culture writes it in ten characters, e.g.
-            ' "05/03/2021 00:00:00" gives "05/03/2021".
-            If vo.ri_data1 <> #1/1/1900# Then MaskedTextBoxRiData1.Text = vo.ri_data1.ToString.Substring(0, 10) Else MaskedTextBoxRiData1.Text = ""
-            If vo.ri_data2 <> #1/1/1900# Then MaskedTextBoxRiData2.Text = vo.ri_data2.ToString.Substring(0, 10) Else MaskedTextBoxRiData2.Text = ""
+            ' 1 January 1900 marks a missing date.
+            If vo.ri_data1 <> #1/1/1900# Then MaskedTextBoxRiData1.Text = vo.ri_data1.ToString("dd/MM/yyyy") Else MaskedTextBoxRiData1.Text = ""
+            If vo.ri_data2 <> #1/1/1900# Then MaskedTextBoxRiData2.Text = vo.ri_data2.ToString("dd/MM/yyyy") Else MaskedTextBoxRiData2.Text = ""
 
             ''///////////////////////////////////////////////////////////////////
             ''///
