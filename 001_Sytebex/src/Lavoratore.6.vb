@@ -79,9 +79,7 @@ Partial Public Class Lavoratore
             _recordAttivo = (rk.attivo = "S")                        ' attivo
             TextBoxNome.Text = rk.nome                              ' COGNOME-NOME
             TextBoxSesso.Text = rk.sesso                              ' sesso (maschio-femmina)
-            ' Takes the first 10 characters of the date's current-culture string, so this assumes
-            ' a format whose date part is exactly 10 characters long (for example dd/MM/yyyy).
-            TextBoxDataNascita.Text = rk.n_data.ToString.Substring(0, 10)        ' data di nascita
+            TextBoxDataNascita.Text = rk.n_data.ToShortDateString        ' data di nascita
             ' Subtracts calendar years, less one when this year's birthday is still ahead.
             ' Someone born 31/12/1980 and viewed on 01/01/2020 shows 39.
             TextBoxEta.Text = Now.Year - rk.n_data.Year - If(rk.n_data.Date.AddYears(Now.Year - rk.n_data.Year) > Now.Date, 1, 0)						' eta'
@@ -302,7 +300,7 @@ Partial Public Class Lavoratore
             If rv.motivo <> "" Then testoIdo &= "; " & rv.motivo
             testoIdo &= ") " & systemDB.get_VociLingua(4253, "effettuata in data") & " "
             If (rv.data <> #1/1/1900#) Then
-                testoIdo &= rv.data.ToString.Substring(0, 10) & ":"
+                testoIdo &= rv.data.ToShortDateString & ":"
                 Dim BMI As String = ""
                 BMI = calcolaBMI(rv.peso.ToString(), rv.altezza.ToString())
                 If (Not BMI = "") Then
