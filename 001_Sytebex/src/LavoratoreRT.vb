@@ -585,8 +585,7 @@ Public Structure Record_Lav_Giudizi
             Dim giud As String = ""
             Try
                 ReDim items(4)
-                ' Only the first ten characters of the date's default string are kept.
-                righe = systemDB.VociLingua(4588, "in data") & " " & Me.data.ToString.Substring(0, 10)
+                righe = systemDB.VociLingua(4588, "in data") & " " & Me.data.ToShortDateString
                 righe &= " " & systemDB.VociLingua(5394, "si emette il seguente giudizio") & ": "
 
                 ' A coded judgment takes precedence over free text. "?" is printed when
@@ -654,7 +653,7 @@ Public Structure Record_Lav_Giudizi
             Dim items As String() = Nothing
             Try
                 ReDim items(2)
-                righe = systemDB.VociLingua(4588, "in data") & " " & Me.data.ToString.Substring(0, 10)
+                righe = systemDB.VociLingua(4588, "in data") & " " & Me.data.ToShortDateString
                 righe &= " " & systemDB.VociLingua(5394, "si emette il seguente giudizio") & ": "
 
                 If Me.riTipoGiudizio > 0 Then
