@@ -3,7 +3,7 @@ Imports Sytebex.FunzioniLoc
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Archivi (issue 5): creazione, apertura, chiusura, eliminazione, unione, password, importazioni ed
+''' Archivi: creazione, apertura, chiusura, eliminazione, unione, password, importazioni ed
 ''' esportazioni, attraverso le funzioni che chiamano i menu, sui modelli (Prt*.wsx, Sistema.mdb) fatti
 ''' dalla build; i file SQL Server vanno in una cartella temporanea.
 ''' </summary>

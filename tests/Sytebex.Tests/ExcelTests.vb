@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports NPOI.SS.UserModel
 
 ''' <summary>
-''' Esportazioni Excel (issue 7) attraverso la stand-in stubs/Excel: la griglia delle ditte (ED-6) e la
-''' relazione ASL allegato 3B (ED-27), con i dialoghi (anno, nome del file, messaggi) risposti da un timer.
+''' Esportazioni Excel attraverso la stand-in stubs/Excel: la griglia delle ditte e la
+''' relazione ASL allegato 3B, con i dialoghi (anno, nome del file, messaggi) risposti da un timer.
 ''' La cartella salvata si rilegge con NPOI. Serve un display (Xvfb) e l'archivio modello Prt.wsx della build.
 ''' </summary>
 <Collection("Programma")>

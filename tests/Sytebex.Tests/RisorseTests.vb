@@ -3,7 +3,7 @@ Imports Sytebex.FunzioniLoc
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Risorse del programma (issue 12: .resx dei form e My.Resources): ogni form si crea con le sue immagini e icone.
+''' Risorse del programma (.resx dei form e My.Resources): ogni form si crea con le sue immagini e icone.
 ''' Serve un display (DISPLAY, Xvfb).
 ''' </summary>
 <Collection("Programma")>
