@@ -3148,31 +3148,31 @@ Partial Public Class DbArchivio
                     ' counted in recordNonImportati.
                     Select Case rec_stampa.docKey(0)
                         Case "Certificato di Idoneità"
-                            rec_stampa.docKey(0) = CType(101, String)
+                            rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.lav_certificato).ToString
 
                         Case "Cartella Sanitaria e di Rischio"
                             If rec_stampa.docKey(1) = "cartSan.rpt" Then
-                                rec_stampa.docKey(0) = CType(107, String)
+                                rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.lav_cartellaSanitariaOld).ToString
                             Else
-                                rec_stampa.docKey(0) = CType(108, String)
+                                rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.lav_cartellaSanitariaNew).ToString
                             End If
 
                         Case "Relazione"
-                            rec_stampa.docKey(0) = CType(201, String)
+                            rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.ditta_relazione).ToString
 
                         Case "Registro degli Esposti"
                             If rec_stampa.docKey(1) = "esposti.rpt" Then
-                                rec_stampa.docKey(0) = CType(203, String)
+                                rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.ditta_registroEsposti_Elenco).ToString
                             Else
                                 If rec_stampa.docKey(1) = "regEspostiA.rpt" Or rec_stampa.docKey(1) = "regEspostiB.rpt" Then
-                                    rec_stampa.docKey(0) = CType(204, String)
+                                    rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.ditta_registroEsposti_Registro).ToString
                                 Else
-                                    rec_stampa.docKey(0) = CType(205, String)
+                                    rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.ditta_registroEsposti_Annotazioni).ToString
                                 End If
                             End If
 
                         Case "Elenco"
-                            rec_stampa.docKey(0) = CType(401, String)
+                            rec_stampa.docKey(0) = CShort(FunzioniStampa.TipoStampa.elenco).ToString
 
                         Case Else
                             daImportare = False

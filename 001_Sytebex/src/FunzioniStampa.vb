@@ -25,7 +25,7 @@ Partial Module FunzioniStampa
                 Return
             End If
 
-            recStampa.docKey(0) = CShort(401).ToString
+            recStampa.docKey(0) = CShort(TipoStampa.elenco).ToString
             recStampa.docKey(1) = nomeReport
             recStampa.docKey(2) = Now.ToShortDateString
             ' Default description: the title followed by the date in brackets.
@@ -86,7 +86,7 @@ Partial Module FunzioniStampa
                 Return
             End If
 
-            recStampa.docKey(0) = CShort(404).ToString
+            recStampa.docKey(0) = CShort(TipoStampa.programmazione).ToString
             recStampa.docKey(1) = nomeReport
             recStampa.docKey(2) = Now.ToShortDateString
             recStampa.docKey(4) = titoloBackup & " (" & Now.ToShortDateString & ")"
