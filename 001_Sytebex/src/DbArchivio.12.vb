@@ -327,7 +327,7 @@ Partial Public Class DbArchivio
                             ' exams. The scan stops at the first match.
                             For i As Integer = 0 To elenco.Length - 1
                                 Dim rVisEse As Record_Lav_Visite_Esami = elenco(i)
-                                If rVisEse.stato = 2 Then
+                                If rVisEse.stato = StatoEsame.Alterato Then
                                     flagEseguito = True
                                     Exit For
                                 End If

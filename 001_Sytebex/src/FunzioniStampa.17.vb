@@ -71,9 +71,9 @@ Partial Module FunzioniStampa
                                 ' stato 1 prints the default text for the 1-based position, and
                                 ' stato 2 prints the altered text. Any other stato, like an
                                 ' obsolete entry, prints nothing, not even the name row.
-                                If .stato = 1 Then
+                                If .stato = StatoEsame.Compatibile Then
                                     testo = GetDefaultNDN("APP", ind + 1)
-                                ElseIf .stato = 2 Then
+                                ElseIf .stato = StatoEsame.Alterato Then
                                     testo = getTestoAlterato(actVisita.elencoEsami(ind))
                                 Else
                                     testo = ""
@@ -100,9 +100,9 @@ Partial Module FunzioniStampa
                                 End If
 
                             ElseIf ciclo = 2 And .tipo = "Q" Then                                 ' --- Questionari ---
-                                If .stato = 1 Then
+                                If .stato = StatoEsame.Compatibile Then
                                     testo = GetDefaultNDN("APP", ind + 1)
-                                ElseIf .stato = 2 Then
+                                ElseIf .stato = StatoEsame.Alterato Then
                                     testo = CStr(systemDB.get_VociLingua(4377, "alterato"))
                                     ' The compatibility note is added only to altered
                                     ' questionnaires, and only when statoComp is "S".

@@ -641,7 +641,7 @@ Partial Module FunzioniStampa
                             ' get a suffix, so a questionnaire and an exam with the same name stay
                             ' separate rows. This match is case-sensitive, unlike the symptom
                             ' match.
-                            If actEsa.stato = 2 Then
+                            If actEsa.stato = StatoEsame.Alterato Then
                                 testoApp = ""
                                 testoApp = actEsa.nome
                                 If (actEsa.tipo = "Q") Then
