@@ -77,7 +77,7 @@ Public Class D_Allegato
 
       ' This must come after CambiaStato, which re-enables Rimuovi or Ripristina from
       ' _recordAttivo. Types up to 2 are root or administrator.
-      If actUser.Tipo > 2 Then  'se non è root o amministratore
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then  'se non è root o amministratore
         mnuDocumento_Rimuovi.Enabled = False
         mnuDocumento_Ripristina.Enabled = False
       End If
@@ -341,7 +341,7 @@ Public Class D_Allegato
     Try
       ' The menu is already disabled for these users. The handler checks the user type again
       ' anyway.
-      If actUser.Tipo > 2 Then  'se non è root o amministratore
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then  'se non è root o amministratore
         Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If
@@ -358,7 +358,7 @@ Public Class D_Allegato
 
   Private Sub mnuDocumento_Ripristina_Click(sender As Object, e As EventArgs) Handles mnuDocumento_Ripristina.Click
     Try
-      If actUser.Tipo > 2 Then  'se non è root o amministratore
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then  'se non è root o amministratore
         Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If

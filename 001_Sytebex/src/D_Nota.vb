@@ -48,7 +48,7 @@ Public Class D_Nota
         Me.Text = Me.Text & " - " & FunzioniLoc.systemDB.get_VociLingua(9999, "RIMOSSO")
       End If
 
-      If actUser.Tipo > 2 Then  'se non è root o amministratore
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then  'se non è root o amministratore
         mnuDocumento_Rimuovi.Enabled = False
         mnuDocumento_Ripristina.Enabled = False
       End If
@@ -237,7 +237,7 @@ Public Class D_Nota
 
   Private Sub RiDisAttiva(ByVal newStato As String)
     Try
-      If actUser.Tipo > 2 Then  'se non è root o amministratore
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then  'se non è root o amministratore
         Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If

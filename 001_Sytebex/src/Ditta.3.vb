@@ -139,7 +139,7 @@ Partial Public Class Ditta
             mnuUtil_Allegati.Visible = VersioniCustom.CustPermesso("modulo_1")
 
             ' disabilito le stampe per gli utenti non autorizzati
-            If FunzioniLoc.actUser.Tipo > 2 Then
+            If FunzioniLoc.actUser.Tipo > TipoUtente.Amministratore_Light Then
                 mnuStampe_DOSP.Enabled = False
                 mnuStampe_UltimaVisita.Enabled = False
                 mnuStampe_CartellaNew.Enabled = False

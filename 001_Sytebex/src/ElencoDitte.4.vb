@@ -225,7 +225,7 @@ Partial Public Class ElencoDitte
             ' Users whose Tipo is greater than 2 cannot print this. The same check guards the
             ' last-visit print and both health-record prints, while the certificate, report,
             ' register and judgement prints have no such check.
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 Call Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If
@@ -242,7 +242,7 @@ Partial Public Class ElencoDitte
 
         Try
 
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 Call Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If
@@ -259,7 +259,7 @@ Partial Public Class ElencoDitte
 
         Try
 
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 Call Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If
@@ -276,7 +276,7 @@ Partial Public Class ElencoDitte
 
         Try
 
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 Call Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

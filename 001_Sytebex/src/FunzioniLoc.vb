@@ -874,7 +874,7 @@ Module FunzioniLoc
                     ' By the Utente field comment, 0 and 1 pass and 88 is refused. The check runs
                     ' before the search, so a refused user cannot bring an already open form to
                     ' the front either.
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -900,7 +900,7 @@ Module FunzioniLoc
 
                 Case "L_AnamFis"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -947,7 +947,7 @@ Module FunzioniLoc
 
                 Case "L_AnamPatRem"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -973,7 +973,7 @@ Module FunzioniLoc
 
                 Case "L_Esame"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -999,7 +999,7 @@ Module FunzioniLoc
 
                 Case "L_Giudizio"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -1025,7 +1025,7 @@ Module FunzioniLoc
 
                 Case "L_Infortunio"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -1051,7 +1051,7 @@ Module FunzioniLoc
 
                 Case "L_Nota"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -1077,7 +1077,7 @@ Module FunzioniLoc
 
                 Case "L_Vaccinazione"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -1103,7 +1103,7 @@ Module FunzioniLoc
 
                 Case "L_Visita"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If
@@ -1129,7 +1129,7 @@ Module FunzioniLoc
 
                 Case "L_Diario"
 
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If

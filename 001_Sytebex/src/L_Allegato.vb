@@ -102,7 +102,7 @@ Public Class L_Allegato
 
             ' This must stay after CambiaStato, which has just enabled Rimuovi or Ripristina from
             ' _recordAttivo; users above type 2 lose both.
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
             End If
@@ -334,7 +334,7 @@ Public Class L_Allegato
         Try
             ' The menu items are already disabled for these users. This check also blocks calls
             ' that bypass the menu.
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If
@@ -350,7 +350,7 @@ Public Class L_Allegato
 
     Private Sub mnuDocumento_Ripristina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
         Try
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

@@ -60,7 +60,7 @@ Public Class L_Anagrafica
             If Not _recordAttivo Then
                 Me.Text &= " - " & systemDB.VociLingua(9999, "RIMOSSO")
             End If
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
             End If
@@ -296,7 +296,7 @@ Public Class L_Anagrafica
 
     Private Sub CambiaAttivo(ByVal newStato As String)
         Try
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

@@ -58,7 +58,7 @@ Public Class L_Esame
             If Not _recordAttivo Then
                 Me.Text &= " - " & systemDB(9999, "RIMOSSO")
             End If
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
             End If
@@ -287,7 +287,7 @@ Public Class L_Esame
 
     Private Sub CambiaAttivo(ByVal stato As String)
         Try
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

@@ -59,7 +59,7 @@ Public Class L_Giudizio
             If Not _recordAttivo Then
                 Me.Text &= " - " & systemDB(9999, "RIMOSSO")
             End If
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
             End If
@@ -297,7 +297,7 @@ Public Class L_Giudizio
 
     Private Sub CambiaAttivo(ByVal stato As String)
         Try
-            If actUser.Tipo > 2 Then 'Utente
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then 'Utente
                 Messaggio(TipoMsg.Exclamation, systemDB(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

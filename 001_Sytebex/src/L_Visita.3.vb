@@ -63,13 +63,13 @@ Partial Public Class L_Visita
 
             ' This must follow CambiaStato, which sets these two items from _recordAttivo. Users
             ' with Tipo above 2 lose remove and restore regardless.
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
             End If
 
             ' Only users with Tipo 0 or 1 keep ButtonSelezionaE.
-            If actUser.Tipo > 1 Then
+            If actUser.Tipo > TipoUtente.Amministratore Then
                 ButtonSelezionaE.Enabled = False
             End If
 
@@ -94,7 +94,7 @@ Partial Public Class L_Visita
             If _flagAttivaNuovoGiudizio Then
                 _flagAttivaNuovoGiudizio = False
                 If codiceLavoratore <> 0 Then
-                    If actUser.Tipo = 1 Then
+                    If actUser.Tipo = TipoUtente.Amministratore Then
                         If Messaggio(TipoMsg.YesNo, systemDB.VociLingua(9999, "Inserire il giudizio di idoneità?")) = MsgBoxResult.Yes Then
                             Dim k As Integer = 0
                             Dim ud As String = ""

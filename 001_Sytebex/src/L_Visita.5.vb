@@ -254,7 +254,7 @@ Partial Public Class L_Visita
     Private Sub mnuDocumento_Rimuovi_Click(sender As System.Object, e As System.EventArgs) Handles mnuDocumento_Rimuovi.Click
         Try
             ' Only users with Tipo 2 or lower may deactivate or restore a visit.
-            If FunzioniLoc.actUser.Tipo > 2 Then
+            If FunzioniLoc.actUser.Tipo > TipoUtente.Amministratore_Light Then
                 FunzioniGen.Messaggio(FunzioniGen.TipoMsg.Exclamation, FunzioniLoc.systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
             Else
                 ' The form is reloaded only when the call reports a result above 0.
@@ -269,7 +269,7 @@ Partial Public Class L_Visita
 
     Private Sub mnuDocumento_Ripristina_Click(sender As System.Object, e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
         Try
-            If FunzioniLoc.actUser.Tipo > 2 Then
+            If FunzioniLoc.actUser.Tipo > TipoUtente.Amministratore_Light Then
                 FunzioniGen.Messaggio(FunzioniGen.TipoMsg.Exclamation, FunzioniLoc.systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
             Else
                 ' Same rights check and reload rule as Rimuovi, but sets the visit active again.

@@ -97,7 +97,7 @@ Partial Public Class L_Visita
             Dim finestra As L_VisitaEsame
 
             finestra = New L_VisitaEsame
-            If _elencoEsami(codiceEQ - 1).tipo = "E" And actUser.Tipo > 1 Then
+            If _elencoEsami(codiceEQ - 1).tipo = "E" And actUser.Tipo > TipoUtente.Amministratore Then
                 finestra.editabile = False
             Else
                 finestra.editabile = _stato = "edit"
@@ -165,7 +165,7 @@ Partial Public Class L_Visita
                 If DataGridEsami.Rows(i).Selected Then
                     ' Exit For leaves only the exam loop. Selected questionnaires below are still
                     ' given the new status.
-                    If actUser.Tipo > 1 Then
+                    If actUser.Tipo > TipoUtente.Amministratore Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit For
                     End If

@@ -144,7 +144,7 @@ Partial Public Class Lavoratore
             ' them back on except CambiaStato, which handles the two document menus. If an
             ' exception is raised before this point, this pass skips the limits and the Catch just
             ' reports it.
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 mnuDocumento_Rimuovi.Enabled = False
                 mnuDocumento_Ripristina.Enabled = False
                 mnuStampe_DOSP.Enabled = False
@@ -230,7 +230,7 @@ Partial Public Class Lavoratore
                 Label_SN_15.Visible = False
                 Label_SN_16.Visible = False
 
-            ElseIf actUser.Tipo > 1 Then
+            ElseIf actUser.Tipo > TipoUtente.Amministratore Then
                 ' Role 2 loses only adding to tab 8 (fitness judgements). Roles 1 and below get no
                 ' limits here.
                 ButtonAdd_8.Enabled = False

@@ -193,7 +193,7 @@ Partial Public Class Lavoratore
     Try
       ' Only user types up to 2 may remove a worker. Higher types get the access-denied message
       ' and nothing is written.
-      If actUser.Tipo > 2 Then
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then
         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If
@@ -213,7 +213,7 @@ Partial Public Class Lavoratore
   Private Sub mnuDocumento_Ripristina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDocumento_Ripristina.Click
     Try
       ' Same type limit as for removal.
-      If actUser.Tipo > 2 Then
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then
         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If
@@ -238,7 +238,7 @@ Partial Public Class Lavoratore
   End Sub
   Private Sub mnuStampe_DOSP_Click(sender As System.Object, e As System.EventArgs) Handles mnuStampe_DOSP.Click
     ' Above type 2 the print is refused before any report is built.
-    If actUser.Tipo > 2 Then
+    If actUser.Tipo > TipoUtente.Amministratore_Light Then
       Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
       Exit Sub
     End If
@@ -249,7 +249,7 @@ Partial Public Class Lavoratore
     Try
       ' The type check runs before the last visit code is read, so a refused user triggers no
       ' lookup.
-      If actUser.Tipo > 2 Then
+      If actUser.Tipo > TipoUtente.Amministratore_Light Then
         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
         Exit Sub
       End If
@@ -274,14 +274,14 @@ Partial Public Class Lavoratore
 
   Private Sub mnuStampe_CartellaNew_Click(sender As System.Object, e As System.EventArgs) Handles mnuStampe_CartellaNew.Click
     ' Same type limit as the other records.
-    If actUser.Tipo > 2 Then
+    If actUser.Tipo > TipoUtente.Amministratore_Light Then
       Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
       Exit Sub
     End If
     stampaSingola(TipoStampa.lav_cartellaSanitariaNew, codiceLavoratore, 0, True, True)
   End Sub
   Private Sub mnuStampe_CartellaOld_Click(sender As System.Object, e As System.EventArgs) Handles mnuStampe_CartellaOld.Click
-    If actUser.Tipo > 2 Then
+    If actUser.Tipo > TipoUtente.Amministratore_Light Then
       Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
       Exit Sub
     End If

@@ -298,7 +298,7 @@ Partial Public Class Lavoratore
                 Else
                     ' Only users with Tipo 2 or lower may print. The check comes after the cod
                     ' test, so with nothing selected no denial message appears.
-                    If actUser.Tipo > 2 Then
+                    If actUser.Tipo > TipoUtente.Amministratore_Light Then
                         Messaggio(TipoMsg.Exclamation, systemDB.VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                         Exit Sub
                     End If

@@ -391,7 +391,7 @@ Partial Public Class Lavoratore
         Dim myRi As Integer = 0
         Try
             ' Only users with Tipo 1 or 2, or lower, may delete archived documents.
-            If (actUser.Tipo > 2) Then
+            If (actUser.Tipo > TipoUtente.Amministratore_Light) Then
                 Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

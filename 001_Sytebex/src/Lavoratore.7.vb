@@ -81,7 +81,7 @@ Partial Public Class Lavoratore
             PictureBox_SN_15.DoubleClick, PictureBox_SN_16.DoubleClick, Label_SD_01.DoubleClick, Label_SD_02.DoubleClick, _
             Label_SD_03.DoubleClick, Label_SD_04.DoubleClick
         Try
-            If actUser.Tipo > 2 Then
+            If actUser.Tipo > TipoUtente.Amministratore_Light Then
                 Messaggio(TipoMsg.Exclamation, systemDB.get_VociLingua(2045, "Accesso negato. Rivolgersi all'amministratore di sistema."))
                 Exit Sub
             End If

@@ -36,7 +36,7 @@ Public Class ArchiviTests
     Assert.True(systemDB.Apri(sistema))
     actUser.Reset()
     actUser.IsLoggato = True
-    actUser.Tipo = 3
+    actUser.Tipo = TipoUtente.StdUser
     actUser.UserID = "medico"
     actUser.CF = "MDCMDC70A01H501X"
     _timer.Start()

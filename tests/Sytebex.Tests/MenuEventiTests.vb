@@ -134,7 +134,7 @@ Public Class MenuEventiTests
 
   Private Function NuovoLavoratore() As Integer
     ApriArchivioNuovo()
-    actUser.Tipo = 1
+    actUser.Tipo = TipoUtente.Amministratore
     Return NuovoLavoratoreProva("VERDI LUCA", "M", #5/6/1975#)
   End Function
 
