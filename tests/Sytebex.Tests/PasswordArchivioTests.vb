@@ -7,7 +7,7 @@ Imports Sytebex.FunzioniLoc
 ''' (non quella di un utente). Serve un display (Xvfb).
 ''' </summary>
 <Collection("Programma")>
-Public Class SistemaQaTests
+Public Class PasswordArchivioTests
   Implements IDisposable
 
   Private ReadOnly _file As String = ApriArchivioProva("qa", "RSSMRA80A01H501U")
