@@ -64,7 +64,7 @@ Partial Public Class DbArchivio
 
         Catch Ex As Exception
             Call ExceptionMessage(Ex)
-            If dbLocRec IsNot Nothing Then : dbLocRec.Chiudi() : End If
+            If dbLocRec IsNot Nothing Then dbLocRec.Chiudi()
             actRecordMem.Reset(flagDefault)
             Return actRecordMem
         End Try
@@ -287,7 +287,7 @@ Partial Public Class DbArchivio
 
         Catch Ex As Exception
             Call ExceptionMessage(Ex)
-            If dbLocRec IsNot Nothing Then : dbLocRec.Chiudi() : End If
+            If dbLocRec IsNot Nothing Then dbLocRec.Chiudi()
             actRecordMem.Reset(flagDefault)
             Return actRecordMem
         End Try
