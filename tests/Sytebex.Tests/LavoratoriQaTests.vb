@@ -51,22 +51,11 @@ Public Class LavoratoriQaTests
       f.Show()
       f.TextBoxAltraDitta.Text = "Officina Rossi"
       f.ComboBoxMansione.Text = "Saldatore"
-      f.SalvaToolStripButton.PerformClick()
-      Assert.Empty(_messaggi)
-      Assert.True(f.codice > 0)
-    End Using
-  End Sub
-
-  <Fact>
-  Sub GliEsamiDellAnamnesiLavorativaSalgonoAlPostoDiQuelliVuoti()
-    Using f As New L_AnamLav With {.codiceLavoratore = _lav}
-      f.Show()
-      f.TextBoxAltraDitta.Text = "Officina Rossi"
-      f.ComboBoxMansione.Text = "Saldatore"
       f.TextBoxEsame1.Text = "Spirometria"
       f.TextBoxEsame4.Text = "Audiometria"
       f.SalvaToolStripButton.PerformClick()
       Assert.Empty(_messaggi)
+      Assert.True(f.codice > 0)
       Assert.Equal({"Spirometria", "Audiometria", "", ""}, archivioDB.Table_LavAnamLav_Get(f.codice, False).esami.Take(4))
     End Using
   End Sub

@@ -27,25 +27,14 @@ Public Class ListeTests
     Using f As New L_Visita With {.codice = 0, .codiceLavoratore = lav}
       f.Show()
       f.TextBoxTipo.Text = "PREVENTIVA"
+      f.RadioButtonRI_2.Checked = True
       f.SalvaToolStripButton.PerformClick()
       Dim v As Record_Lav_Visite = archivioDB.Table_LavVisite_Get(f.codice, False)
       Assert.Equal({"N", "N"}, {v.superalcol, v.fumo})
+      Assert.Equal("2", v.ri(0))
     End Using
     ' solo la domanda del giudizio dopo il salvataggio, nessun errore
     Assert.True(_modali.Count = 1, String.Join(" | ", _modali))
-  End Sub
-
-  <Fact>
-  Sub LaVisitaSalvaIlTerzoValoreDiRI()
-    Dim lav As Integer = NuovoLavoratoreProva("NERI PAOLO", "M", #3/4/1980#)
-    _timer.Start()
-    Using f As New L_Visita With {.codice = 0, .codiceLavoratore = lav}
-      f.Show()
-      f.TextBoxTipo.Text = "PREVENTIVA"
-      f.RadioButtonRI_2.Checked = True
-      f.SalvaToolStripButton.PerformClick()
-      Assert.Equal("2", archivioDB.Table_LavVisite_Get(f.codice, False).ri(0))
-    End Using
   End Sub
 
 End Class
