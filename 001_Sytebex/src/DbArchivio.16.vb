@@ -328,16 +328,16 @@ Partial Public Class DbArchivio
                   Case TipoCriterioSel.visite_pesoA
                      strValore = systemDB.VociLingua(3756, _
                         "Peso") & " <= " & sel.valore
-                  Case TipoCriterioSel.visite_pressMinDa
+                  Case TipoCriterioSel.visite_pressMaxDa
                      strValore = systemDB.VociLingua(3757, _
                         "Pressione sistolica") & " >= " & sel.valore
-                  Case TipoCriterioSel.visite_pressMinA
+                  Case TipoCriterioSel.visite_pressMaxA
                      strValore = systemDB.VociLingua(3757, _
                         "Pressione sistolica") & " <= " & sel.valore
-                  Case TipoCriterioSel.visite_pressMaxDa
+                  Case TipoCriterioSel.visite_pressMinDa
                      strValore = systemDB.VociLingua(3758, _
                         "Pressione diastolica") & " >= " & sel.valore
-                  Case TipoCriterioSel.visite_pressMaxA
+                  Case TipoCriterioSel.visite_pressMinA
                      strValore = systemDB.VociLingua(3758, _
                         "Pressione diastolica") & " <= " & sel.valore
                   Case TipoCriterioSel.visite_insonniaSN

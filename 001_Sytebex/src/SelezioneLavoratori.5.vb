@@ -205,16 +205,16 @@ Partial Public Class SelezioneLavoratori
                         MaskedTextBox_9_peso_min.Text = rec.valore
                     Case FunzioniLoc.TipoCriterioSel.visite_pesoA
                         MaskedTextBox_9_peso_max.Text = rec.valore
-                    ' The pressMin criteria fill the pressSist boxes and the pressMax criteria
+                    ' The pressMax criteria fill the pressSist boxes and the pressMin criteria
                     ' fill the pressDiast boxes. Whatever writes these criteria has to use the
                     ' same pairing, or the ranges come back in the other fields.
-                    Case FunzioniLoc.TipoCriterioSel.visite_pressMinDa
-                        MaskedTextBox_9_pressSist_min.Text = rec.valore
-                    Case FunzioniLoc.TipoCriterioSel.visite_pressMinA
-                        MaskedTextBox_9_pressSist_max.Text = rec.valore
                     Case FunzioniLoc.TipoCriterioSel.visite_pressMaxDa
-                        MaskedTextBox_9_pressDiast_min.Text = rec.valore
+                        MaskedTextBox_9_pressSist_min.Text = rec.valore
                     Case FunzioniLoc.TipoCriterioSel.visite_pressMaxA
+                        MaskedTextBox_9_pressSist_max.Text = rec.valore
+                    Case FunzioniLoc.TipoCriterioSel.visite_pressMinDa
+                        MaskedTextBox_9_pressDiast_min.Text = rec.valore
+                    Case FunzioniLoc.TipoCriterioSel.visite_pressMinA
                         MaskedTextBox_9_pressDiast_max.Text = rec.valore
                     Case FunzioniLoc.TipoCriterioSel.visite_insonniaSN
                         CheckBox_9_insonnia.Checked = (rec.valore = "S")

@@ -763,7 +763,7 @@ Partial Public Class SelezioneLavoratori
             If IsNumeric(MaskedTextBox_9_pressSist_min.Text) Then
 
                 appoggio.Reset(False)
-                appoggio.riga = TipoCriterioSel.visite_pressMinDa
+                appoggio.riga = TipoCriterioSel.visite_pressMaxDa
                 appoggio.valore = MaskedTextBox_9_pressSist_min.Text
                 _elencoSelezioneCriteri.Add(appoggio)
 
@@ -772,7 +772,7 @@ Partial Public Class SelezioneLavoratori
             If IsNumeric(MaskedTextBox_9_pressSist_max.Text) Then
 
                 appoggio.Reset(False)
-                appoggio.riga = TipoCriterioSel.visite_pressMinA
+                appoggio.riga = TipoCriterioSel.visite_pressMaxA
                 appoggio.valore = MaskedTextBox_9_pressSist_max.Text
                 _elencoSelezioneCriteri.Add(appoggio)
 
@@ -781,7 +781,7 @@ Partial Public Class SelezioneLavoratori
             If IsNumeric(MaskedTextBox_9_pressDiast_min.Text) Then
 
                 appoggio.Reset(False)
-                appoggio.riga = TipoCriterioSel.visite_pressMaxDa
+                appoggio.riga = TipoCriterioSel.visite_pressMinDa
                 appoggio.valore = MaskedTextBox_9_pressDiast_min.Text
                 _elencoSelezioneCriteri.Add(appoggio)
 
@@ -790,7 +790,7 @@ Partial Public Class SelezioneLavoratori
             If IsNumeric(MaskedTextBox_9_pressDiast_max.Text) Then
 
                 appoggio.Reset(False)
-                appoggio.riga = TipoCriterioSel.visite_pressMaxA
+                appoggio.riga = TipoCriterioSel.visite_pressMinA
                 appoggio.valore = MaskedTextBox_9_pressDiast_max.Text
                 _elencoSelezioneCriteri.Add(appoggio)
 

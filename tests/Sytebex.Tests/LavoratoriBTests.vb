@@ -135,6 +135,19 @@ Public Class LavoratoriBTests
     ' L'elenco lavoratori cerca per nome
     Dim elenco As DataTable = archivioDB.GetDataTable("ElencoLavoratori", "NERI", 0, #1/1/1900#)
     Assert.Equal(altra, CInt(elenco.Rows.Cast(Of DataRow).Single()("Codice")))
+    ' La pressione sistolica scritta nella selezione si confronta con la massima della visita (130/80)
+    Dim visita As New Record_Lav_Visite
+    visita.Reset(True)
+    visita.codLav = _lav : visita.data = #3/10/2025# : visita.tipo = "PERIODICA" : visita.attivo = "S"
+    visita.pressMax = 130 : visita.pressMin = 80
+    Assert.True(archivioDB.Table_LavVisite_Insert(visita, True) > 0)
+    Using f As New SelezioneLavoratori
+      f.Show()
+      f.MaskedTextBox_9_pressSist_min.Text = "120"
+      f.SalvaEsciToolStripButton.PerformClick()
+      Assert.True(archivioDB.CheckLavoratoreRispettaCriteri(_lav, f._extElencoSelezioneCriteri))
+      Assert.Contains("Pressione sistolica >= 120", archivioDB.GetDescrizioneSelezioneCriteri(f._extElencoSelezioneCriteri))
+    End Using
   End Sub
 
   <Fact>
