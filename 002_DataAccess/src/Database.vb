@@ -196,8 +196,8 @@ Public Class Database
   ''' Termina la transazione confermando
   ''' </summary>
   Sub TransCommit()
-    ' Errors are swallowed. If Commit throws, the flag stays True and the transaction object is
-    ' kept.
+    ' If Commit throws, the error goes to the caller with the flag still True and the transaction
+    ' object kept, so that the caller's TransRollBack ends it.
     If IsConnesso And _transazioneAperta Then
       Try
         Select Case _tipoDB
@@ -211,7 +211,7 @@ Public Class Database
             _sqlDbTrans = Nothing
         End Select
       Catch ex As Exception
-
+        Throw
       End Try
     End If
   End Sub
@@ -233,7 +233,11 @@ Public Class Database
             _sqlDbTrans = Nothing
         End Select
       Catch ex As Exception
-
+        ' A transaction that cannot be rolled back is already over (e.g. after a failed commit): it
+        ' is dropped, so that later commands do not run in it.
+        _transazioneAperta = False
+        _oleDbTrans = Nothing
+        _sqlDbTrans = Nothing
       End Try
     End If
   End Sub

@@ -80,6 +80,10 @@ Public Class DatabaseTests
     _db.Chiudi()
     Assert.True(_db.Apri())
     Assert.Equal(1, _db.EseguiComando("INSERT INTO a_Ditte VALUES (0, 2, 'Dopo', Null)"))
+    ' un commit che non riesce (la transazione è già chiusa) arriva al chiamante
+    _db.TransBegin(False)
+    _db.EseguiComando("COMMIT")
+    Assert.ThrowsAny(Of Exception)(Sub() _db.TransCommit())
   End Sub
 
   <Fact>
