@@ -215,9 +215,7 @@ Partial Public Class DbArchivio
 
         Catch ex As Exception
             ExceptionMessage(ex)
-            If cursore IsNot Nothing Then
-                cursore.Chiudi()
-            End If
+            If cursore IsNot Nothing Then cursore.Chiudi()
             Return 0
         End Try
 

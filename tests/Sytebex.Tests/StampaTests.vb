@@ -81,18 +81,7 @@ Public Class StampaTests
     g.Reset(True)
     g.codLav = _lav : g.data = #5/6/2026# : g.mansGiudizio = "IDONEO CON LIMITAZIONI" : g.mansLimitazioni = "NO CARICHI PESANTI" : g.attivo = "S"
     Assert.True(archivioDB.Table_LavGiudizi_Insert(g) > 0)
-    Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_certificato, _lav, "01/07/2026", "02/07/2026"))
-    Assert.Equal("101", s.Testata("DocKey_1"))
-    Assert.Equal("certId.rpt", s.Testata("DocKey_2"))
-    Assert.Equal("VERDI LUCA", s.Testata("DocKey_7"))
-    Assert.Contains("VERDI LUCA (M)", s.Righe)
-    Assert.Contains("IDONEO CON LIMITAZIONI", s.Righe)
-    Assert.Contains("NO CARICHI PESANTI", s.Righe)
-    Assert.Contains("02/07/2026", s.Righe)
-  End Sub
-
-  <Fact>
-  Sub CertificatoConProtocolloDiDodiciEsami()
+    ' un protocollo di dodici esami li stampa tutti
     Dim a As New Record_Lav_AnamLav
     a.Reset(True)
     a.codLav = _lav : a.inizio = #1/1/2020# : a.descrDitta = "ACME SPA" : a.mansione = "MAGAZZINIERE" : a.attivo = "S"
@@ -101,6 +90,13 @@ Public Class StampaTests
     Next
     Assert.True(archivioDB.Table_LavAnamLav_Insert(a) > 0)
     Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_certificato, _lav, "01/07/2026", "02/07/2026"))
+    Assert.Equal("101", s.Testata("DocKey_1"))
+    Assert.Equal("certId.rpt", s.Testata("DocKey_2"))
+    Assert.Equal("VERDI LUCA", s.Testata("DocKey_7"))
+    Assert.Contains("VERDI LUCA (M)", s.Righe)
+    Assert.Contains("IDONEO CON LIMITAZIONI", s.Righe)
+    Assert.Contains("NO CARICHI PESANTI", s.Righe)
+    Assert.Contains("02/07/2026", s.Righe)
     Assert.Contains("ESAME 12 (12)", s.Righe)
   End Sub
 
@@ -120,16 +116,7 @@ Public Class StampaTests
   End Sub
 
   <Fact>
-  Sub VisitaConIrradiazioneInterna()
-    Dim v As New Record_Lav_Visite
-    v.Reset(True)
-    v.codLav = _lav : v.data = #5/6/2026# : v.tipo = "PERIODICA" : v.tipoRischio = 0 : v.ri(0) = "1" : v.attivo = "S"
-    Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_visita, archivioDB.Table_LavVisite_Insert(v)))
-    Assert.Contains("|Irradiazione interna|", s.Righe)
-  End Sub
-
-  <Fact>
-  Sub VisitaSenzaEtaDellaMenopausa()
+  Sub VisitaConIrradiazioneInternaESenzaEtaDellaMenopausa()
     Dim lav As Integer = NuovoLavoratoreProva("BIANCHI ANNA", "F", #3/4/1980#)
     Dim f As New Record_Lav_AnamFis
     f.Reset(True)
@@ -137,8 +124,9 @@ Public Class StampaTests
     Assert.True(archivioDB.Table_LavAnamFis_Insert(f) > 0)
     Dim v As New Record_Lav_Visite
     v.Reset(True)
-    v.codLav = lav : v.data = #5/6/2026# : v.tipo = "PRIMA VISITA" : v.attivo = "S"
+    v.codLav = lav : v.data = #5/6/2026# : v.tipo = "PRIMA VISITA" : v.tipoRischio = 0 : v.ri(0) = "1" : v.attivo = "S"
     Dim s = Salvata(Stampa(FunzioniStampa.TipoStampa.lav_visita, archivioDB.Table_LavVisite_Insert(v)))
+    Assert.Contains("|Irradiazione interna|", s.Righe)
     Assert.Contains("Età del Menarca [Anni] 12", s.Righe)
     Assert.DoesNotContain("Menopausa [Anni]", s.Righe)
   End Sub
